@@ -1,0 +1,50 @@
+Partial Class frmBillEdit
+    Inherits System.Windows.Forms.Form
+
+    Friend WithEvents TextBoxA4 As DevComponents.DotNetBar.Controls.TextBoxX
+    Friend WithEvents LabelB7 As System.Windows.Forms.Label
+    Friend WithEvents Label4 As System.Windows.Forms.Label
+    Friend WithEvents ColumnHeader5 As System.Windows.Forms.ColumnHeader
+    Friend WithEvents ColumnHeader6 As System.Windows.Forms.ColumnHeader
+    Friend WithEvents BillView1 As TDepartPos.BillView
+    Friend WithEvents Keyboard1 As DevComponents.DotNetBar.Keyboard.KeyboardControl
+    Friend WithEvents Panel2 As System.Windows.Forms.Panel
+    Friend WithEvents BillItemEdit1 As TDepartPos.BillItemEdit
+    Friend WithEvents Panel6 As System.Windows.Forms.Panel
+    Friend WithEvents ButtonB6 As DevComponents.DotNetBar.ButtonX
+    Friend WithEvents Label5 As System.Windows.Forms.Label
+    Friend WithEvents ComboBox1 As DevComponents.DotNetBar.Controls.ComboBoxEx
+    Friend WithEvents ButtonA3 As DevComponents.DotNetBar.ButtonX
+    Friend WithEvents DateTimePicker1 As DevComponents.Editors.DateTimeAdv.DateTimeInput
+    Friend WithEvents Label8 As System.Windows.Forms.Label
+    Friend WithEvents ButtonB7 As DevComponents.DotNetBar.ButtonX
+    Friend WithEvents Label9 As System.Windows.Forms.Label
+    Friend WithEvents Panel9 As System.Windows.Forms.Panel
+    Friend WithEvents LabelBT4 As System.Windows.Forms.Label
+    Friend WithEvents Label19 As System.Windows.Forms.Label
+    Friend WithEvents Label18 As System.Windows.Forms.Label
+    Friend WithEvents LabelBT3 As System.Windows.Forms.Label
+    Friend WithEvents LabelBT2 As System.Windows.Forms.Label
+    Friend WithEvents LabelBT1 As System.Windows.Forms.Label
+    Friend WithEvents TimerT As System.Windows.Forms.Timer
+    Friend WithEvents ColumnHeader7 As System.Windows.Forms.ColumnHeader
+    Friend WithEvents ColumnHeader8 As System.Windows.Forms.ColumnHeader
+    Friend WithEvents Label20 As System.Windows.Forms.Label
+    Friend WithEvents TextBoxC7 As DevComponents.DotNetBar.Controls.TextBoxX
+    Friend WithEvents LabelX7 As DevComponents.DotNetBar.LabelX
+    Friend WithEvents LabelX6 As DevComponents.DotNetBar.LabelX
+    Friend WithEvents LabelX5 As DevComponents.DotNetBar.LabelX
+    Friend WithEvents LabelX4 As DevComponents.DotNetBar.LabelX
+    Friend WithEvents LabelX3 As DevComponents.DotNetBar.LabelX
+    Friend WithEvents LabelX2 As DevComponents.DotNetBar.LabelX
+    Friend WithEvents LabelX1 As DevComponents.DotNetBar.LabelX
+    Friend WithEvents LabelX8 As DevComponents.DotNetBar.LabelX
+    Friend WithEvents ColumnHeader9 As System.Windows.Forms.ColumnHeader
+    Friend WithEvents ButtonC1 As DevComponents.DotNetBar.ButtonX
+    Friend WithEvents ButtonD1 As DevComponents.DotNetBar.ButtonX
+    Friend WithEvents ButtonBM1 As DevComponents.DotNetBar.ButtonX
+    Friend WithEvents LabelB8 As System.Windows.Forms.Label
+    Friend WithEvents ComboBox2 As DevComponents.DotNetBar.Controls.ComboBoxEx
+    Friend WithEvents Label21 As System.Windows.Forms.Label
+    Friend WithEvents ButtonPB As DevComponents.DotNetBar.ButtonX
+End Class

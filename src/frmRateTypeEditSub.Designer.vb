@@ -1,0 +1,269 @@
+<Global.Microsoft.VisualBasic.CompilerServices.DesignerGenerated()> _
+Partial Class frmRateTypeEditSub
+    Inherits DevComponents.DotNetBar.OfficeForm
+
+    'Form 重写 Dispose，以清理组件列表。
+    <System.Diagnostics.DebuggerNonUserCode()> _
+    Protected Overrides Sub Dispose(ByVal disposing As Boolean)
+        Try
+            If disposing AndAlso components IsNot Nothing Then
+                components.Dispose()
+            End If
+        Finally
+            MyBase.Dispose(disposing)
+        End Try
+    End Sub
+
+    'Windows 窗体设计器所必需的
+    Private components As System.ComponentModel.IContainer
+
+    '注意:  以下过程是 Windows 窗体设计器所必需的
+    '可以使用 Windows 窗体设计器修改它。
+    '不要使用代码编辑器修改它。
+    <System.Diagnostics.DebuggerStepThrough()> _
+    Private Sub InitializeComponent()
+        Me.components = New System.ComponentModel.Container()
+        Me.Button2 = New DevComponents.DotNetBar.ButtonX()
+        Me.ItemPanel5 = New DevComponents.DotNetBar.ItemPanel()
+        Me.Panel1 = New System.Windows.Forms.Panel()
+        Me.Button1 = New DevComponents.DotNetBar.ButtonX()
+        Me.ControlContainerItem1 = New DevComponents.DotNetBar.ControlContainerItem()
+        Me.Panel2 = New System.Windows.Forms.Panel()
+        Me.CheckBox1 = New DevComponents.DotNetBar.Controls.CheckBoxX()
+        Me.TextBoxX2 = New DevComponents.DotNetBar.Controls.TextBoxX()
+        Me.TextBoxX1 = New DevComponents.DotNetBar.Controls.TextBoxX()
+        Me.Label5 = New System.Windows.Forms.Label()
+        Me.Label1 = New System.Windows.Forms.Label()
+        Me.ControlContainerItem2 = New DevComponents.DotNetBar.ControlContainerItem()
+        Me.Timer1 = New System.Windows.Forms.Timer(Me.components)
+        Me.ItemPanel3 = New DevComponents.DotNetBar.ItemPanel()
+        Me.Label2 = New System.Windows.Forms.Label()
+        Me.ItemPanel5.SuspendLayout()
+        Me.Panel1.SuspendLayout()
+        Me.Panel2.SuspendLayout()
+        Me.ItemPanel3.SuspendLayout()
+        Me.SuspendLayout()
+        '
+        'Button2
+        '
+        Me.Button2.AccessibleRole = System.Windows.Forms.AccessibleRole.PushButton
+        Me.Button2.ColorTable = CType(3, DevComponents.DotNetBar.eButtonColor)
+        Me.Button2.Location = New System.Drawing.Point(20, 22)
+        Me.Button2.Name = "Button2"
+        Me.Button2.Size = New System.Drawing.Size(77, 26)
+        Me.Button2.Style = DevComponents.DotNetBar.eDotNetBarStyle.StyleManagerControlled
+        Me.Button2.TabIndex = 0
+        Me.Button2.Text = "1.取消 ESC"
+        '
+        'ItemPanel5
+        '
+        Me.ItemPanel5.BackgroundStyle.BackColor2SchemePart = DevComponents.DotNetBar.eColorSchemePart.BarBackground2
+        Me.ItemPanel5.BackgroundStyle.BackColorGradientAngle = 90
+        Me.ItemPanel5.BackgroundStyle.BackColorSchemePart = DevComponents.DotNetBar.eColorSchemePart.BarBackground
+        Me.ItemPanel5.BackgroundStyle.BorderBottom = DevComponents.DotNetBar.eStyleBorderType.Solid
+        Me.ItemPanel5.BackgroundStyle.BorderBottomWidth = 1
+        Me.ItemPanel5.BackgroundStyle.BorderColorSchemePart = DevComponents.DotNetBar.eColorSchemePart.BarDockedBorder
+        Me.ItemPanel5.BackgroundStyle.BorderLeft = DevComponents.DotNetBar.eStyleBorderType.Solid
+        Me.ItemPanel5.BackgroundStyle.BorderLeftWidth = 1
+        Me.ItemPanel5.BackgroundStyle.BorderRight = DevComponents.DotNetBar.eStyleBorderType.Solid
+        Me.ItemPanel5.BackgroundStyle.BorderRightWidth = 1
+        Me.ItemPanel5.BackgroundStyle.BorderTop = DevComponents.DotNetBar.eStyleBorderType.Solid
+        Me.ItemPanel5.BackgroundStyle.BorderTopWidth = 1
+        Me.ItemPanel5.BackgroundStyle.CornerType = DevComponents.DotNetBar.eCornerType.Square
+        Me.ItemPanel5.ContainerControlProcessDialogKey = True
+        Me.ItemPanel5.Controls.Add(Me.Panel1)
+        Me.ItemPanel5.DragDropSupport = True
+        Me.ItemPanel5.Items.AddRange(New DevComponents.DotNetBar.BaseItem() {Me.ControlContainerItem1})
+        Me.ItemPanel5.Location = New System.Drawing.Point(360, 7)
+        Me.ItemPanel5.Name = "ItemPanel5"
+        Me.ItemPanel5.Size = New System.Drawing.Size(124, 144)
+        Me.ItemPanel5.TabIndex = 15
+        Me.ItemPanel5.Text = "ItemPanel5"
+        '
+        'Panel1
+        '
+        Me.Panel1.BackColor = System.Drawing.Color.Transparent
+        Me.Panel1.Controls.Add(Me.Button2)
+        Me.Panel1.Controls.Add(Me.Button1)
+        Me.Panel1.Location = New System.Drawing.Point(3, 2)
+        Me.Panel1.Name = "Panel1"
+        Me.Panel1.Size = New System.Drawing.Size(110, 122)
+        Me.Panel1.TabIndex = 10
+        '
+        'Button1
+        '
+        Me.Button1.AccessibleRole = System.Windows.Forms.AccessibleRole.PushButton
+        Me.Button1.ColorTable = CType(3, DevComponents.DotNetBar.eButtonColor)
+        Me.Button1.Location = New System.Drawing.Point(20, 72)
+        Me.Button1.Name = "Button1"
+        Me.Button1.Size = New System.Drawing.Size(77, 26)
+        Me.Button1.Style = DevComponents.DotNetBar.eDotNetBarStyle.StyleManagerControlled
+        Me.Button1.TabIndex = 1
+        Me.Button1.Text = "2.保存 F1"
+        '
+        'ControlContainerItem1
+        '
+        Me.ControlContainerItem1.AllowItemResize = False
+        Me.ControlContainerItem1.Control = Me.Panel1
+        Me.ControlContainerItem1.MenuVisibility = DevComponents.DotNetBar.eMenuVisibility.VisibleAlways
+        Me.ControlContainerItem1.Name = "ControlContainerItem1"
+        '
+        'Panel2
+        '
+        Me.Panel2.BackColor = System.Drawing.Color.Transparent
+        Me.Panel2.Controls.Add(Me.Label2)
+        Me.Panel2.Controls.Add(Me.CheckBox1)
+        Me.Panel2.Controls.Add(Me.TextBoxX2)
+        Me.Panel2.Controls.Add(Me.TextBoxX1)
+        Me.Panel2.Controls.Add(Me.Label5)
+        Me.Panel2.Controls.Add(Me.Label1)
+        Me.Panel2.Location = New System.Drawing.Point(3, 2)
+        Me.Panel2.Name = "Panel2"
+        Me.Panel2.Size = New System.Drawing.Size(327, 133)
+        Me.Panel2.TabIndex = 13
+        '
+        'CheckBox1
+        '
+        Me.CheckBox1.BackgroundStyle.CornerType = DevComponents.DotNetBar.eCornerType.Square
+        Me.CheckBox1.Cursor = System.Windows.Forms.Cursors.Hand
+        Me.CheckBox1.Font = New System.Drawing.Font("宋体", 10.5!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(134, Byte))
+        Me.CheckBox1.Location = New System.Drawing.Point(105, 95)
+        Me.CheckBox1.Name = "CheckBox1"
+        Me.CheckBox1.Size = New System.Drawing.Size(81, 27)
+        Me.CheckBox1.Style = DevComponents.DotNetBar.eDotNetBarStyle.StyleManagerControlled
+        Me.CheckBox1.TabIndex = 20
+        Me.CheckBox1.Text = "强制折扣"
+        Me.CheckBox1.TextColor = System.Drawing.Color.Blue
+        '
+        'TextBoxX2
+        '
+        Me.TextBoxX2.Border.Class = "TextBoxBorder"
+        Me.TextBoxX2.Border.CornerType = DevComponents.DotNetBar.eCornerType.Square
+        Me.TextBoxX2.FocusHighlightEnabled = True
+        Me.TextBoxX2.Font = New System.Drawing.Font("宋体", 10.5!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(134, Byte))
+        Me.TextBoxX2.Location = New System.Drawing.Point(105, 58)
+        Me.TextBoxX2.Name = "TextBoxX2"
+        Me.TextBoxX2.Size = New System.Drawing.Size(70, 23)
+        Me.TextBoxX2.TabIndex = 2
+        Me.TextBoxX2.WatermarkColor = System.Drawing.SystemColors.Control
+        '
+        'TextBoxX1
+        '
+        Me.TextBoxX1.Border.Class = "TextBoxBorder"
+        Me.TextBoxX1.Border.CornerType = DevComponents.DotNetBar.eCornerType.Square
+        Me.TextBoxX1.Enabled = False
+        Me.TextBoxX1.FocusHighlightEnabled = True
+        Me.TextBoxX1.Font = New System.Drawing.Font("宋体", 10.5!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(134, Byte))
+        Me.TextBoxX1.Location = New System.Drawing.Point(105, 22)
+        Me.TextBoxX1.Name = "TextBoxX1"
+        Me.TextBoxX1.Size = New System.Drawing.Size(188, 23)
+        Me.TextBoxX1.TabIndex = 1
+        Me.TextBoxX1.WatermarkColor = System.Drawing.SystemColors.Control
+        '
+        'Label5
+        '
+        Me.Label5.AutoSize = True
+        Me.Label5.Font = New System.Drawing.Font("宋体", 10.5!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(134, Byte))
+        Me.Label5.Location = New System.Drawing.Point(31, 62)
+        Me.Label5.Name = "Label5"
+        Me.Label5.Size = New System.Drawing.Size(70, 14)
+        Me.Label5.TabIndex = 4
+        Me.Label5.Text = "折 扣 率:"
+        '
+        'Label1
+        '
+        Me.Label1.AutoSize = True
+        Me.Label1.Font = New System.Drawing.Font("宋体", 10.5!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(134, Byte))
+        Me.Label1.Location = New System.Drawing.Point(30, 26)
+        Me.Label1.Name = "Label1"
+        Me.Label1.Size = New System.Drawing.Size(70, 14)
+        Me.Label1.TabIndex = 0
+        Me.Label1.Text = "项目类型:"
+        '
+        'ControlContainerItem2
+        '
+        Me.ControlContainerItem2.AllowItemResize = False
+        Me.ControlContainerItem2.Control = Me.Panel2
+        Me.ControlContainerItem2.MenuVisibility = DevComponents.DotNetBar.eMenuVisibility.VisibleAlways
+        Me.ControlContainerItem2.Name = "ControlContainerItem2"
+        '
+        'Timer1
+        '
+        Me.Timer1.Interval = 30
+        '
+        'ItemPanel3
+        '
+        Me.ItemPanel3.BackgroundStyle.BackColor2SchemePart = DevComponents.DotNetBar.eColorSchemePart.BarBackground2
+        Me.ItemPanel3.BackgroundStyle.BackColorGradientAngle = 90
+        Me.ItemPanel3.BackgroundStyle.BackColorSchemePart = DevComponents.DotNetBar.eColorSchemePart.BarBackground
+        Me.ItemPanel3.BackgroundStyle.BorderBottom = DevComponents.DotNetBar.eStyleBorderType.Solid
+        Me.ItemPanel3.BackgroundStyle.BorderBottomWidth = 1
+        Me.ItemPanel3.BackgroundStyle.BorderColorSchemePart = DevComponents.DotNetBar.eColorSchemePart.BarDockedBorder
+        Me.ItemPanel3.BackgroundStyle.BorderLeft = DevComponents.DotNetBar.eStyleBorderType.Solid
+        Me.ItemPanel3.BackgroundStyle.BorderLeftWidth = 1
+        Me.ItemPanel3.BackgroundStyle.BorderRight = DevComponents.DotNetBar.eStyleBorderType.Solid
+        Me.ItemPanel3.BackgroundStyle.BorderRightWidth = 1
+        Me.ItemPanel3.BackgroundStyle.BorderTop = DevComponents.DotNetBar.eStyleBorderType.Solid
+        Me.ItemPanel3.BackgroundStyle.BorderTopWidth = 1
+        Me.ItemPanel3.BackgroundStyle.CornerType = DevComponents.DotNetBar.eCornerType.Square
+        Me.ItemPanel3.ContainerControlProcessDialogKey = True
+        Me.ItemPanel3.Controls.Add(Me.Panel2)
+        Me.ItemPanel3.DragDropSupport = True
+        Me.ItemPanel3.Items.AddRange(New DevComponents.DotNetBar.BaseItem() {Me.ControlContainerItem2})
+        Me.ItemPanel3.Location = New System.Drawing.Point(5, 7)
+        Me.ItemPanel3.Name = "ItemPanel3"
+        Me.ItemPanel3.Size = New System.Drawing.Size(349, 144)
+        Me.ItemPanel3.TabIndex = 14
+        Me.ItemPanel3.Text = "ItemPanel3"
+        '
+        'Label2
+        '
+        Me.Label2.AutoSize = True
+        Me.Label2.Font = New System.Drawing.Font("宋体", 12.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(134, Byte))
+        Me.Label2.Location = New System.Drawing.Point(180, 62)
+        Me.Label2.Name = "Label2"
+        Me.Label2.Size = New System.Drawing.Size(16, 16)
+        Me.Label2.TabIndex = 21
+        Me.Label2.Text = "%"
+        '
+        'frmRateTypeEditSub
+        '
+        Me.AutoScaleDimensions = New System.Drawing.SizeF(6.0!, 12.0!)
+        Me.AutoScaleMode = System.Windows.Forms.AutoScaleMode.Font
+        Me.ClientSize = New System.Drawing.Size(492, 158)
+        Me.Controls.Add(Me.ItemPanel5)
+        Me.Controls.Add(Me.ItemPanel3)
+        Me.DoubleBuffered = True
+        Me.FormBorderStyle = System.Windows.Forms.FormBorderStyle.FixedSingle
+        Me.KeyPreview = True
+        Me.MaximizeBox = False
+        Me.MinimizeBox = False
+        Me.Name = "frmRateTypeEditSub"
+        Me.ShowIcon = False
+        Me.ShowInTaskbar = False
+        Me.StartPosition = System.Windows.Forms.FormStartPosition.CenterScreen
+        Me.Text = "折扣方案项目设置"
+        Me.ItemPanel5.ResumeLayout(False)
+        Me.Panel1.ResumeLayout(False)
+        Me.Panel2.ResumeLayout(False)
+        Me.Panel2.PerformLayout()
+        Me.ItemPanel3.ResumeLayout(False)
+        Me.ResumeLayout(False)
+
+    End Sub
+    Friend WithEvents Button2 As DevComponents.DotNetBar.ButtonX
+    Friend WithEvents ItemPanel5 As DevComponents.DotNetBar.ItemPanel
+    Friend WithEvents Panel1 As System.Windows.Forms.Panel
+    Friend WithEvents Button1 As DevComponents.DotNetBar.ButtonX
+    Friend WithEvents ControlContainerItem1 As DevComponents.DotNetBar.ControlContainerItem
+    Friend WithEvents Panel2 As System.Windows.Forms.Panel
+    Friend WithEvents CheckBox1 As DevComponents.DotNetBar.Controls.CheckBoxX
+    Friend WithEvents TextBoxX2 As DevComponents.DotNetBar.Controls.TextBoxX
+    Friend WithEvents TextBoxX1 As DevComponents.DotNetBar.Controls.TextBoxX
+    Friend WithEvents Label5 As System.Windows.Forms.Label
+    Friend WithEvents Label1 As System.Windows.Forms.Label
+    Friend WithEvents ControlContainerItem2 As DevComponents.DotNetBar.ControlContainerItem
+    Friend WithEvents Timer1 As System.Windows.Forms.Timer
+    Friend WithEvents ItemPanel3 As DevComponents.DotNetBar.ItemPanel
+    Friend WithEvents Label2 As System.Windows.Forms.Label
+End Class
