@@ -1,0 +1,95 @@
+' Stand-in for DevComponents DotNetBar, written from the program's callers: the input editors
+' (IntegerInput, DateTimeInput). IntegerInput is a NumericUpDown with an Integer Value and a
+' wide default range; DateTimeInput is a DateTimePicker.
+
+Namespace DevComponents.Editors
+
+    Public Class IntegerInput
+        Inherits NumericUpDown
+
+        Public ReadOnly Property BackgroundStyle As New DevComponents.DotNetBar.ElementStyle
+        Public ReadOnly Property ButtonFreeText As New InputButtonSettings
+        Public Property FocusHighlightEnabled As Boolean
+        Public Property ShowUpDown As Boolean
+
+        Public Sub New()
+            Minimum = Integer.MinValue
+            Maximum = Integer.MaxValue
+        End Sub
+
+        ''' <summary>The value; one outside MinValue..MaxValue is brought into range.</summary>
+        Public Shadows Property Value As Integer
+            Get
+                Return CInt(MyBase.Value)
+            End Get
+            Set(ByVal value As Integer)
+                MyBase.Value = Math.Min(Maximum, Math.Max(Minimum, value))
+            End Set
+        End Property
+
+        Public Property MinValue As Integer
+            Get
+                Return CInt(Minimum)
+            End Get
+            Set(ByVal value As Integer)
+                Minimum = value
+            End Set
+        End Property
+
+        Public Property MaxValue As Integer
+            Get
+                Return CInt(Maximum)
+            End Get
+            Set(ByVal value As Integer)
+                Maximum = value
+            End Set
+        End Property
+
+        Private m_Alignment As eHorizontalAlignment
+
+        Public Property InputHorizontalAlignment As eHorizontalAlignment
+            Get
+                Return m_Alignment
+            End Get
+            Set(ByVal value As eHorizontalAlignment)
+                m_Alignment = value
+                If value = eHorizontalAlignment.Right Then TextAlign = HorizontalAlignment.Right
+            End Set
+        End Property
+    End Class
+
+End Namespace
+
+Namespace DevComponents.Editors.DateTimeAdv
+
+    Public Class DateTimeInput
+        Inherits DateTimePicker
+        Implements ISupportInitialize
+
+        Public Property AllowEmptyState As Boolean
+        Public ReadOnly Property BackgroundStyle As New DevComponents.DotNetBar.ElementStyle
+        Public ReadOnly Property ButtonDropDown As New InputButtonSettings
+        Public Property DisabledBackColor As Color
+        Public Property FocusHighlightEnabled As Boolean
+        Public Property IsInputReadOnly As Boolean
+        Public Property IsPopupCalendarOpen As Boolean
+        Public ReadOnly Property MonthCalendar As New MonthCalendarAdv
+        Public Property Style As DevComponents.DotNetBar.eDotNetBarStyle
+
+        Public Shadows Property Format As eDateTimePickerFormat
+            Get
+                Return If(MyBase.Format = DateTimePickerFormat.Custom, eDateTimePickerFormat.Custom, eDateTimePickerFormat.Long)
+            End Get
+            Set(ByVal value As eDateTimePickerFormat)
+                MyBase.Format = If(value = eDateTimePickerFormat.Custom, DateTimePickerFormat.Custom, DateTimePickerFormat.Long)
+            End Set
+        End Property
+
+        Public Sub BeginInit() Implements ISupportInitialize.BeginInit
+        End Sub
+
+        Public Sub EndInit() Implements ISupportInitialize.EndInit
+        End Sub
+    End Class
+
+End Namespace
