@@ -473,7 +473,7 @@ errHandle:
     '作用:    双击查看单据
     '备注:    
     '************************************************************************************
-    Private Sub ListViewA1_DoubleClick(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub ListViewA1_DoubleClick(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ListViewA1.DoubleClick
         ButtonA3_Click(sender, e)
     End Sub
 
@@ -563,7 +563,7 @@ errHandle:
     '作用:    刷新
     '备注:    
     '************************************************************************************
-    Private Sub ButtonA1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub ButtonA1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ButtonA1.Click
         On Error GoTo errHandle
 
         RefreshNotReckonList()
@@ -582,7 +582,7 @@ errHandle:
     '作用:    查看单据
     '备注:    
     '************************************************************************************
-    Private Sub ButtonA3_Click(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub ButtonA3_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles ButtonA3.Click
         On Error GoTo errHandle
         Dim f As frmConsumePrint
 
@@ -614,7 +614,7 @@ errHandle:
     '作用:    修改
     '备注:    
     '************************************************************************************
-    Private Sub ButtonA2_Click(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub ButtonA2_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles ButtonA2.Click
         On Error GoTo errHandle
         Dim strTableNo, strBillNo As String
         Dim strRemarks As String, blnIsWX As Boolean

@@ -260,7 +260,7 @@ ErrorHandler:
     End Sub
 
     '**********************************************************************
-    Private Sub TextBoxA1_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs)
+    Private Sub TextBoxA1_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles TextBoxA1.KeyDown
         On Error GoTo ErrorHandler
 
         If e.KeyCode = Keys.Enter Then
@@ -273,7 +273,7 @@ ErrorHandler:
         Err.Clear()
     End Sub
 
-    Private Sub ButtonB1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub ButtonB1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ButtonB1.Click
         On Error GoTo ErrorHandler
 
         Call RefreshNotReckonListAll()
@@ -285,7 +285,7 @@ ErrorHandler:
         Err.Clear()
     End Sub
 
-    Private Sub ButtonB3_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub ButtonB3_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ButtonB3.Click
         On Error GoTo ErrorHandler
 
         If ListViewB1.Items.Count > 0 Then
@@ -318,7 +318,7 @@ ErrorHandler:
         Err.Clear()
     End Sub
 
-    Private Sub ButtonB2_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub ButtonB2_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ButtonB2.Click
         On Error GoTo ErrorHandler
 
         Dim blnRefreshFlag As Boolean

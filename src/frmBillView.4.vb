@@ -103,7 +103,7 @@ EXITSUB:
         Err.Clear()
     End Sub
 
-    Private Sub TextBoxB1_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs)
+    Private Sub TextBoxB1_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles TextBoxB1.KeyDown
         On Error GoTo err_Renamed
         ' Enter runs the same search as the button.
         If e.KeyCode = Keys.Enter Then ButtonB1_Click(sender, e)
@@ -112,7 +112,7 @@ err_Renamed:
         Err.Clear()
     End Sub
 
-    Private Sub ButtonX2_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub ButtonX2_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ButtonX2.Click
         ' Refreshes through the timer handler, then returns focus to the table view.
         Call TimerM_Tick(sender, e)
         Me.TableView1.Focus()

@@ -15,6 +15,52 @@ Partial Public Class frmBillView
     Friend WithEvents PView4 As System.Windows.Forms.Panel
     Friend WithEvents TextBoxB1 As DevComponents.DotNetBar.Controls.TextBoxX
 
+    Private Sub frmBillView_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
+        m_blnCanNewOrderFlag = GetUserLimits("men_bar1166")       '开单
+        m_blnCanOrderBillFlag = GetUserLimits("men_bar1167")      '点单
+        m_blnCanReportReckonList = GetUserLimits("men_bar1168")   '查看结账记录
+        Timer1.Enabled = True
+    End Sub
+
+    ''' <summary>
+    ''' One-shot start, 20 ms after Load so the maximised layout is final: the three list panels
+    ''' take the map's place, the filters and the map are loaded, the map is shown and the refresh
+    ''' and clock timers start.
+    ''' </summary>
+    Private Sub Timer1_Tick(ByVal sender As Object, ByVal e As System.EventArgs) Handles Timer1.Tick
+        On Error GoTo err_
+        Timer1.Enabled = False
+        PView2.Dock = DockStyle.Fill
+        PView3.Dock = DockStyle.Fill
+        PView4.Dock = DockStyle.Fill
+        ListView1.Size = New Size(PView2.Width - ListView1.Left * 2, PView2.Height - ListView1.Top - ListView1.Left)
+        ListViewA1.Size = New Size(PView3.Width - ListViewA1.Left * 2, PView3.Height - ListViewA1.Top - ListViewA1.Left)
+        ListViewB1.Size = New Size(PView4.Width - ListViewB1.Left * 2, PView4.Height - ListViewB1.Top - ListViewB1.Left)
+        LabelT1.Text = main_ParamList.m_strUserName
+        LabelT2.Text = main_ParamList.m_SelDepartName.m_strSelDepartName
+        ButtomMA1.SetText("桌台")
+        ButtomMA2.SetText("已结账单")
+        ButtomMA3.SetText("暂挂账单")
+        ButtomMA4.SetText("未结账单")
+        m_datServerTime = GetServerDate()
+        LabelD.Text = m_datServerTime.ToString("yyyy-MM-dd")
+        DateTime1.Value = m_datServerTime.Date
+        DateTime2.Value = m_datServerTime.Date
+        InitRunInform()
+        TableView1.LoadTableViewConfig()
+        ButtomMA1_MyClick(ButtomMA1, e)
+        TimerM.Enabled = True
+        Timer2.Enabled = True
+        Exit Sub
+err_:
+        Err.Clear()
+    End Sub
+
+    Private Sub frmBillView_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles Me.KeyDown
+        ' KeyPreview is on, so F5 refreshes from anywhere, as the button's "刷新 F5" says.
+        If e.KeyCode = Keys.F5 Then ButtonX2_Click(sender, e)
+    End Sub
+
     Private Sub InitRunInform()
         On Error GoTo err_
 
@@ -143,7 +189,7 @@ err_:
         Err.Clear()
     End Sub
 
-    Private Sub ButtomMA4_MyClick(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub ButtomMA4_MyClick(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ButtomMA4.MyClick
         On Error GoTo err_
         ButtomMA1.SetSelectState(False)
         ButtomMA2.SetSelectState(False)

@@ -264,28 +264,28 @@ ExitZL:
     ''' <summary>
     ''' Sort errors are swallowed so a bad column click never reaches the user.
     ''' </summary>
-    Private Sub ListView1_ColumnClick(ByVal sender As Object, ByVal e As System.Windows.Forms.ColumnClickEventArgs)
+    Private Sub ListView1_ColumnClick(ByVal sender As Object, ByVal e As System.Windows.Forms.ColumnClickEventArgs) Handles ListView1.ColumnClick
         On Error GoTo ExitZL
         ListViewSetOrder(Me.ListView1, e.Column)
         Exit Sub
 ExitZL:
         Err.Clear()
     End Sub
-    Private Sub ListView2_ColumnClick(ByVal sender As Object, ByVal e As System.Windows.Forms.ColumnClickEventArgs)
+    Private Sub ListView2_ColumnClick(ByVal sender As Object, ByVal e As System.Windows.Forms.ColumnClickEventArgs) Handles ListView2.ColumnClick
         On Error GoTo ExitZL
         ListViewSetOrder(Me.ListView2, e.Column)
         Exit Sub
 ExitZL:
         Err.Clear()
     End Sub
-    Private Sub ListView3_ColumnClick(ByVal sender As Object, ByVal e As System.Windows.Forms.ColumnClickEventArgs)
+    Private Sub ListView3_ColumnClick(ByVal sender As Object, ByVal e As System.Windows.Forms.ColumnClickEventArgs) Handles ListView3.ColumnClick
         On Error GoTo ExitZL
         ListViewSetOrder(Me.ListView3, e.Column)
         Exit Sub
 ExitZL:
         Err.Clear()
     End Sub
-    Private Sub ListView4_ColumnClick(ByVal sender As Object, ByVal e As System.Windows.Forms.ColumnClickEventArgs)
+    Private Sub ListView4_ColumnClick(ByVal sender As Object, ByVal e As System.Windows.Forms.ColumnClickEventArgs) Handles ListView4.ColumnClick
         On Error GoTo ExitZL
         ListViewSetOrder(Me.ListView4, e.Column)
         Exit Sub
@@ -293,7 +293,7 @@ ExitZL:
         Err.Clear()
     End Sub
 
-    Private Sub Button5_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub Button5_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button5.Click
         On Error GoTo ExitZL
 
         Dim frmLLst As New frmListViewPrintSet
@@ -334,11 +334,11 @@ ExitZL:
         Err.Clear()
     End Sub
 
-    Private Sub Button6_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub Button6_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button6.Click
         Me.Close()  '退出    
     End Sub
 
-    Private Sub Button1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub Button1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button1.Click
         On Error GoTo ExitZL
         ' All tabs are invalidated so each reloads with the new filters. Only the selected one is
         ' queried now, so the Tag tests below always pass.
@@ -372,14 +372,14 @@ ExitZL:
         Err.Clear()
     End Sub
 
-    Private Sub TextBox1_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs)
+    Private Sub TextBox1_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles TextBox1.KeyDown
         ' Enter in the search box runs the same query as the button.
         If e.KeyCode <> Keys.Enter Then Exit Sub
         Button1_Click(sender, e)
         Exit Sub
     End Sub
 
-    Private Sub DateTime1_ValueChanged(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub DateTime1_ValueChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles DateTime1.ValueChanged
         On Error GoTo ExitZL
         ' Unless long ranges are allowed, the start cannot fall before m_datReportServerDay. The
         ' date is replaced while the time of day is kept. Setting Value raises this handler again.
@@ -393,7 +393,7 @@ ExitZL:
         Err.Clear()
     End Sub
 
-    Private Sub ComboDepart_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub ComboDepart_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ComboDepart.SelectedIndexChanged
         ' During the first load the type list is filled elsewhere, so the reload is skipped here.
         If m_blnIsFristRefresh = True Then Exit Sub
         Dim DeparList As String

@@ -1,3 +1,4 @@
+<Global.Microsoft.VisualBasic.CompilerServices.DesignerGenerated()> _
 Partial Class frmReportSaleTC
     Inherits DevComponents.DotNetBar.OfficeForm
 
@@ -992,5 +993,11 @@ Partial Class frmReportSaleTC
         Me.ResumeLayout(False)
 
     End Sub
+    Private components As System.ComponentModel.IContainer
+    Friend WithEvents ImageList1 As System.Windows.Forms.ImageList
+    Friend WithEvents Button1, Button5 As DevComponents.DotNetBar.ButtonX
+    Friend WithEvents Label1, Label2, Label3, Label4, Label5, Label6 As System.Windows.Forms.Label
+    Friend WithEvents SuperTabItem1, SuperTabItem2, SuperTabItem3, SuperTabItem4 As DevComponents.DotNetBar.SuperTabItem
+    Friend WithEvents ColumnHeader1, ColumnHeader2, ColumnHeader3, ColumnHeader4, ColumnHeader5, ColumnHeader6, ColumnHeader7, ColumnHeader8, ColumnHeader9, ColumnHeader11, ColumnHeader12, ColumnHeader20, ColumnHeader21, ColumnHeader38, ColumnHeader39, ColumnHeader40, ColumnHeader41, ColumnHeader43, ColumnHeader44, ColumnHeader45, ColumnHeader46, ColumnHeader47, ColumnHeader48, ColumnHeader49, ColumnHeader50, ColumnHeader51, ColumnHeader52, ColumnHeader53, ColumnHeader54 As System.Windows.Forms.ColumnHeader
 
 End Class

@@ -55,7 +55,7 @@ Partial Public Class frmReportSaleTC
     Friend WithEvents ComboBoxType As DevComponents.DotNetBar.Controls.ComboBoxEx
     Friend WithEvents Label7 As System.Windows.Forms.Label
 
-    Private m_blnIsFristRefresh As Boolean
+    Private m_blnIsFristRefresh As Boolean = True
 
 #Region "   窗体初始设置 "
 
@@ -64,7 +64,7 @@ Partial Public Class frmReportSaleTC
     ''' </summary>
     ''' <param name="sender"></param>
     ''' <param name="e"></param>
-    Private Sub frmReportItemTJ_FormClosing(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosingEventArgs)
+    Private Sub frmReportItemTJ_FormClosing(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosingEventArgs) Handles Me.FormClosing
         On Error GoTo oExit
 
         Exit Sub
@@ -77,7 +77,7 @@ oExit:
     ''' </summary>
     ''' <param name="sender"></param>
     ''' <param name="e"></param>
-    Private Sub frmReportItemTJ_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs)
+    Private Sub frmReportItemTJ_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles Me.KeyDown
         On Error GoTo oExit
         ' Esc acts like Button6 only while that button is enabled, so Esc cannot trigger an action
         ' the button itself blocks.
@@ -94,7 +94,7 @@ oExit:
     ''' </summary>
     ''' <param name="sender"></param>
     ''' <param name="e"></param>
-    Private Sub frmReportItemTJ_Load(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub frmReportItemTJ_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
         DateTime1.Value = Today
         ' 23.9999 hours is 23:59:59.64 (0.9999 h = 3599.64 s), so the default range covers all of
         ' today up to just before midnight.
@@ -131,7 +131,7 @@ oExit:
 
     End Sub
 
-    Private Sub TimerRF_Tick(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub TimerRF_Tick(ByVal sender As Object, ByVal e As System.EventArgs) Handles TimerRF.Tick
         On Error GoTo oExit
         ' The timer is switched off before refreshing so this handler runs once per enable. Load
         ' enables it, so the first report loads after the form is shown rather than during Load.
@@ -156,7 +156,7 @@ oExit:
         Err.Clear()
     End Sub
 
-    Private Sub TabControlPanel1_Resize(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub TabControlPanel1_Resize(ByVal sender As Object, ByVal e As System.EventArgs) Handles TabControlPanel1.Resize
         On Error GoTo oExit
         ' The group box fills the panel with a 2-pixel bottom margin. The list view is inset by 4
         ' pixels in width and 10 in height inside it.
@@ -169,7 +169,7 @@ oExit:
         Err.Clear()
     End Sub
 
-    Private Sub TabControlPanel2_Resize(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub TabControlPanel2_Resize(ByVal sender As Object, ByVal e As System.EventArgs) Handles TabControlPanel2.Resize
         On Error GoTo oExit
         GroupBoxB1.Width = TabControlPanel2.ClientSize.Width - GroupBoxB1.Left
         GroupBoxB1.Height = TabControlPanel2.ClientSize.Height - GroupBoxB1.Top - 2
@@ -180,7 +180,7 @@ oExit:
         Err.Clear()
     End Sub
 
-    Private Sub TabControlPanel3_Resize(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub TabControlPanel3_Resize(ByVal sender As Object, ByVal e As System.EventArgs) Handles TabControlPanel3.Resize
         On Error GoTo oExit
         GroupBoxC1.Width = TabControlPanel3.ClientSize.Width - GroupBoxC1.Left
         GroupBoxC1.Height = TabControlPanel3.ClientSize.Height - GroupBoxC1.Top - 2
@@ -191,7 +191,7 @@ oExit:
         Err.Clear()
     End Sub
 
-    Private Sub TabControlPanel4_Resize(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub TabControlPanel4_Resize(ByVal sender As Object, ByVal e As System.EventArgs) Handles TabControlPanel4.Resize
         On Error GoTo oExit
         GroupBoxD1.Width = TabControlPanel4.ClientSize.Width - GroupBoxD1.Left
         GroupBoxD1.Height = TabControlPanel4.ClientSize.Height - GroupBoxD1.Top - 2
@@ -201,7 +201,7 @@ oExit:
 oExit:
         Err.Clear()
     End Sub
-    Private Sub frmReportItemTJ_Resize(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub frmReportItemTJ_Resize(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Resize
         Call ReSizeForm()
     End Sub
 #End Region
@@ -280,7 +280,7 @@ oExit:
         Err.Clear()
     End Sub
 
-    Private Sub TabControl1_SelectedTabChanged(ByVal sender As Object, ByVal e As DevComponents.DotNetBar.SuperTabStripSelectedTabChangedEventArgs)
+    Private Sub TabControl1_SelectedTabChanged(ByVal sender As Object, ByVal e As DevComponents.DotNetBar.SuperTabStripSelectedTabChangedEventArgs) Handles TabControl1.SelectedTabChanged
         On Error GoTo oExit
         ' A tab reloads on selection only while its Tag is empty. A non-empty Tag keeps the report
         ' already shown.

@@ -376,7 +376,8 @@ CREATE TABLE TCP_Bill_Inform (
   CheckFlag   INT           NOT NULL DEFAULT 0,
   PUListNo    INT           NULL DEFAULT 0,             -- hand-over; 0 or NULL: not handed over
   WillComTime DATETIME      NULL,
-  -- group keys of frmReportFlow, from the settle time (its range is on ReckonTime)
+  -- group keys of frmReportFlow, generated from the settle time (its range is on ReckonTime);
+  -- never written
   BillHour    INT AS (HOUR(ReckonTime)) VIRTUAL,
   BillWeek    INT AS (DAYOFWEEK(ReckonTime)) VIRTUAL,  -- 1 Sunday .. 7 Saturday
   BillDay     INT AS (DAYOFMONTH(ReckonTime)) VIRTUAL,
@@ -724,7 +725,7 @@ CREATE TABLE TR_Order_Room_List (
   Man_Name       VARCHAR(50)   NOT NULL DEFAULT '',
   RoomPrice      DECIMAL(18,2) NOT NULL DEFAULT 0,
   SelectRoomTime DATETIME      NULL,
-  Cancel_Date    DATETIME      NULL,
+  Cancel_Date    DATETIME      NULL,                    -- expected departure (预离)
   Room_BillState INT           NOT NULL DEFAULT 0,      -- 2 in house
   PRIMARY KEY (ListNo),
   KEY ix_TR_Order_Room_List (Order_No)
@@ -760,8 +761,11 @@ CREATE TABLE TR_Custom_Inform (
   CustomNo   VARCHAR(30)   NOT NULL DEFAULT '',
   CustomName VARCHAR(100)  NOT NULL DEFAULT '',
   CustomType VARCHAR(50)   NOT NULL DEFAULT '',
-  HangLimit  DECIMAL(18,2) NOT NULL DEFAULT 0,
-  HangSumAll DECIMAL(18,2) NOT NULL DEFAULT 0,
+  HangLimit  DECIMAL(18,2) NOT NULL DEFAULT 0,        -- 0: no limit
+  HangSumAll DECIMAL(18,2) NOT NULL DEFAULT 0,        -- amount charged and not yet repaid
+  HangFlag   INT           NOT NULL DEFAULT 0,        -- 1: may charge to the account
+  CustomPswd VARCHAR(50)   NOT NULL DEFAULT '',       -- asked for when not empty
+  Remarks    VARCHAR(500)  NOT NULL DEFAULT '',
   PRIMARY KEY (ListNo),
   UNIQUE KEY uq_TR_Custom_Inform (Chain_No, CustomNo)
 );

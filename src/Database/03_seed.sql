@@ -274,8 +274,8 @@ INSERT INTO VIP_Main (VIP_No, VIP_Type, VIP_LiftSum, VIP_IntegVal, VIP_HangFlag)
 
 INSERT INTO VIP_Item (Sub_No, VIP_No, Sub_Name) VALUES ('88880001', 'V000001', '张三');
 
-INSERT INTO TR_Custom_Inform (Chain_No, CustomNo, CustomName, CustomType, HangLimit, HangSumAll) VALUES
-  ('0001', 'C001', '新华贸易公司', '协议单位', 5000.00, 1200.00);
+INSERT INTO TR_Custom_Inform (Chain_No, CustomNo, CustomName, CustomType, HangLimit, HangSumAll, HangFlag, CustomPswd, Remarks) VALUES
+  ('0001', 'C001', '新华贸易公司', '协议单位', 5000.00, 0.00, 1, '', '月结');
 
 INSERT INTO TR_Vouchers_Item (Item_No, Item_Value, Item_State, EndTime) VALUES
   ('DY0001', 50.00, 0, '2030-12-31 23:59:59'),
@@ -294,7 +294,7 @@ INSERT INTO TR_Order_Inform (Order_No, Chain_No, Order_State, TempFlag, MadeTime
    '2026-01-01 12:00:00', '2030-12-31 12:00:00', 0, '王五', '13800000002', '', '临时账户');
 
 INSERT INTO TR_Order_Room_List (ListNo, Order_No, Room_No, Man_Name, RoomPrice, SelectRoomTime, Cancel_Date, Room_BillState) VALUES
-  (1, 'R2026010100001', '8201', '李四', 388.00, '2026-01-01 12:00:00', NULL, 2);
+  (1, 'R2026010100001', '8201', '李四', 388.00, '2026-01-01 12:00:00', '2030-12-31 12:00:00', 2);
 
 -- Room night charged and a 1000.00 deposit paid; the temporary account holds a 500.00 deposit
 INSERT INTO TR_Consume_List (BListNo, Order_No, Item_Value, PayFor_Value, Bill_No, TradeTime, TradeMan, Remarks) VALUES

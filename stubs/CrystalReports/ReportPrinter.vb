@@ -4,6 +4,7 @@
 
 Imports System.Drawing
 Imports System.Drawing.Printing
+Imports System.Linq
 
 Namespace CrystalDecisions.CrystalReports.Engine
 
@@ -17,8 +18,13 @@ Namespace CrystalDecisions.CrystalReports.Engine
 
             Using objDoc As New PrintDocument, objFont As New Font(FontFamily.GenericMonospace, 9)
                 objDoc.DocumentName = objReport.GetType().Name
-                If strPrinterName.Length > 0 Then objDoc.PrinterSettings.PrinterName = strPrinterName
-                ' Mono's Print fails with a bare NullReferenceException when the printer is unknown.
+                ' Mono fails with a bare NullReferenceException on a printer it does not know.
+                If strPrinterName.Length > 0 Then
+                    If Not PrinterSettings.InstalledPrinters.Cast(Of String)().Contains(strPrinterName) Then
+                        Throw New InvalidOperationException("Printer not installed: " & strPrinterName)
+                    End If
+                    objDoc.PrinterSettings.PrinterName = strPrinterName
+                End If
                 If Not objDoc.PrinterSettings.IsValid Then Throw New InvalidPrinterException(objDoc.PrinterSettings)
                 objDoc.PrinterSettings.Copies = CShort(nCopies)
                 objDoc.PrinterSettings.Collate = blnCollated

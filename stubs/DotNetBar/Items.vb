@@ -10,35 +10,46 @@ Namespace DevComponents.DotNetBar
         Inherits System.Collections.ObjectModel.Collection(Of BaseItem)
 
         Private ReadOnly m_Changed As Action
+        Private m_Adding As Boolean
 
         Friend Sub New(ByVal changed As Action)
             m_Changed = changed
         End Sub
 
         Public Sub AddRange(ByVal items As BaseItem())
-            For Each it As BaseItem In items
-                Add(it)
-            Next
+            m_Adding = True
+            Try
+                For Each it As BaseItem In items
+                    Add(it)
+                Next
+            Finally
+                m_Adding = False
+            End Try
+            OnChanged()
+        End Sub
+
+        Private Sub OnChanged()
+            If Not m_Adding AndAlso m_Changed IsNot Nothing Then m_Changed()
         End Sub
 
         Protected Overrides Sub InsertItem(ByVal index As Integer, ByVal item As BaseItem)
             MyBase.InsertItem(index, item)
-            If m_Changed IsNot Nothing Then m_Changed()
+            OnChanged()
         End Sub
 
         Protected Overrides Sub SetItem(ByVal index As Integer, ByVal item As BaseItem)
             MyBase.SetItem(index, item)
-            If m_Changed IsNot Nothing Then m_Changed()
+            OnChanged()
         End Sub
 
         Protected Overrides Sub RemoveItem(ByVal index As Integer)
             MyBase.RemoveItem(index)
-            If m_Changed IsNot Nothing Then m_Changed()
+            OnChanged()
         End Sub
 
         Protected Overrides Sub ClearItems()
             MyBase.ClearItems()
-            If m_Changed IsNot Nothing Then m_Changed()
+            OnChanged()
         End Sub
     End Class
 

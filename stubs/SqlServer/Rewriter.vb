@@ -178,9 +178,11 @@ Friend NotInheritable Class Rewriter
         Next
         If iOrder < 0 OrElse Not (blnUnion OrElse iGroup >= 0) Then Return
         Dim lstGrouped As New List(Of String)
-        For i As Integer = iGroup + 1 To iOrder - 1
-            If iGroup >= 0 AndAlso IsP(i, ".") Then lstGrouped.Add((m_toks(i - 1).Text & "." & m_toks(i + 1).Text).ToUpperInvariant())
-        Next
+        If iGroup >= 0 Then
+            For i As Integer = iGroup + 1 To iOrder - 1
+                If IsP(i, ".") Then lstGrouped.Add((m_toks(i - 1).Text & "." & m_toks(i + 1).Text).ToUpperInvariant())
+            Next
+        End If
         d = 0
         For i As Integer = iOrder To m_toks.Count - 3
             If IsP(i, "(") Then

@@ -54,6 +54,7 @@ Public NotInheritable Class StandInConnection
             objMy.TreatTinyAsBoolean = False            ' flags are plain integers, read with > 0
             objMy.AllowUserVariables = True
             objMy.ConvertZeroDateTime = True
+            objMy.NoBackslashEscapes = True             ' the server runs with NO_BACKSLASH_ESCAPES
             objMy.GuidFormat = MySqlGuidFormat.None     ' a CHAR(36) column stays a string
             objMy.SslMode = MySqlSslMode.None           ' the local server has no TLS
             objMy.ConnectionTimeout = 15                ' the SQL Server client's defaults
