@@ -7,7 +7,7 @@ cd "$(dirname "$0")"
 dotnet build src/TDepartPos.vbproj -c Release -nologo -v q
 [ "$1" = test ] || exit 0
 dotnet build tests/TDepartPos.Tests/TDepartPos.Tests.vbproj -c Release -nologo -v q
-bash stubs/SqlServer/start-db.sh
+bash stubs/SqlServer/start-db.sh --fresh
 bash stubs/Printer/setup-printer.sh
 RUNNER="$(ls -d "${NUGET_PACKAGES:-$HOME/.nuget/packages}"/xunit.runner.console/2.9.3/tools/net4*/ | sort | tail -1)xunit.console.exe"
 export LANG=zh_CN.UTF-8 LC_ALL=zh_CN.UTF-8 MONO_IOMAP=all

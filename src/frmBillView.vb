@@ -33,9 +33,11 @@ Partial Public Class frmBillView
         PView2.Dock = DockStyle.Fill
         PView3.Dock = DockStyle.Fill
         PView4.Dock = DockStyle.Fill
-        ListView1.Size = New Size(PView2.Width - ListView1.Left * 2, PView2.Height - ListView1.Top - ListView1.Left)
-        ListViewA1.Size = New Size(PView3.Width - ListViewA1.Left * 2, PView3.Height - ListViewA1.Top - ListViewA1.Left)
-        ListViewB1.Size = New Size(PView4.Width - ListViewB1.Left * 2, PView4.Height - ListViewB1.Top - ListViewB1.Left)
+        ' The hidden panels are laid out only when shown, so the lists are sized from the map,
+        ' which fills the same area.
+        ListView1.Size = New Size(TableView1.Width - ListView1.Left * 2, TableView1.Height - ListView1.Top - ListView1.Left)
+        ListViewA1.Size = New Size(TableView1.Width - ListViewA1.Left * 2, TableView1.Height - ListViewA1.Top - ListViewA1.Left)
+        ListViewB1.Size = New Size(TableView1.Width - ListViewB1.Left * 2, TableView1.Height - ListViewB1.Top - ListViewB1.Left)
         LabelT1.Text = main_ParamList.m_strUserName
         LabelT2.Text = main_ParamList.m_SelDepartName.m_strSelDepartName
         ButtomMA1.SetText("桌台")

@@ -80,7 +80,7 @@ Module mdlDataBase
     End Function
 
     '执行查询, 返回数据集; 出错返回 Nothing (p_blnShowErr 时提示)
-    Public Function GetDateSet(ByVal p_strSql As String, Optional ByVal p_blnShowErr As Boolean = True, Optional ByVal p_bln2 As Boolean = False, ByVal ParamArray p_objParams() As Object) As DataSet
+    Public Function GetDateSet(ByVal p_strSql As String, ByVal p_blnShowErr As Boolean, ByVal p_bln2 As Boolean, ByVal ParamArray p_objParams() As Object) As DataSet
         Try
             If main_ParamList.m_intDataSourceType = 1 Then
                 CreateWebService()
@@ -100,7 +100,7 @@ Module mdlDataBase
     End Function
 
     '执行语句, 成功返回 True
-    Public Function RunCommSql(ByVal p_strSql As String, Optional ByVal p_blnShowErr As Boolean = True, Optional ByVal p_bln2 As Boolean = False, Optional ByVal p_bln3 As Boolean = False, ByVal ParamArray p_objParams() As Object) As Boolean
+    Public Function RunCommSql(ByVal p_strSql As String, ByVal p_blnShowErr As Boolean, ByVal p_bln2 As Boolean, ByVal p_bln3 As Boolean, ByVal ParamArray p_objParams() As Object) As Boolean
         Try
             If main_ParamList.m_intDataSourceType = 1 Then
                 CreateWebService()

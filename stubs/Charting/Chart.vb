@@ -259,42 +259,51 @@ Namespace System.Windows.Forms.DataVisualization.Charting
             Next
             If dblTotal = 0 Then Exit Sub
 
-            For i As Integer = 0 To intCount - 1
-                Dim objPoint As DataPoint = objSeries.Points(i)
-                Dim strLabel As String = PointLabel(objArea, objPoint)
-                If objSeries.IsValueShownAsLabel Then strLabel &= " " & objPoint.YValue.ToString("0.##")
-                Dim szLabel As SizeF = g.MeasureString(strLabel, Font)
-                Using br As New SolidBrush(s_arrColors(i Mod s_arrColors.Length))
-                    Select Case objSeries.ChartType
-                        Case SeriesChartType.Pie, SeriesChartType.Doughnut
-                            Dim fltSize As Single = Math.Min(rcPlot.Width, rcPlot.Height) - 8
-                            Dim rcPie As New RectangleF(rcPlot.Left + (rcPlot.Width - fltSize) / 2, rcPlot.Top + (rcPlot.Height - fltSize) / 2, fltSize, fltSize)
-                            Dim fltStart As Single = -90
-                            For j As Integer = 0 To i - 1
-                                fltStart += CSng(Math.Abs(objSeries.Points(j).YValue) / dblTotal * 360)
-                            Next
-                            Dim fltSweep As Single = CSng(Math.Abs(objPoint.YValue) / dblTotal * 360)
-                            g.FillPie(br, rcPie.X, rcPie.Y, rcPie.Width, rcPie.Height, fltStart, fltSweep)
-                            If objSeries.ChartType = SeriesChartType.Doughnut Then
-                                Using brHole As New SolidBrush(If(objArea.BackColor.IsEmpty, Color.White, objArea.BackColor))
-                                    g.FillEllipse(brHole, rcPie.X + fltSize / 4, rcPie.Y + fltSize / 4, fltSize / 2, fltSize / 2)
-                                End Using
-                            End If
+            Dim blnRound As Boolean = objSeries.ChartType = SeriesChartType.Pie OrElse objSeries.ChartType = SeriesChartType.Doughnut
+            Dim fltSize As Single = Math.Min(rcPlot.Width, rcPlot.Height) - 8
+            Dim rcPie As New RectangleF(rcPlot.Left + (rcPlot.Width - fltSize) / 2, rcPlot.Top + (rcPlot.Height - fltSize) / 2, fltSize, fltSize)
+            Dim fltBand As Single = rcPlot.Height / intCount
+            ' Shapes first, then the labels on top of them.
+            For intPass As Integer = 0 To 1
+                Dim fltStart As Single = -90
+                For i As Integer = 0 To intCount - 1
+                    Dim objPoint As DataPoint = objSeries.Points(i)
+                    Dim strLabel As String = PointLabel(objArea, objPoint)
+                    If objSeries.IsValueShownAsLabel Then strLabel &= " " & objPoint.YValue.ToString("0.##")
+                    Dim szLabel As SizeF = g.MeasureString(strLabel, Font)
+                    If blnRound Then
+                        Dim fltSweep As Single = CSng(Math.Abs(objPoint.YValue) / dblTotal * 360)
+                        If intPass = 0 Then
+                            Using br As New SolidBrush(s_arrColors(i Mod s_arrColors.Length))
+                                g.FillPie(br, rcPie.X, rcPie.Y, rcPie.Width, rcPie.Height, fltStart, fltSweep)
+                            End Using
+                        Else
                             Dim dblMid As Double = (fltStart + fltSweep / 2) * Math.PI / 180
                             Dim fltR As Single = fltSize * If(objSeries.ChartType = SeriesChartType.Doughnut, 0.375F, 0.3F)
                             g.DrawString(strLabel, Font, Brushes.Black,
                                          rcPie.X + fltSize / 2 + fltR * CSng(Math.Cos(dblMid)) - szLabel.Width / 2,
                                          rcPie.Y + fltSize / 2 + fltR * CSng(Math.Sin(dblMid)) - szLabel.Height / 2)
-                        Case Else
-                            ' Funnel from the top, Pyramid from the bottom; width by value.
-                            Dim fltBand As Single = rcPlot.Height / intCount
-                            Dim intRow As Integer = If(objSeries.ChartType = SeriesChartType.Pyramid, intCount - 1 - i, i)
+                        End If
+                        fltStart += fltSweep
+                    Else
+                        ' Funnel from the top, Pyramid from the bottom; width by value.
+                        Dim intRow As Integer = If(objSeries.ChartType = SeriesChartType.Pyramid, intCount - 1 - i, i)
+                        Dim y As Single = rcPlot.Top + fltBand * intRow
+                        If intPass = 0 Then
                             Dim fltWidth As Single = CSng(Math.Abs(objPoint.YValue) / dblMax * (rcPlot.Width - 8))
-                            Dim y As Single = rcPlot.Top + fltBand * intRow
-                            g.FillRectangle(br, rcPlot.Left + (rcPlot.Width - fltWidth) / 2, y + 1, fltWidth, fltBand - 2)
+                            Using br As New SolidBrush(s_arrColors(i Mod s_arrColors.Length))
+                                g.FillRectangle(br, rcPlot.Left + (rcPlot.Width - fltWidth) / 2, y + 1, fltWidth, fltBand - 2)
+                            End Using
+                        Else
                             g.DrawString(strLabel, Font, Brushes.Black, rcPlot.Left + (rcPlot.Width - szLabel.Width) / 2, y + (fltBand - szLabel.Height) / 2)
-                    End Select
-                End Using
+                        End If
+                    End If
+                Next
+                If intPass = 0 AndAlso objSeries.ChartType = SeriesChartType.Doughnut Then
+                    Using brHole As New SolidBrush(If(objArea.BackColor.IsEmpty, Color.White, objArea.BackColor))
+                        g.FillEllipse(brHole, rcPie.X + fltSize / 4, rcPie.Y + fltSize / 4, fltSize / 2, fltSize / 2)
+                    End Using
+                End If
             Next
         End Sub
 

@@ -1,7 +1,7 @@
 #!/bin/bash
 # SQL Server stand-in: starts a private MariaDB on 127.0.0.1:3306 for the HotelGXIF database.
 # Creates the database and the user sa (password SERVER_DBPSW of src/App.config) and loads
-# src/Database/*.sql in name order when the database is new. Does nothing if the server answers.
+# src/Database/*.sql in name order when the database is new (or with --fresh). Starts no second server.
 set -e
 HERE="$(cd "$(dirname "$0")" && pwd)"
 ROOT="$(cd "$HERE/../.." && pwd)"
@@ -10,10 +10,10 @@ SOCK="$DATA/mysqld.sock"
 PSW="$(sed -n 's/.*key="SERVER_DBPSW" value="\([^"]*\)".*/\1/p' "$ROOT/src/App.config")"
 ask() { mariadb --protocol=socket -S "$SOCK" -uroot "$@"; }
 
-if mariadb-admin --protocol=tcp -h127.0.0.1 -P3306 -usa -p"$PSW" ping >/dev/null 2>&1; then
-  echo "database stand-in already running"; exit 0
-fi
 NEW=0
+if mariadb-admin --protocol=socket -S "$SOCK" -uroot ping >/dev/null 2>&1; then
+  echo "database stand-in already running"
+else
 if [ ! -d "$DATA/mysql" ]; then
   mkdir -p "$DATA"
   mariadb-install-db --user=root --datadir="$DATA" --auth-root-authentication-method=socket >/dev/null
@@ -28,7 +28,10 @@ for i in $(seq 1 60); do
   ask -e "select 1" >/dev/null 2>&1 && break
   sleep 1
 done
-if [ "$NEW" = 1 ] || ! ask -e "use HotelGXIF" >/dev/null 2>&1; then
+fi
+# --fresh (the tests): the database is built anew from src/Database
+[ "$1" = --fresh ] && ask -e "DROP DATABASE IF EXISTS HotelGXIF"
+if [ "$NEW" = 1 ] || [ "$(ask -N -e "select count(*) from information_schema.tables where table_schema='hotelgxif'" 2>/dev/null)" = 0 ] || ! ask -e "use HotelGXIF" >/dev/null 2>&1; then
   ask -e "CREATE DATABASE IF NOT EXISTS HotelGXIF CHARACTER SET utf8mb4 COLLATE utf8mb4_general_ci;
     CREATE USER IF NOT EXISTS 'sa'@'%' IDENTIFIED BY '$PSW';
     CREATE USER IF NOT EXISTS 'sa'@'localhost' IDENTIFIED BY '$PSW';

@@ -9,7 +9,7 @@ Public Module Program
         Dim p_ok As Boolean
         Ui.Run(Sub()
                    Main = New frmMain
-                   Ui.OnDialog(Of frmRunNameSel)(Sub(f) f.Close())
+                   Ui.OnDialog(Of frmRunNameSel)(Sub(f) Ui.Raise(f.PView.Controls(0), "OnDoubleClick"))
                    p_ok = Main.InitSystem() AndAlso Main.LoginUser(p_strUserNo, p_strPswd) AndAlso Main.LoadUserDepart()
                End Sub)
         Return p_ok

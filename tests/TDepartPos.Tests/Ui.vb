@@ -60,6 +60,12 @@ Public Module Ui
         End While
     End Sub
 
+    ''' <summary>Raises a control's event as the user's action would (e.g. "OnDoubleClick").</summary>
+    Public Sub Raise(ByVal p_control As Control, ByVal p_strMethod As String, Optional ByVal p_args As EventArgs = Nothing)
+        p_control.GetType().GetMethod(p_strMethod, Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance,
+                                      Nothing, {If(p_args, EventArgs.Empty).GetType()}, Nothing).Invoke(p_control, {If(p_args, EventArgs.Empty)})
+    End Sub
+
     Public Function LastMessage() As String
         SyncLock Messages
             Return If(Messages.Count = 0, "", Messages(Messages.Count - 1))
