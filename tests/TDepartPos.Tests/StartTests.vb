@@ -2,11 +2,22 @@ Imports TDepartPos.mdlPublic
 
 Public Class StartTests
     <Fact>
-    Public Sub SignsInWithDepartmentAndShift()
-        Assert.True(SignIn("001", "123"))
-        Assert.Equal("管理员", main_ParamList.m_strUserName)
-        Assert.Equal("中餐厅", main_ParamList.m_SelDepartName.m_strSelDepartName)
-        Assert.NotEqual("", main_ParamList.m_SelDepartName.m_strSelRunsName)
+    Public Sub StartSignsInAndShowsTheMainWindow()
+        Dim p_strStatus As String = ""
+        Ui.Run(Sub()
+                   Ui.OnDialog(Of frmLogin)(Sub(f)
+                                                f.ComboUser.Text = "001 管理员"
+                                                f.TextPswd.Text = "123"
+                                                f.ButtonOK.PerformClick()
+                                            End Sub)
+                   Ui.OnDialog(Of frmRunNameSel)(Sub(f) Ui.Raise(f.PView.Controls(0), "OnDoubleClick"))
+                   Main = New frmMain
+                   Main.Show()
+                   p_strStatus = Main.LabelUser.Text & "|" & Main.LabelDepart.Text & "|" & Main.LabelRuns.Text
+                   Assert.True(Main.MdiChildren.OfType(Of frmMainBk)().Any())
+                   Main.Hide()
+               End Sub)
+        Assert.Equal("操作员: 管理员|营业部门: 中餐厅|班次: 午市", p_strStatus)
     End Sub
 
     <Fact>
