@@ -270,15 +270,23 @@ errl:
         TextBox1.Focus()
     End Sub
 
+    ''' <summary>
+    ''' Typing filters the dishes. "+0" to "+7" are the bill commands whose codes frmBillEdit shows
+    ''' beside its buttons: 折扣, 结账, 会员卡, 打印账单, 改抬头, 出品打印, 保存点单, 退出.
+    ''' </summary>
     Private Sub TextBox1_TextChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles TextBox1.TextChanged
-        m_intNowPageIndex = 0
-        RefreshRoomView("", False)
+        Dim strText As String = Trim(TextBox1.Text)
+        If (strText Like "+[0-7]") Then
+            TextBox1.Text = ""
+            RaiseEvent MyKeyCodeDo(CInt(strText.Substring(1)), sender, e)
+        ElseIf (strText <> "+") Then
+            m_intNowPageIndex = 0
+            RefreshRoomView("", False)
+        End If
     End Sub
 
     ''' <summary>
-    ''' Enter orders the first dish the code found and clears the box. F2 to F9 are the bill
-    ''' commands 0 to 7: 折扣, 结账, 会员卡, 打印账单, 改抬头, 出品打印, 保存点单, 退出 (Esc is the
-    ''' form's own key).
+    ''' Enter orders the first dish the code found and clears the box.
     ''' </summary>
     Private Sub TextBox1_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles TextBox1.KeyDown
         On Error GoTo errl
@@ -289,8 +297,6 @@ errl:
                 RaiseEvent MyClick(ViewPanel.Controls(0))
                 TextBox1.Text = ""
             End If
-        ElseIf (e.KeyCode >= Keys.F2) And (e.KeyCode <= Keys.F9) Then
-            RaiseEvent MyKeyCodeDo(e.KeyCode - Keys.F2, sender, e)
         End If
         Exit Sub
 errl:

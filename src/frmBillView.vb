@@ -58,6 +58,12 @@ err_:
         Err.Clear()
     End Sub
 
+    Private Sub frmBillView_FormClosed(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosedEventArgs) Handles Me.FormClosed
+        ' The form disposes no component container, so the timers are stopped here.
+        TimerM.Enabled = False
+        Timer2.Enabled = False
+    End Sub
+
     Private Sub frmBillView_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles Me.KeyDown
         ' KeyPreview is on, so F5 refreshes from anywhere, as the button's "刷新 F5" says.
         If e.KeyCode = Keys.F5 Then ButtonX2_Click(sender, e)

@@ -10,7 +10,7 @@ Public Class frmMain
 
     '功能菜单: 菜单组|标题|窗口名|窗口内检查的权限 (任一即可打开)
     Private ReadOnly m_strMenuList() As String = {
-        "营业|营业收银|frmBillView|",
+        "营业|营业收银|frmBillView|men_bar1166,men_bar1167,men_bar1168",
         "营业|预订管理|frmBookInform|men_bar1224,men_bar1226",
         "营业|房态预报统计|frmBookTableTJ|",
         "营业|营业交款记录表|frmReportPayUpList|",

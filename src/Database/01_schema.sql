@@ -786,7 +786,7 @@ CREATE TABLE TR_Vouchers_Item (
   ListNo     INT           NOT NULL AUTO_INCREMENT,
   Item_No    VARCHAR(30)   NOT NULL DEFAULT '',
   Item_Value DECIMAL(18,2) NOT NULL DEFAULT 0,
-  Item_State INT           NOT NULL DEFAULT 0,          -- 1 used
+  Item_State INT           NOT NULL DEFAULT 1,          -- 1 usable (frmReckon refuses any other), 2 used
   EndTime    DATETIME      NULL,
   PRIMARY KEY (ListNo),
   KEY ix_TR_Vouchers_Item (Item_No)

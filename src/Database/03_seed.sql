@@ -87,6 +87,9 @@ INSERT INTO User_Group_Limit (Group_No, Modul_Name, Use_Flag) VALUES
   ('01', 'men_bar580', 1),  ('02', 'men_bar580', 1),   -- WeChat orders
   ('01', 'men_bar581', 1),  ('02', 'men_bar581', 1),
   ('01', 'men_bar582', 1),  ('02', 'men_bar582', 1),
+  ('01', 'men_bar1166', 1), ('02', 'men_bar1166', 1),  -- cashier screen: new bill, order, settled bills
+  ('01', 'men_bar1167', 1), ('02', 'men_bar1167', 1),
+  ('01', 'men_bar1168', 1), ('02', 'men_bar1168', 1),
   ('01', 'men_bar1111', 1), ('02', 'men_bar1111', 0),  -- settings
   ('01', 'men_bar1125', 1), ('02', 'men_bar1125', 0),  -- departments
   ('01', 'men_bar1126', 1), ('02', 'men_bar1126', 0),
@@ -278,8 +281,8 @@ INSERT INTO TR_Custom_Inform (Chain_No, CustomNo, CustomName, CustomType, HangLi
   ('0001', 'C001', '新华贸易公司', '协议单位', 5000.00, 0.00, 1, '', '月结');
 
 INSERT INTO TR_Vouchers_Item (Item_No, Item_Value, Item_State, EndTime) VALUES
-  ('DY0001', 50.00, 0, '2030-12-31 23:59:59'),
-  ('DY0002', 100.00, 0, '2030-12-31 23:59:59');
+  ('DY0001', 50.00, 1, '2030-12-31 23:59:59'),
+  ('DY0002', 100.00, 1, '2030-12-31 23:59:59');
 
 -- ---------------------------------------------------------------------------------------------
 -- Hotel side: a guest in room 8201, and a temporary (non-room) account

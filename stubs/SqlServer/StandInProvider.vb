@@ -50,6 +50,8 @@ Public NotInheritable Class StandInConnection
                     Case "pwd", "password" : objMy.Password = CStr(objGiven(strKey))
                 End Select
             Next
+            ' a second private server (another work copy) may listen on the port SQLSTANDIN_PORT names
+            If Environment.GetEnvironmentVariable("SQLSTANDIN_PORT") <> "" Then objMy.Port = CUInt(Environment.GetEnvironmentVariable("SQLSTANDIN_PORT"))
             objMy.CharacterSet = "utf8mb4"
             objMy.TreatTinyAsBoolean = False            ' flags are plain integers, read with > 0
             objMy.AllowUserVariables = True

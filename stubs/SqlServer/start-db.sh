@@ -1,6 +1,6 @@
 #!/bin/bash
 # SQL Server stand-in: starts a private MariaDB on 127.0.0.1:3306 for the HotelGXIF database.
-# Creates the database and the user sa (password SERVER_DBPSW of src/App.config) and loads
+# (SQLSTANDIN_PORT: another port, for a second work copy.) Creates the database and the user sa (password SERVER_DBPSW of src/App.config) and loads
 # src/Database/*.sql in name order when the database is new (or with --fresh). Starts no second server.
 set -e
 HERE="$(cd "$(dirname "$0")" && pwd)"
@@ -20,7 +20,7 @@ if [ ! -d "$DATA/mysql" ]; then
   NEW=1
 fi
 mariadbd --user=root --datadir="$DATA" --socket="$SOCK" --pid-file="$DATA/mysqld.pid" \
-  --bind-address=127.0.0.1 --port=3306 --lower-case-table-names=1 \
+  --bind-address=127.0.0.1 --port="${SQLSTANDIN_PORT:-3306}" --lower-case-table-names=1 \
   --character-set-server=utf8mb4 --collation-server=utf8mb4_general_ci \
   --sql-mode="NO_BACKSLASH_ESCAPES,PIPES_AS_CONCAT,NO_ENGINE_SUBSTITUTION" \
   --log-error="$DATA/mysqld.err" --skip-log-bin >/dev/null 2>&1 &
