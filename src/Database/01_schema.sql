@@ -236,8 +236,8 @@ CREATE TABLE TCP_Item_List (
   IntegFlag      INT           NOT NULL DEFAULT 0,      -- earns points
   PriceFlag      INT           NOT NULL DEFAULT 0,      -- price may change at sale
   StockPrice     DECIMAL(18,2) NOT NULL DEFAULT 0,
-  TimeP1         INT           NOT NULL DEFAULT 0,      -- minimum minutes
-  TimeP2         INT           NOT NULL DEFAULT 0,      -- free minutes
+  TimeP1         INT           NOT NULL DEFAULT 0,      -- free minutes (frmItemListEdit)
+  TimeP2         INT           NOT NULL DEFAULT 0,      -- minimum minutes
   TimeP3         INT           NOT NULL DEFAULT 0,      -- minutes per extra unit
   TimeP4         DECIMAL(18,2) NOT NULL DEFAULT 0,      -- charge per extra unit
   OrderFlag      INT           NOT NULL DEFAULT 0,      -- 1 menu item, 0 stock item

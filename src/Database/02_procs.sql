@@ -1,5 +1,5 @@
 -- HotelGXIF: stored procedures and functions of the TDepartPos point-of-sale program, for MariaDB.
--- Loaded after 01_schema.sql by the mariadb client (stubs/SqlServer/start-db.sh).
+-- Loaded after 01_schema.sql by the mariadb client (stubs/SqlServer/start-db.sh); it can be loaded again.
 -- The program calls them as EXECUTE p a,b; the SQL Server stand-in sends CALL p(a,b), padding the
 -- parameters a call leaves out with NULL. A procedure read through GetDateSet answers with one
 -- row (RetCode) as its first result set; one run through RunCommSql refuses with SIGNAL 45000.
@@ -12,9 +12,8 @@ DELIMITER //
 -- Helpers
 -- ---------------------------------------------------------------------------------------------
 
--- Opens a bill (p_State 1 open, 0 booking) on a free table: p_Ret gets the new Bill_No, the
--- table's state (1-4) when it is not free, or 9 when the table is unknown.
-CREATE PROCEDURE TCPX_OpenBill(IN p_DListNo INT, IN p_TableNo VARCHAR(20), IN p_User VARCHAR(50),
+-- Opens a bill (state 1, or 0 booking) on a free table; p_Ret = new Bill_No, else the table state 1-4, or 9 if unknown.
+CREATE OR REPLACE PROCEDURE TCPX_OpenBill(IN p_DListNo INT, IN p_TableNo VARCHAR(20), IN p_User VARCHAR(50),
   IN p_RunName VARCHAR(50), IN p_ManCount INT, IN p_CustomName VARCHAR(100), IN p_CustomNo VARCHAR(30),
   IN p_SubNo VARCHAR(30), IN p_FastModle INT, IN p_ServerMan VARCHAR(50), IN p_Remarks VARCHAR(500),
   IN p_SalerMan VARCHAR(50), IN p_WillComTime DATETIME, IN p_State INT, OUT p_Ret VARCHAR(30))
@@ -52,9 +51,8 @@ BEGIN
   END IF;
 END //
 
--- Sets a table from its bills: 1 with an open bill, 3 with a booking bill, else 0 (only while
--- it is in use or booked; repair and dirty stay).
-CREATE PROCEDURE TCPX_FreeTable(IN p_DListNo INT, IN p_TableNo VARCHAR(20))
+-- Resets a table in use or booked from its bills: 1 with an open bill, 3 with a booking bill, else 0.
+CREATE OR REPLACE PROCEDURE TCPX_FreeTable(IN p_DListNo INT, IN p_TableNo VARCHAR(20))
 BEGIN
   UPDATE TCP_Table_Inform a JOIN TCP_Table_Type b ON a.TypeListNo = b.ListNo
      SET a.TableState = CASE
@@ -64,10 +62,8 @@ BEGIN
    WHERE a.TableNo = p_TableNo AND b.DListNo = p_DListNo AND a.TableState IN (1, 3);
 END //
 
--- Adds one menu item to an open bill: p_Ret '1' saved, '0' sold out, NULL when the bill is not
--- open or the item is not on the department's menu. A line at rate 100 takes the bill's rate
--- when the item allows discounts.
-CREATE PROCEDURE TCPX_AddItem(IN p_BillNo VARCHAR(30), IN p_ItemNo VARCHAR(30), IN p_Price DECIMAL(18,2),
+-- Adds a menu item to an open bill (a rate-100 line takes the bill rate); p_Ret '1' saved, '0' sold out, NULL failed.
+CREATE OR REPLACE PROCEDURE TCPX_AddItem(IN p_BillNo VARCHAR(30), IN p_ItemNo VARCHAR(30), IN p_Price DECIMAL(18,2),
   IN p_Count DECIMAL(18,3), IN p_Rate DECIMAL(9,2), IN p_State INT, IN p_User VARCHAR(50),
   IN p_Remarks VARCHAR(1000), OUT p_Ret VARCHAR(10))
 BEGIN
@@ -108,10 +104,8 @@ BEGIN
   END IF;
 END //
 
--- Queues a bill's new lines (PrintFlag 0) for its production points and marks them sent (2):
--- whole-bill points get every line, the others the lines of their item types. Returned lines
--- (negative count) are not queued when the department says so (NumFSNoPrint).
-CREATE PROCEDURE TCPX_SendToPrint(IN p_BillNo VARCHAR(30))
+-- Queues a bill's new lines (PrintFlag 0) for its production points and marks them sent (2).
+CREATE OR REPLACE PROCEDURE TCPX_SendToPrint(IN p_BillNo VARCHAR(30))
 BEGIN
   INSERT INTO TCP_Product_Print_List (IListNo, DListNo, PListNo, TradeTime, Bill_No, TableNo, ItemNo, ItemName,
          ItemSpell, ItemUnite, ItemCount, ItemPrice, Remarks, BillRemarks, PrintState)
@@ -127,9 +121,8 @@ BEGIN
   UPDATE TCP_Bill_Item SET PrintFlag = 2 WHERE Bill_No = p_BillNo AND PrintFlag = 0;
 END //
 
--- Stops (p_Flag 0) the timer of a running timed line, pricing it by its time rules, or resumes
--- (1) a stopped one, undoing that charge. Lines in the other state are left alone.
-CREATE PROCEDURE TCPX_StopTime(IN p_ListNo INT, IN p_Flag INT)
+-- Stops (0) a running timed line, pricing it by TimeP1 free / TimeP2 covered / TimeP4 per TimeP3 minutes, or resumes (1) it.
+CREATE OR REPLACE PROCEDURE TCPX_StopTime(IN p_ListNo INT, IN p_Flag INT)
 BEGIN
   DECLARE v_Min INT;
   IF p_Flag = 0 THEN
@@ -156,9 +149,8 @@ BEGIN
   END IF;
 END //
 
--- Charges an amount to a hang-account customer of the chain: a debt row for the department and
--- the customer's running total. p_DebtNo gets the debt row, p_Name the customer's name.
-CREATE PROCEDURE TCPX_HangDebt(IN p_ChainNo VARCHAR(20), IN p_DListNo INT, IN p_CustomNo VARCHAR(30),
+-- Charges an amount to a hang-account customer of the chain; p_DebtNo = the new TR_Custom_Dubt_List row.
+CREATE OR REPLACE PROCEDURE TCPX_HangDebt(IN p_ChainNo VARCHAR(20), IN p_DListNo INT, IN p_CustomNo VARCHAR(30),
   IN p_Val DECIMAL(18,2), OUT p_DebtNo INT, OUT p_Name VARCHAR(100))
 BEGIN
   DECLARE v_CListNo INT DEFAULT NULL;
@@ -173,9 +165,8 @@ BEGIN
   UPDATE TR_Custom_Inform SET HangSumAll = HangSumAll + p_Val WHERE ListNo = v_CListNo;
 END //
 
--- Takes an amount from a member card's balance (refused when too low and the card may not go
--- below zero) and records it; p_Name gets the card holder's name.
-CREATE PROCEDURE TCPX_VipPay(IN p_SubNo VARCHAR(30), IN p_Val DECIMAL(18,2), IN p_Remarks VARCHAR(500),
+-- Takes an amount from a member card's balance (refused when too low unless VIP_HangFlag) and records it.
+CREATE OR REPLACE PROCEDURE TCPX_VipPay(IN p_SubNo VARCHAR(30), IN p_Val DECIMAL(18,2), IN p_Remarks VARCHAR(500),
   OUT p_Name VARCHAR(50))
 BEGIN
   DECLARE v_VIPNo VARCHAR(30) DEFAULT NULL;
@@ -193,9 +184,8 @@ BEGIN
   INSERT INTO VIP_Consume_List (Remarks) VALUES (LEFT(p_Remarks, 500));
 END //
 
--- Refreshes a bill's totals from its lines and payments and gives it state p_State (2 settled
--- now, 9 suspended at p_FactValue), then frees its table.
-CREATE PROCEDURE TCPX_CloseBill(IN p_BillNo VARCHAR(30), IN p_User VARCHAR(50), IN p_State INT,
+-- Refreshes a bill's totals and closes it as settled (2) or suspended (9, at p_FactValue), then frees its table.
+CREATE OR REPLACE PROCEDURE TCPX_CloseBill(IN p_BillNo VARCHAR(30), IN p_User VARCHAR(50), IN p_State INT,
   IN p_FactValue DECIMAL(18,2), IN p_Invoice DECIMAL(18,2))
 BEGIN
   DECLARE v_DListNo INT;
@@ -225,10 +215,8 @@ BEGIN
   CALL TCPX_FreeTable(v_DListNo, v_TableNo);
 END //
 
--- Returns (p_Count) of one bill line with a reason: logged in TCP_Item_Delete_List; an unsent
--- line, or any line when the department deletes on return, loses the count in place (and goes
--- at 0); a sent line gets a negative copy for the kitchen. Sell-out counts are given back.
-CREATE PROCEDURE TCPX_DeleteItem(IN p_ListNo INT, IN p_DelTyp INT, IN p_Count DECIMAL(18,3),
+-- Returns p_Count of a line: logged; unsent (or CancelDelFlag) lines shrink in place, sent ones get a negative copy.
+CREATE OR REPLACE PROCEDURE TCPX_DeleteItem(IN p_ListNo INT, IN p_DelTyp INT, IN p_Count DECIMAL(18,3),
   IN p_User VARCHAR(50), IN p_Reason VARCHAR(200))
 BEGIN
   DECLARE v_BillNo VARCHAR(30) DEFAULT NULL;
@@ -280,9 +268,8 @@ END //
 -- Bills and their lines
 -- ---------------------------------------------------------------------------------------------
 
--- Opens a bill on a free table (frmBillEdit.SaveBillMain). RetCode: the Bill_No, or the
--- table's state 1-4, or 9 when the table is unknown.
-CREATE PROCEDURE TCP_SaveBillMain(IN p_DListNo INT, IN p_TableNo VARCHAR(20), IN p_User VARCHAR(50),
+-- Opens a bill on a free table; RetCode = Bill_No, or table state 1-4, or 9 when the table is unknown.
+CREATE OR REPLACE PROCEDURE TCP_SaveBillMain(IN p_DListNo INT, IN p_TableNo VARCHAR(20), IN p_User VARCHAR(50),
   IN p_RunName VARCHAR(50), IN p_ManCount INT, IN p_CustomName VARCHAR(100), IN p_CustomNo VARCHAR(30),
   IN p_SubNo VARCHAR(30), IN p_FastModle INT, IN p_ServerMan VARCHAR(50), IN p_Remarks VARCHAR(500),
   IN p_SalerMan VARCHAR(50))
@@ -296,9 +283,8 @@ BEGIN
   SELECT v_Ret AS RetCode;
 END //
 
--- Opens a booking bill (state 0) on a free table and marks the table booked
--- (frmBillEdit.SaveBillMainBook). RetCode as TCP_SaveBillMain.
-CREATE PROCEDURE TCP_SaveBillMainBook(IN p_DListNo INT, IN p_TableNo VARCHAR(20), IN p_User VARCHAR(50),
+-- Opens a booking bill (state 0) on a free table and marks it booked; RetCode as TCP_SaveBillMain.
+CREATE OR REPLACE PROCEDURE TCP_SaveBillMainBook(IN p_DListNo INT, IN p_TableNo VARCHAR(20), IN p_User VARCHAR(50),
   IN p_RunName VARCHAR(50), IN p_ManCount INT, IN p_CustomName VARCHAR(100), IN p_CustomNo VARCHAR(30),
   IN p_SubNo VARCHAR(30), IN p_WillComTime DATETIME, IN p_ServerMan VARCHAR(50), IN p_Remarks VARCHAR(500),
   IN p_SalerMan VARCHAR(50))
@@ -312,9 +298,8 @@ BEGIN
   SELECT v_Ret AS RetCode;
 END //
 
--- Adds one menu item to an open bill (mdlBillInform.SaveItemToBill). RetCode '1' saved, '0'
--- sold out, NULL when the bill is not open or the item unknown.
-CREATE PROCEDURE TCP_SaveBillItem(IN p_BillNo VARCHAR(30), IN p_ItemNo VARCHAR(30), IN p_Price DECIMAL(18,2),
+-- Adds one menu item to an open bill; RetCode '1' saved, '0' sold out, NULL when bill or item is not found.
+CREATE OR REPLACE PROCEDURE TCP_SaveBillItem(IN p_BillNo VARCHAR(30), IN p_ItemNo VARCHAR(30), IN p_Price DECIMAL(18,2),
   IN p_Count DECIMAL(18,3), IN p_Rate DECIMAL(9,2), IN p_State INT, IN p_User VARCHAR(50), IN p_Remarks VARCHAR(1000))
 BEGIN
   DECLARE v_Ret VARCHAR(10);
@@ -325,9 +310,8 @@ BEGIN
   SELECT v_Ret AS RetCode;
 END //
 
--- Adds an off-menu dish (item number 00000) of item type p_TypeListNo to an open bill
--- (mdlBillInform.SaveItemTempToBill). RetCode '1' saved, NULL when the bill is not open.
-CREATE PROCEDURE TCP_SaveBillItemTemp(IN p_BillNo VARCHAR(30), IN p_Price DECIMAL(18,2), IN p_Count DECIMAL(18,3),
+-- Adds an off-menu dish (ItemNo 00000) of item type p_TypeListNo to an open bill; RetCode '1', NULL when not open.
+CREATE OR REPLACE PROCEDURE TCP_SaveBillItemTemp(IN p_BillNo VARCHAR(30), IN p_Price DECIMAL(18,2), IN p_Count DECIMAL(18,3),
   IN p_Rate DECIMAL(9,2), IN p_State INT, IN p_User VARCHAR(50), IN p_TypeListNo INT, IN p_ItemName VARCHAR(100),
   IN p_ItemSpell VARCHAR(50), IN p_ItemUnite VARCHAR(20), IN p_Remarks VARCHAR(1000), IN p_Other VARCHAR(50))
 BEGIN
@@ -349,9 +333,8 @@ BEGIN
   SELECT v_Ret AS RetCode;
 END //
 
--- Makes a saved line free (免单): its price moves to FreePrice, price and value become 0, and the
--- gift is logged in TCP_Item_Free_List with the reason.
-CREATE PROCEDURE TCP_BillFreeItem(IN p_ListNo INT, IN p_User VARCHAR(50), IN p_Remarks VARCHAR(200))
+-- Makes a saved line free (免单): price to FreePrice, price and value 0, logged in TCP_Item_Free_List.
+CREATE OR REPLACE PROCEDURE TCP_BillFreeItem(IN p_ListNo INT, IN p_User VARCHAR(50), IN p_Remarks VARCHAR(200))
 BEGIN
   DECLARE EXIT HANDLER FOR SQLEXCEPTION BEGIN ROLLBACK; RESIGNAL; END;
   START TRANSACTION;
@@ -367,10 +350,8 @@ BEGIN
   COMMIT;
 END //
 
--- Changes the count (with price and remarks) of an unsent line (frmBillEdit BillItemEdit1_MySave).
--- RetCode 0 done, 1 already sent to the kitchen, 2 not enough left of a sold-out item, 9 no such
--- line on an open bill.
-CREATE PROCEDURE TCP_BillModifyItem(IN p_ListNo INT, IN p_Count DECIMAL(18,3), IN p_Price DECIMAL(18,2),
+-- Changes count, price and remarks of an unsent line; RetCode 0 done, 1 already sent, 2 sold out, 9 no such open line.
+CREATE OR REPLACE PROCEDURE TCP_BillModifyItem(IN p_ListNo INT, IN p_Count DECIMAL(18,3), IN p_Price DECIMAL(18,2),
   IN p_User VARCHAR(50), IN p_Remarks VARCHAR(1000))
 BEGIN
   DECLARE v_Ret INT DEFAULT 9;
@@ -408,7 +389,7 @@ BEGIN
 END //
 
 -- Sends a bill's new lines to its production points (分单打印).
-CREATE PROCEDURE TCP_BillSendToPrint(IN p_BillNo VARCHAR(30))
+CREATE OR REPLACE PROCEDURE TCP_BillSendToPrint(IN p_BillNo VARCHAR(30))
 BEGIN
   DECLARE EXIT HANDLER FOR SQLEXCEPTION BEGIN ROLLBACK; RESIGNAL; END;
   IF NOT EXISTS (SELECT 1 FROM TCP_Bill_Inform WHERE Bill_No = p_BillNo) THEN
@@ -419,10 +400,8 @@ BEGIN
   COMMIT;
 END //
 
--- Applies a discount scheme to an open bill: each line of a discounted item type takes the
--- scheme's rate when the item allows discounts or the scheme forces it; the whole-bill rate
--- goes back to 100.
-CREATE PROCEDURE TCP_BillSetNewRateType(IN p_BillNo VARCHAR(30), IN p_RateListNo INT)
+-- Applies discount scheme p_RateListNo to a bill's lines by item type (RateFlag or forced); bill rate back to 100.
+CREATE OR REPLACE PROCEDURE TCP_BillSetNewRateType(IN p_BillNo VARCHAR(30), IN p_RateListNo INT)
 BEGIN
   DECLARE EXIT HANDLER FOR SQLEXCEPTION BEGIN ROLLBACK; RESIGNAL; END;
   IF NOT EXISTS (SELECT 1 FROM TCP_Bill_Inform WHERE Bill_No = p_BillNo AND BillState IN (1, 9)) THEN
@@ -436,9 +415,8 @@ BEGIN
   COMMIT;
 END //
 
--- Sets the whole-bill rate of an open bill: lines that allow discounts take it; 100 resets
--- every line.
-CREATE PROCEDURE TCP_BillSetNewRate(IN p_BillNo VARCHAR(30), IN p_Rate DECIMAL(9,2))
+-- Sets the whole-bill rate: discountable lines take it, 100 resets every line.
+CREATE OR REPLACE PROCEDURE TCP_BillSetNewRate(IN p_BillNo VARCHAR(30), IN p_Rate DECIMAL(9,2))
 BEGIN
   DECLARE EXIT HANDLER FOR SQLEXCEPTION BEGIN ROLLBACK; RESIGNAL; END;
   IF p_Rate IS NULL OR NOT EXISTS (SELECT 1 FROM TCP_Bill_Inform WHERE Bill_No = p_BillNo AND BillState IN (1, 9)) THEN
@@ -452,7 +430,7 @@ BEGIN
 END //
 
 -- Stops the timers of every running timed line of a bill, before checkout.
-CREATE PROCEDURE TCP_BillStopAllTimeItem(IN p_BillNo VARCHAR(30))
+CREATE OR REPLACE PROCEDURE TCP_BillStopAllTimeItem(IN p_BillNo VARCHAR(30))
 BEGIN
   DECLARE v_ListNo INT DEFAULT 0;
   DECLARE EXIT HANDLER FOR SQLEXCEPTION BEGIN ROLLBACK; RESIGNAL; END;
@@ -466,7 +444,7 @@ BEGIN
 END //
 
 -- Stops (p_Flag 0, 结束计时) or resumes (1, 恢复计时) the timer of one timed line.
-CREATE PROCEDURE TCP_StopTimeItem(IN p_ListNo INT, IN p_Flag INT)
+CREATE OR REPLACE PROCEDURE TCP_StopTimeItem(IN p_ListNo INT, IN p_Flag INT)
 BEGIN
   DECLARE EXIT HANDLER FOR SQLEXCEPTION BEGIN ROLLBACK; RESIGNAL; END;
   IF NOT EXISTS (SELECT 1 FROM TCP_Bill_Item i JOIN TCP_Bill_Inform b ON b.Bill_No = i.Bill_No
@@ -478,11 +456,8 @@ BEGIN
   COMMIT;
 END //
 
--- Gives an open bill member prices (p_Flag 0) or takes them back (1): when the department names
--- the card's member type as one of its four member price columns, lines at the menu price of an
--- item with a member price in that column take it (and the reverse). Set meals and timed lines
--- are left alone.
-CREATE PROCEDURE TCP_VIPSetBillRebate(IN p_BillNo VARCHAR(30), IN p_SubNo VARCHAR(30), IN p_Flag INT)
+-- Gives a bill the member prices of the card's type (ItemPriceV1-4 per PriceVipType1-4) with p_Flag 0, takes them back with 1.
+CREATE OR REPLACE PROCEDURE TCP_VIPSetBillRebate(IN p_BillNo VARCHAR(30), IN p_SubNo VARCHAR(30), IN p_Flag INT)
 BEGIN
   DECLARE v_DListNo INT DEFAULT NULL;
   DECLARE v_Col INT DEFAULT 0;
@@ -512,11 +487,8 @@ END //
 -- Checkout and payments
 -- ---------------------------------------------------------------------------------------------
 
--- Settles an open or suspended bill (frmReckon, 会员卡 checkout): posts cash, hang account,
--- member card and up to five named payments, charges the customer or the card, uses the listed
--- vouchers (when pair 5 is 电子券), and closes the bill and frees its table. Called with 19
--- values (scan pay), the 19th is the invoice amount.
-CREATE PROCEDURE TCP_SaveReckonAll(IN p_BillNo VARCHAR(30), IN p_User VARCHAR(50), IN p_Cash DECIMAL(18,2),
+-- Settles a bill: posts cash, hang, member card, five named payments, uses vouchers of pair 5 电子券; 19 values: 19th = invoice.
+CREATE OR REPLACE PROCEDURE TCP_SaveReckonAll(IN p_BillNo VARCHAR(30), IN p_User VARCHAR(50), IN p_Cash DECIMAL(18,2),
   IN p_CustomNo VARCHAR(30), IN p_HangVal DECIMAL(18,2), IN p_SubNo VARCHAR(30), IN p_VipVal DECIMAL(18,2),
   IN p_Type1 VARCHAR(50), IN p_Val1 DECIMAL(18,2), IN p_Type2 VARCHAR(50), IN p_Val2 DECIMAL(18,2),
   IN p_Type3 VARCHAR(50), IN p_Val3 DECIMAL(18,2), IN p_Type4 VARCHAR(50), IN p_Val4 DECIMAL(18,2),
@@ -568,15 +540,14 @@ BEGIN
           UNION ALL SELECT 4, p_Type4, p_Val4 UNION ALL SELECT 5, p_Type5, p_Val5) x
    WHERE IFNULL(t, '') <> '' AND IFNULL(v, 0) <> 0 ORDER BY n;
   IF p_Type5 = '电子券' AND v_Vouchers <> '' THEN
-    UPDATE TR_Vouchers_Item SET Item_State = 1 WHERE FIND_IN_SET(ListNo, REPLACE(v_Vouchers, ' ', '')) > 0;
+    UPDATE TR_Vouchers_Item SET Item_State = 2 WHERE Item_State = 1 AND FIND_IN_SET(ListNo, REPLACE(v_Vouchers, ' ', '')) > 0;
   END IF;
   CALL TCPX_CloseBill(p_BillNo, v_User, 2, NULL, v_Invoice);
   COMMIT;
 END //
 
--- Suspends an open bill (暂挂, state 9) at the amount to be collected, keeping its totals, and
--- frees its table.
-CREATE PROCEDURE TCP_SaveReckonNotAll(IN p_BillNo VARCHAR(30), IN p_User VARCHAR(50), IN p_FactValue DECIMAL(18,2))
+-- Suspends an open bill (暂挂, state 9) at the amount to collect and frees its table.
+CREATE OR REPLACE PROCEDURE TCP_SaveReckonNotAll(IN p_BillNo VARCHAR(30), IN p_User VARCHAR(50), IN p_FactValue DECIMAL(18,2))
 BEGIN
   DECLARE EXIT HANDLER FOR SQLEXCEPTION BEGIN ROLLBACK; RESIGNAL; END;
   START TRANSACTION;
@@ -587,9 +558,8 @@ BEGIN
   COMMIT;
 END //
 
--- Settles a bill by charging it to a hotel room (客房签单) of a guest in house, or to the
--- order's master account (p_BListNo 0): a 客房签单 payment and a room charge in TR_Consume_List.
-CREATE PROCEDURE TCP_SaveReckonRoom(IN p_BillNo VARCHAR(30), IN p_TableNo VARCHAR(20), IN p_User VARCHAR(50),
+-- Settles a bill by charging a room in house (or the order's master account, p_BListNo 0) in TR_Consume_List.
+CREATE OR REPLACE PROCEDURE TCP_SaveReckonRoom(IN p_BillNo VARCHAR(30), IN p_TableNo VARCHAR(20), IN p_User VARCHAR(50),
   IN p_OrderNo VARCHAR(30), IN p_RoomNo VARCHAR(20), IN p_Val DECIMAL(18,2), IN p_BListNo INT)
 BEGIN
   DECLARE v_State INT DEFAULT NULL;
@@ -616,8 +586,8 @@ BEGIN
   COMMIT;
 END //
 
--- Charges a part payment of an open bill to a hang-account customer (挂账), to be settled later.
-CREATE PROCEDURE TCP_SaveReckonPayForHang(IN p_BillNo VARCHAR(30), IN p_User VARCHAR(50), IN p_CustomNo VARCHAR(30),
+-- Charges a part payment of an open bill to a hang-account customer (挂账 deposit).
+CREATE OR REPLACE PROCEDURE TCP_SaveReckonPayForHang(IN p_BillNo VARCHAR(30), IN p_User VARCHAR(50), IN p_CustomNo VARCHAR(30),
   IN p_Val DECIMAL(18,2), IN p_Remarks VARCHAR(500))
 BEGIN
   DECLARE v_DListNo INT DEFAULT NULL;
@@ -636,9 +606,8 @@ BEGIN
   COMMIT;
 END //
 
--- Takes a deposit or part payment from a member card, for a booking (p_Type 1, p_No its ListNo)
--- or an open bill (0, p_No its Bill_No).
-CREATE PROCEDURE TCP_SaveBillBookPayFor(IN p_Type INT, IN p_No VARCHAR(30), IN p_User VARCHAR(50), IN p_SubNo VARCHAR(30),
+-- Takes a member-card deposit for a booking (p_Type 1, p_No its ListNo) or an open bill (0, p_No its Bill_No).
+CREATE OR REPLACE PROCEDURE TCP_SaveBillBookPayFor(IN p_Type INT, IN p_No VARCHAR(30), IN p_User VARCHAR(50), IN p_SubNo VARCHAR(30),
   IN p_Val DECIMAL(18,2), IN p_Remarks VARCHAR(500), IN p_DListNo INT)
 BEGIN
   DECLARE v_Name VARCHAR(50);
@@ -667,9 +636,8 @@ END //
 -- Returns, set meals, tables
 -- ---------------------------------------------------------------------------------------------
 
--- Clears the table of an empty bill (清台): the bill is cancelled (state 3) and its table freed.
--- Refused while the bill has lines or payments.
-CREATE PROCEDURE TCP_BillCancelDo(IN p_BillNo VARCHAR(30), IN p_User VARCHAR(50))
+-- Clears the table of an empty bill (清台): bill cancelled (3), table freed; refused with lines or payments.
+CREATE OR REPLACE PROCEDURE TCP_BillCancelDo(IN p_BillNo VARCHAR(30), IN p_User VARCHAR(50))
 BEGIN
   DECLARE v_DListNo INT DEFAULT NULL;
   DECLARE v_TableNo VARCHAR(20);
@@ -688,8 +656,8 @@ BEGIN
   COMMIT;
 END //
 
--- Returns part of one line (退菜): p_DelTyp 1 for a line already sent to the kitchen.
-CREATE PROCEDURE TCP_BillDeleteItem(IN p_ListNo INT, IN p_DelTyp INT, IN p_Count DECIMAL(18,3), IN p_User VARCHAR(50),
+-- Returns part of one line (退菜); p_DelTyp 1 for a line already sent to the kitchen.
+CREATE OR REPLACE PROCEDURE TCP_BillDeleteItem(IN p_ListNo INT, IN p_DelTyp INT, IN p_Count DECIMAL(18,3), IN p_User VARCHAR(50),
   IN p_Reason VARCHAR(200))
 BEGIN
   DECLARE EXIT HANDLER FOR SQLEXCEPTION BEGIN ROLLBACK; RESIGNAL; END;
@@ -698,9 +666,8 @@ BEGIN
   COMMIT;
 END //
 
--- Returns everything still ordered on a bill (整桌退单), line by line, up to what is left of each
--- item after earlier returns.
-CREATE PROCEDURE TCP_BillCancelAllItem(IN p_BillNo VARCHAR(30), IN p_User VARCHAR(50), IN p_Reason VARCHAR(200))
+-- Returns everything still ordered on a bill (整桌退单), each item up to what earlier returns left.
+CREATE OR REPLACE PROCEDURE TCP_BillCancelAllItem(IN p_BillNo VARCHAR(30), IN p_User VARCHAR(50), IN p_Reason VARCHAR(200))
 BEGIN
   DECLARE v_ListNo INT DEFAULT 0;
   DECLARE v_Count DECIMAL(18,3);
@@ -724,9 +691,8 @@ BEGIN
   COMMIT;
 END //
 
--- Orders p_Count of a set meal (套餐): one line per chosen part (TempFlag 0), the main part
--- first; every line's PackageListNo is the first line's ListNo. Refused when a part is sold out.
-CREATE PROCEDURE TCP_SaveBillPackage(IN p_BillNo VARCHAR(30), IN p_User VARCHAR(50), IN p_PListNo INT, IN p_State INT,
+-- Orders p_Count of a set meal: a line per chosen part, main part first, all with PackageListNo = the first line.
+CREATE OR REPLACE PROCEDURE TCP_SaveBillPackage(IN p_BillNo VARCHAR(30), IN p_User VARCHAR(50), IN p_PListNo INT, IN p_State INT,
   IN p_Count DECIMAL(18,3))
 BEGIN
   DECLARE v_DListNo INT DEFAULT NULL;
@@ -782,9 +748,8 @@ BEGIN
   COMMIT;
 END //
 
--- Seats (p_Action 1, 接待) a booking bill, opening it now in shift p_RunName with its table in
--- use, or cancels it (2) and frees the table. Only a booking bill (state 0) can be either.
-CREATE PROCEDURE TCP_SaveBookBillDo(IN p_BillNo VARCHAR(30), IN p_Action INT, IN p_User VARCHAR(50), IN p_RunName VARCHAR(50))
+-- Seats (p_Action 1, 接待) a booking bill as an open bill, or cancels it (2) and frees the table.
+CREATE OR REPLACE PROCEDURE TCP_SaveBookBillDo(IN p_BillNo VARCHAR(30), IN p_Action INT, IN p_User VARCHAR(50), IN p_RunName VARCHAR(50))
 BEGIN
   DECLARE v_DListNo INT DEFAULT NULL;
   DECLARE v_TableNo VARCHAR(20);
@@ -811,18 +776,16 @@ BEGIN
   COMMIT;
 END //
 
--- Sets the state of a table of the department (frmBillView: a table without a bill back to 0).
-CREATE PROCEDURE TCP_TableSetState(IN p_TableNo VARCHAR(20), IN p_DListNo INT, IN p_State INT)
+-- Sets the state of a table of the department.
+CREATE OR REPLACE PROCEDURE TCP_TableSetState(IN p_TableNo VARCHAR(20), IN p_DListNo INT, IN p_State INT)
 BEGIN
   UPDATE TCP_Table_Inform a JOIN TCP_Table_Type b ON a.TypeListNo = b.ListNo
      SET a.TableState = IFNULL(p_State, 0)
    WHERE a.TableNo = p_TableNo AND b.DListNo = p_DListNo;
 END //
 
--- Puts the department's tables in step with their bills before the floor plan is drawn: a table
--- with an open bill is in use, one with only a booking bill is booked. Repair and dirty tables,
--- and tables without bills, are left alone.
-CREATE PROCEDURE TCP_TableStateErrorDo(IN p_DListNo INT)
+-- Puts tables in step with their bills: open bill -> 1, booking bill only -> 3; repair, dirty and bill-less tables stay.
+CREATE OR REPLACE PROCEDURE TCP_TableStateErrorDo(IN p_DListNo INT)
 BEGIN
   UPDATE TCP_Table_Inform a JOIN TCP_Table_Type b ON a.TypeListNo = b.ListNo
     JOIN (SELECT TableNo, MAX(BillState = 1) AS HasOpen FROM TCP_Bill_Inform
@@ -831,10 +794,8 @@ BEGIN
    WHERE b.DListNo = p_DListNo AND a.TableState NOT IN (2, 4) AND a.TableState <> IF(e.HasOpen = 1, 1, 3);
 END //
 
--- Moves an open bill to another table (p_Bill2 empty, 换台; the new table must be free) or
--- merges it into the open bill on the other table (并台): lines, payments, logs and print
--- queue go to that bill, the guests are added, and the first bill is cancelled.
-CREATE PROCEDURE TCP_TableToTableDo(IN p_DListNo INT, IN p_Table1 VARCHAR(20), IN p_Table2 VARCHAR(20),
+-- Moves an open bill to a free table (p_Bill2 empty, 换台) or merges it into the open bill on the other table (并台).
+CREATE OR REPLACE PROCEDURE TCP_TableToTableDo(IN p_DListNo INT, IN p_Table1 VARCHAR(20), IN p_Table2 VARCHAR(20),
   IN p_Bill1 VARCHAR(30), IN p_Bill2 VARCHAR(30), IN p_User VARCHAR(50), IN p_Type INT)
 BEGIN
   DECLARE v_T2ListNo INT DEFAULT NULL;
@@ -881,10 +842,8 @@ BEGIN
   COMMIT;
 END //
 
--- Sends a note to the pass printers: a whole-table note (p_ListNo 0) of bill p_BillNo to every
--- whole-bill note printer of its department, or a hurry note for line p_ListNo to every item
--- note printer.
-CREATE PROCEDURE TCP_PrintAllBillComm(IN p_BillNo VARCHAR(30), IN p_ListNo INT, IN p_User VARCHAR(50), IN p_Msg VARCHAR(500))
+-- Sends a whole-table note (p_ListNo 0) or a hurry note for line p_ListNo to the department's note printers.
+CREATE OR REPLACE PROCEDURE TCP_PrintAllBillComm(IN p_BillNo VARCHAR(30), IN p_ListNo INT, IN p_User VARCHAR(50), IN p_Msg VARCHAR(500))
 BEGIN
   IF IFNULL(p_ListNo, 0) > 0 THEN
     IF NOT EXISTS (SELECT 1 FROM TCP_Bill_Item WHERE ListNo = p_ListNo) THEN
@@ -912,9 +871,8 @@ END //
 -- Bookings (TCP_Book_Bill)
 -- ---------------------------------------------------------------------------------------------
 
--- Marks the main-account table of a booking: booking table p_TableListNo, or with 0 keeps the
--- current one and otherwise takes the first table.
-CREATE PROCEDURE TCP_BookTableRefreshMain(IN p_BListNo INT, IN p_TableListNo INT)
+-- Marks the main-account table of a booking: row p_TableListNo, or with 0 the current one else the first.
+CREATE OR REPLACE PROCEDURE TCP_BookTableRefreshMain(IN p_BListNo INT, IN p_TableListNo INT)
 BEGIN
   DECLARE v_Main INT;
   IF IFNULL(p_TableListNo, 0) > 0 THEN
@@ -925,10 +883,8 @@ BEGIN
   UPDATE TCP_Book_Table SET MainFlag = IF(ListNo = v_Main, 1, 0) WHERE BListNo = p_BListNo;
 END //
 
--- Receives a booking on its day (接待完成): opens a bill on each booked table (all must be
--- free), puts the booked dishes and the deposits on the main table's bill, books the deposits
--- out of the booking (so the hand-over counts them once), and completes the booking.
-CREATE PROCEDURE TCP_BookSetOkDoWith(IN p_BListNo INT, IN p_User VARCHAR(50))
+-- Receives a booking: a bill per booked table, dishes and deposits (moved out of the booking) on the main one; booking done.
+CREATE OR REPLACE PROCEDURE TCP_BookSetOkDoWith(IN p_BListNo INT, IN p_User VARCHAR(50))
 BEGIN
   DECLARE v_DListNo INT DEFAULT NULL;
   DECLARE v_Runs VARCHAR(50);
@@ -994,12 +950,8 @@ END //
 -- Reopen, hand-over, hotel side, WeChat
 -- ---------------------------------------------------------------------------------------------
 
--- Reopens a settled bill (结账返单, frmReckonBackDo) with a reason: the payments posted at checkout
--- are taken back (hang debt and member balance given back, vouchers unused again; a scan payment
--- stays on the bill as a deposit, to be refunded or reused), the bill is open again and its
--- table in use. Refused unless the bill is settled, not handed over, its table free and its room
--- charge (客房签单) already reversed.
-CREATE PROCEDURE TCP_ReckonBackDo(IN p_BillNo VARCHAR(30), IN p_TableNo VARCHAR(20), IN p_Remarks VARCHAR(200),
+-- Reopens a settled, not handed-over bill on its free table (结账返单): checkout payments reversed, scan pay kept as deposit.
+CREATE OR REPLACE PROCEDURE TCP_ReckonBackDo(IN p_BillNo VARCHAR(30), IN p_TableNo VARCHAR(20), IN p_Remarks VARCHAR(200),
   IN p_User VARCHAR(50))
 BEGIN
   DECLARE v_State INT DEFAULT NULL;
@@ -1049,7 +1001,8 @@ BEGIN
    WHERE Bill_No = p_BillNo AND ReckonFlag = 1 AND PayForType = '会员卡';
   UPDATE TR_Vouchers_Item v JOIN TCP_Bill_PayFor f
       ON f.Bill_No = p_BillNo AND f.ReckonFlag = 1 AND f.PayForType = '电子券' AND FIND_IN_SET(v.ListNo, SUBSTRING(f.Remarks, 5)) > 0
-     SET v.Item_State = 0;
+     SET v.Item_State = 1
+   WHERE v.Item_State = 2;
   UPDATE TCP_Bill_PayFor SET ReckonFlag = 0 WHERE Bill_No = p_BillNo AND ReckonFlag = 1 AND PayForType = '扫码支付';
   DELETE FROM TCP_Bill_PayFor WHERE Bill_No = p_BillNo AND ReckonFlag = 1;
   UPDATE TCP_Bill_Inform
@@ -1061,9 +1014,8 @@ BEGIN
   COMMIT;
 END //
 
--- Records a cashier's hand-over (交款) and stamps with it the department's settled bills,
--- booking deposits and hang debts up to p_End that no hand-over holds yet.
-CREATE PROCEDURE TCP_SavePayUpList(IN p_DListNo INT, IN p_User VARCHAR(50), IN p_Start DATETIME, IN p_End DATETIME,
+-- Records a hand-over (交款) and stamps the department's settled bills, booking deposits and hang debts up to p_End.
+CREATE OR REPLACE PROCEDURE TCP_SavePayUpList(IN p_DListNo INT, IN p_User VARCHAR(50), IN p_Start DATETIME, IN p_End DATETIME,
   IN p_Cash DECIMAL(18,2), IN p_Credit DECIMAL(18,2), IN p_VIP DECIMAL(18,2), IN p_Hang DECIMAL(18,2),
   IN p_Ticket DECIMAL(18,2), IN p_AliPay DECIMAL(18,2), IN p_WeiXin DECIMAL(18,2), IN p_BarCode DECIMAL(18,2),
   IN p_Other DECIMAL(18,2), IN p_Remarks VARCHAR(500))
@@ -1094,8 +1046,8 @@ BEGIN
   COMMIT;
 END //
 
--- Deletes a hand-over and releases everything it had stamped.
-CREATE PROCEDURE TCP_DeletePayUpList(IN p_ListNo INT)
+-- Deletes a hand-over and releases everything it stamped.
+CREATE OR REPLACE PROCEDURE TCP_DeletePayUpList(IN p_ListNo INT)
 BEGIN
   DECLARE EXIT HANDLER FOR SQLEXCEPTION BEGIN ROLLBACK; RESIGNAL; END;
   IF IFNULL(p_ListNo, 0) <= 0 OR NOT EXISTS (SELECT 1 FROM TCP_PayUp_List WHERE ListNo = p_ListNo) THEN
@@ -1109,9 +1061,8 @@ BEGIN
   COMMIT;
 END //
 
--- Reverses a room charge (撤销客房签单): the charge row p_ConsumeListNo of room p_BListNo (0 the
--- order's master account) is removed while the order is active and the room still in house.
-CREATE PROCEDURE TR_RoomScoreReckBack(IN p_BListNo INT, IN p_ConsumeListNo INT, IN p_User VARCHAR(50))
+-- Reverses room charge p_ConsumeListNo of room p_BListNo (0 = master account) while the order is active and the room in house.
+CREATE OR REPLACE PROCEDURE TR_RoomScoreReckBack(IN p_BListNo INT, IN p_ConsumeListNo INT, IN p_User VARCHAR(50))
 BEGIN
   IF NOT EXISTS (SELECT 1 FROM TR_Consume_List c JOIN TR_Order_Inform o ON o.Order_No = c.Order_No
                   WHERE c.ListNo = p_ConsumeListNo AND c.BListNo = IFNULL(p_BListNo, 0) AND c.Item_Value > 0
@@ -1123,3 +1074,196 @@ BEGIN
   DELETE FROM TR_Consume_List WHERE ListNo = p_ConsumeListNo;
 END //
 
+-- Accepts a WeChat order into a new bill on its table or into open bill p_TargetBill; p_DoType is the program's 1.
+CREATE OR REPLACE PROCEDURE WXG_WeiXinBillToTCP(IN p_WXBillNo VARCHAR(30), IN p_User VARCHAR(50), IN p_DoType INT,
+  IN p_TargetBill VARCHAR(30))
+BEGIN
+  DECLARE v_State INT DEFAULT NULL;
+  DECLARE v_TableNo VARCHAR(20);
+  DECLARE v_Man INT;
+  DECLARE v_SubNo VARCHAR(30);
+  DECLARE v_Value DECIMAL(18,2);
+  DECLARE v_PayType VARCHAR(50);
+  DECLARE v_DListNo INT DEFAULT NULL;
+  DECLARE v_Bill VARCHAR(30) DEFAULT NULL;
+  DECLARE v_Run VARCHAR(50);
+  DECLARE EXIT HANDLER FOR SQLEXCEPTION BEGIN ROLLBACK; RESIGNAL; END;
+  START TRANSACTION;
+  SELECT BillState, TableNo, ManCount, Sub_No, ItemValue, PayForType INTO v_State, v_TableNo, v_Man, v_SubNo, v_Value, v_PayType
+    FROM WX_Bill_Inform WHERE Bill_No = p_WXBillNo FOR UPDATE;
+  IF v_State IS NULL OR v_State NOT IN (0, 1) THEN
+    SIGNAL SQLSTATE '45000' SET MESSAGE_TEXT = '微信订单不存在或已接单！';
+  END IF;
+  IF EXISTS (SELECT 1 FROM TCP_Bill_Inform WHERE Remarks LIKE CONCAT('%', p_WXBillNo, '%')) THEN
+    SIGNAL SQLSTATE '45000' SET MESSAGE_TEXT = '该订单已经接待，不能重复接待！';
+  END IF;
+  IF IFNULL(p_TargetBill, '') <> '' THEN
+    SELECT Bill_No, DListNo INTO v_Bill, v_DListNo FROM TCP_Bill_Inform
+     WHERE Bill_No = p_TargetBill AND BillState IN (1, 9) FOR UPDATE;
+    IF v_Bill IS NULL THEN
+      SIGNAL SQLSTATE '45000' SET MESSAGE_TEXT = '并入的单据不存在或已结账！';
+    END IF;
+    UPDATE TCP_Bill_Inform SET Remarks = LEFT(CONCAT(Remarks, IF(Remarks = '', '', ','), '微信订单:', p_WXBillNo), 500)
+     WHERE Bill_No = v_Bill;
+  ELSE
+    SELECT b.DListNo INTO v_DListNo FROM TCP_Table_Inform a JOIN TCP_Table_Type b ON a.TypeListNo = b.ListNo
+      JOIN TCP_Depart_Inform d ON d.ListNo = b.DListNo
+     WHERE a.TableNo = v_TableNo ORDER BY d.wxmall > 0 DESC, b.DListNo LIMIT 1;
+    IF v_DListNo IS NULL THEN
+      SIGNAL SQLSTATE '45000' SET MESSAGE_TEXT = '未找到台号信息，不能接单开台！';
+    END IF;
+    SET v_Run = (SELECT RunName FROM TCP_Runs WHERE DListNo = v_DListNo
+                    AND TIME(NOW()) BETWEEN TIME(RunStart) AND TIME(RunEnd) ORDER BY RunStart LIMIT 1);
+    CALL TCPX_OpenBill(v_DListNo, v_TableNo, p_User, v_Run, v_Man, '', '', v_SubNo, 0, '',
+                       CONCAT('微信订单:', p_WXBillNo), '', NULL, 1, v_Bill);
+    IF CHAR_LENGTH(v_Bill) <= 10 THEN
+      SIGNAL SQLSTATE '45000' SET MESSAGE_TEXT = '桌台非空闲状态，不能接单开台！';
+    END IF;
+  END IF;
+  INSERT INTO TCP_Bill_Item (Bill_No, TradeTime, TradeMan, ItemNo, ItemName, ItemSpell, ItemUnite, ItemType, TypeListNo,
+         ItemCount, ItemPrice, ItemRate, ItemValue, ItemCost, ReturnVal, PrintFlag, RateFlag, PriceFlag, TimeFlag,
+         TimeP1, TimeP2, TimeP3, TimeP4, ItemLift, Remarks, PackageListNo)
+  SELECT v_Bill, NOW(), IFNULL(p_User, ''), w.Item_No, w.Item_Name, IFNULL(a.ItemSpell, ''), w.Item_Unite,
+         IFNULL(a.TypeName, w.wxitemtype), IFNULL(a.TypeListNo, 0), w.Item_Count, w.Item_Price, 100,
+         ROUND(w.Item_Count * w.Item_Price, 2), IFNULL(a.ItemCost, 0), IFNULL(a.ReturnVal, 0), 0, IFNULL(a.RateFlag, 0),
+         IFNULL(a.PriceFlag, 0), IF(a.TimeFlag > 0, 1, 0), IFNULL(a.TimeP1, 0), IFNULL(a.TimeP2, 0), IFNULL(a.TimeP3, 0),
+         IFNULL(a.TimeP4, 0), IF(a.ItemLift > 0, 1, 0), w.Remarks, 0
+    FROM WX_Bill_Item w
+    LEFT JOIN (SELECT x.*, y.TypeName FROM TCP_Item_List x JOIN TCP_Item_Type y ON x.TypeListNo = y.ListNo
+                WHERE y.DListNo = v_DListNo) a ON a.ItemNo = w.Item_No
+   WHERE w.Bill_No = p_WXBillNo ORDER BY w.ListNo;
+  UPDATE TCP_Item_List a JOIN TCP_Item_Type t ON a.TypeListNo = t.ListNo
+    JOIN (SELECT Item_No, SUM(Item_Count) AS n FROM WX_Bill_Item WHERE Bill_No = p_WXBillNo GROUP BY Item_No) w ON w.Item_No = a.ItemNo
+     SET a.SellClearCount = a.SellClearCount - w.n
+   WHERE t.DListNo = v_DListNo AND a.SellClearFlag > 0;
+  IF v_State = 1 AND v_Value <> 0 THEN
+    INSERT INTO TCP_Bill_PayFor (Bill_No, TradeTime, TradeMan, PayForType, PayForVal, Remarks, ReckonFlag, Sub_No)
+    VALUES (v_Bill, NOW(), IFNULL(p_User, ''), IF(v_PayType = '', '微信支付', v_PayType), v_Value,
+            CONCAT('微信订单:', p_WXBillNo), 0, v_SubNo);
+  END IF;
+  UPDATE WX_Bill_Inform SET BillState = 2, SendOutTime = NOW(), SendOutMan = IFNULL(p_User, '') WHERE Bill_No = p_WXBillNo;
+  IF EXISTS (SELECT 1 FROM TCP_Depart_Inform WHERE ListNo = v_DListNo AND wxautoprint > 0) THEN
+    CALL TCPX_SendToPrint(v_Bill);
+  END IF;
+  COMMIT;
+END //
+
+-- ---------------------------------------------------------------------------------------------
+-- Setup and maintenance
+-- ---------------------------------------------------------------------------------------------
+
+-- Creates a discount scheme with a rate row (100, not forced) per item type of the department.
+CREATE OR REPLACE PROCEDURE TCP_RateTypeNewSave(IN p_DListNo INT, IN p_Name VARCHAR(50), IN p_UFlag INT, IN p_Remarks VARCHAR(200))
+BEGIN
+  DECLARE v_ListNo INT;
+  DECLARE EXIT HANDLER FOR SQLEXCEPTION BEGIN ROLLBACK; RESIGNAL; END;
+  IF IFNULL(p_Name, '') = '' THEN
+    SIGNAL SQLSTATE '45000' SET MESSAGE_TEXT = '请输入折扣方案名称！';
+  END IF;
+  START TRANSACTION;
+  INSERT INTO TCP_Rate_Type (DListNo, RateTypeName, RateUFlag, Remarks)
+  VALUES (p_DListNo, p_Name, IF(p_UFlag > 0, 1, 0), IFNULL(p_Remarks, ''));
+  SET v_ListNo = LAST_INSERT_ID();
+  INSERT INTO TCP_Rate_List (TListNo, TypeListNo, Rate_Val, Rate_Flag)
+  SELECT v_ListNo, ListNo, 100, 0 FROM TCP_Item_Type WHERE DListNo = p_DListNo ORDER BY ListNo;
+  COMMIT;
+END //
+
+-- Clears a department's business data (p_Type 0) or its stock ledger and transfer notes (1).
+CREATE OR REPLACE PROCEDURE TCP_ClearTable(IN p_DListNo INT, IN p_Type INT)
+BEGIN
+  DECLARE EXIT HANDLER FOR SQLEXCEPTION BEGIN ROLLBACK; RESIGNAL; END;
+  START TRANSACTION;
+  IF p_Type = 0 THEN
+    DELETE i FROM TCP_Bill_Item i JOIN TCP_Bill_Inform b ON b.Bill_No = i.Bill_No WHERE b.DListNo = p_DListNo;
+    DELETE f FROM TCP_Bill_PayFor f JOIN TCP_Bill_Inform b ON b.Bill_No = f.Bill_No WHERE b.DListNo = p_DListNo;
+    DELETE a FROM TCP_All_Item_List a JOIN TCP_All_Printer p ON p.ListNo = a.AListNo WHERE p.DListNo = p_DListNo;
+    DELETE FROM TCP_Bill_Inform WHERE DListNo = p_DListNo;
+    DELETE FROM TCP_Item_Delete_List WHERE DListNo = p_DListNo;
+    DELETE FROM TCP_Item_Free_List WHERE DListNo = p_DListNo;
+    DELETE FROM TCP_Product_Print_List WHERE DListNo = p_DListNo;
+    DELETE FROM TCP_PayUp_List WHERE DListNo = p_DListNo;
+    DELETE t FROM TCP_Book_Table t JOIN TCP_Book_Bill k ON k.ListNo = t.BListNo WHERE k.DListNo = p_DListNo;
+    DELETE t FROM TCP_Book_Item t JOIN TCP_Book_Bill k ON k.ListNo = t.BListNo WHERE k.DListNo = p_DListNo;
+    DELETE t FROM TCP_Book_PayFor t JOIN TCP_Book_Bill k ON k.ListNo = t.BListNo WHERE k.DListNo = p_DListNo;
+    DELETE FROM TCP_Book_Bill WHERE DListNo = p_DListNo;
+    UPDATE TCP_Table_Inform a JOIN TCP_Table_Type b ON a.TypeListNo = b.ListNo SET a.TableState = 0
+     WHERE b.DListNo = p_DListNo AND a.TableState IN (1, 3);
+  ELSEIF p_Type = 1 THEN
+    DELETE i FROM TCP_Stock_Bill_Item i JOIN TCP_Stock_Bill s ON s.Bill_No = i.Bill_No WHERE s.DListNo = p_DListNo;
+    DELETE FROM TCP_Stock_Bill WHERE DListNo = p_DListNo;
+    DELETE FROM TCP_MoveTo_Bill WHERE DListNo = p_DListNo;
+  END IF;
+  COMMIT;
+END //
+
+-- Rescans the stock ledger after stock item unit or type changes: it holds no unit or type, so nothing to do.
+CREATE OR REPLACE PROCEDURE TCP_StockAutoScanItem(IN p_DListNo INT)
+BEGIN
+END //
+
+-- Carries a renamed basic-data item into the chain's records that store the name.
+CREATE OR REPLACE PROCEDURE TRS_BasicItemSaveDo(IN p_ItemType VARCHAR(50), IN p_Old VARCHAR(100), IN p_New VARCHAR(100),
+  IN p_ChainNo VARCHAR(20))
+BEGIN
+  DECLARE EXIT HANDLER FOR SQLEXCEPTION BEGIN ROLLBACK; RESIGNAL; END;
+  IF IFNULL(p_Old, '') <> '' AND IFNULL(p_New, '') <> '' AND p_Old <> p_New THEN
+    START TRANSACTION;
+    IF p_ItemType = 'CP付款方式' THEN
+      UPDATE TCP_Bill_PayFor f JOIN TCP_Bill_Inform b ON b.Bill_No = f.Bill_No SET f.PayForType = p_New
+       WHERE f.PayForType = p_Old AND b.Chain_No = p_ChainNo;
+      UPDATE TCP_Book_PayFor f JOIN TCP_Book_Bill k ON k.ListNo = f.BListNo JOIN TCP_Depart_Inform d ON d.ListNo = k.DListNo
+         SET f.PayForType = p_New WHERE f.PayForType = p_Old AND d.Chain_No = p_ChainNo;
+    ELSEIF p_ItemType = 'CP营销员' THEN
+      UPDATE TCP_Bill_Inform SET SalerMan = p_New WHERE SalerMan = p_Old AND Chain_No = p_ChainNo;
+      UPDATE TCP_Book_Bill k JOIN TCP_Depart_Inform d ON d.ListNo = k.DListNo SET k.SaleMan = p_New
+       WHERE k.SaleMan = p_Old AND d.Chain_No = p_ChainNo;
+    ELSEIF p_ItemType = 'CP客户类型' THEN
+      UPDATE TCP_Book_Bill k JOIN TCP_Depart_Inform d ON d.ListNo = k.DListNo SET k.CustomType = p_New
+       WHERE k.CustomType = p_Old AND d.Chain_No = p_ChainNo;
+    ELSEIF p_ItemType = '项目单位' THEN
+      UPDATE TCP_Item_List a JOIN TCP_Item_Type t ON a.TypeListNo = t.ListNo JOIN TCP_Depart_Inform d ON d.ListNo = t.DListNo
+         SET a.ItemUnite = p_New WHERE a.ItemUnite = p_Old AND d.Chain_No = p_ChainNo;
+    ELSEIF p_ItemType = '仓库名称' THEN
+      UPDATE TCP_Stock_Bill s JOIN TCP_Depart_Inform d ON d.ListNo = s.DListNo SET s.StockName = p_New
+       WHERE s.StockName = p_Old AND d.Chain_No = p_ChainNo;
+      UPDATE TCP_MoveTo_Bill m JOIN TCP_Depart_Inform d ON d.ListNo = m.DListNo
+         SET m.OutStock_Name = IF(m.OutStock_Name = p_Old, p_New, m.OutStock_Name),
+             m.InStock_Name = IF(m.InStock_Name = p_Old, p_New, m.InStock_Name)
+       WHERE (m.OutStock_Name = p_Old OR m.InStock_Name = p_Old) AND d.Chain_No = p_ChainNo;
+    END IF;
+    COMMIT;
+  END IF;
+END //
+
+-- Next stock bill number of a department and day: RK (type 1) or CK (2) + DListNo + '-' + yyyyMMdd + 4-digit sequence.
+CREATE OR REPLACE FUNCTION TCP_GetNewSTOrderNo(p_DListNo VARCHAR(20), p_Date DATETIME, p_Type INT) RETURNS VARCHAR(30)
+READS SQL DATA
+BEGIN
+  DECLARE v_Head VARCHAR(30);
+  DECLARE v_Seq INT;
+  IF p_Type NOT IN (1, 2) OR p_Date IS NULL THEN
+    RETURN '';
+  END IF;
+  SET v_Head = CONCAT(IF(p_Type = 2, 'CK', 'RK'), TRIM(p_DListNo), '-', DATE_FORMAT(p_Date, '%Y%m%d'));
+  SELECT IFNULL(MAX(CAST(SUBSTRING(Bill_No, CHAR_LENGTH(v_Head) + 1) AS UNSIGNED)), 0) + 1 INTO v_Seq
+    FROM TCP_Stock_Bill WHERE Bill_No LIKE CONCAT(v_Head, '%');
+  RETURN CONCAT(v_Head, IF(v_Seq > 9999, v_Seq, LPAD(v_Seq, 4, '0')));
+END //
+
+DELIMITER ;
+
+-- The chains a user may switch to (SQL Server's table function dbo.TRF_AppGetChainFromUser(UserNo)):
+-- every enabled chain for a group of all chains ('<所有>'), else the group's own chain and those
+-- linked in User_Group_Chain. Arg1 is the user number; the SQL Server stand-in reads
+-- "FROM TRF_AppGetChainFromUser('u')" as "FROM (SELECT * FROM TRF_AppGetChainFromUser WHERE Arg1='u')".
+CREATE OR REPLACE VIEW TRF_AppGetChainFromUser AS
+SELECT a.Use_No AS Arg1, d.Chain_No, d.Chain_Name
+  FROM User_QuanXian a JOIN User_Group b ON b.Group_No = a.Group_No
+  JOIN Chain_Infor d ON b.Chain_No = '<所有>' OR d.Chain_No = b.Chain_No
+ WHERE d.Web_Enabled > 0
+UNION
+SELECT a.Use_No, d.Chain_No, d.Chain_Name
+  FROM User_QuanXian a JOIN User_Group_Chain c ON c.Group_No = a.Group_No
+  JOIN Chain_Infor d ON d.Chain_No = c.Chain_No
+ WHERE d.Web_Enabled > 0;
