@@ -9,4 +9,8 @@ bash stubs/SqlServer/start-db.sh
 bash stubs/Printer/setup-printer.sh
 export LANG=zh_CN.UTF-8 LC_ALL=zh_CN.UTF-8 MONO_IOMAP=all
 cd src/bin/Release/net48
+# remote data mode (intDataSourceType 1): the GXIF data service stand-in answers on the endpoint of the config
+if grep -q 'key="intDataSourceType" value="1"' TDepartPos.exe.config; then
+  mono ../../../../stubs/GXIFService/bin/Release/net48/GXIFService.exe TDepartPos.exe.config > /tmp/gxif-service.log 2>&1 &
+fi
 exec mono TDepartPos.exe

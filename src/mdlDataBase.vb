@@ -36,13 +36,24 @@ Module mdlDataBase
 
     '远程数据服务客户端
     Public Sub CreateWebService()
-        If webGXIFService Is Nothing Then webGXIFService = New ZennoLio.ZennoLioSoapClient("ZennoLioSoap")
-        If webGXIFServiceB Is Nothing Then webGXIFServiceB = New ZennoLio.ZennoLioSoapClient("ZennoLioSoap")
+        If webGXIFService Is Nothing Then webGXIFService = WebCall(Function() New ZennoLio.ZennoLioSoapClient("ZennoLioSoap"))
+        If webGXIFServiceB Is Nothing Then webGXIFServiceB = WebCall(Function() New ZennoLio.ZennoLioSoapClient("ZennoLioSoap"))
     End Sub
 
     Private Function GetAuthID() As String
-        If m_strAuthID = "" Then m_strAuthID = webGXIFService.GXIFConnect()
+        If m_strAuthID = "" Then m_strAuthID = WebCall(Function() webGXIFService.GXIFConnect())
         Return m_strAuthID
+    End Function
+
+    '远程服务的创建与调用不经窗口线程的同步上下文 (否则 Mono 的服务客户端等不到应答)
+    Private Function WebCall(Of T)(ByVal p_objCall As Func(Of T)) As T
+        Dim objContext As Threading.SynchronizationContext = Threading.SynchronizationContext.Current
+        Threading.SynchronizationContext.SetSynchronizationContext(Nothing)
+        Try
+            Return p_objCall()
+        Finally
+            Threading.SynchronizationContext.SetSynchronizationContext(objContext)
+        End Try
     End Function
 
     Private Function CreateCommand(ByVal p_strSql As String, ByVal p_objParams() As Object) As DbCommand
@@ -84,7 +95,7 @@ Module mdlDataBase
         Try
             If main_ParamList.m_intDataSourceType = 1 Then
                 CreateWebService()
-                Return webGXIFService.GXIFGetDateFromWeb(GetAuthID(), InlineParams(p_strSql, p_objParams))
+                Return WebCall(Function() webGXIFService.GXIFGetDateFromWeb(GetAuthID(), InlineParams(p_strSql, p_objParams)))
             End If
             Dim objDS As New DataSet
             Using objComm As DbCommand = CreateCommand(p_strSql, p_objParams)
@@ -104,7 +115,7 @@ Module mdlDataBase
         Try
             If main_ParamList.m_intDataSourceType = 1 Then
                 CreateWebService()
-                Return webGXIFService.GXIFUpdateSqlToWeb(GetAuthID(), InlineParams(p_strSql, p_objParams))
+                Return WebCall(Function() webGXIFService.GXIFUpdateSqlToWeb(GetAuthID(), InlineParams(p_strSql, p_objParams)))
             End If
             Using objComm As DbCommand = CreateCommand(p_strSql, p_objParams)
                 objComm.ExecuteNonQuery()
