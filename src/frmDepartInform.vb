@@ -29,7 +29,7 @@ Public Class frmDepartInform
 
         If m_blnUpdateFlag = True Then LoadDepartInform()
 
-        ' Reloads the open department by its stored name.
+        ' Reloads the open department by its name, which a save of that department has updated.
         If m_blnModifyNowDepart = True Then LoadSelDepartConfig(main_ParamList.m_SelDepartName.m_strSelDepartName)
 
         Exit Sub
@@ -773,6 +773,7 @@ L0:
             '更新打开的已修改部门信息
             If strListNo = Trim(main_ParamList.m_SelDepartName.m_strSelDepartListNo) Then
                 m_blnModifyNowDepart = True
+                main_ParamList.m_SelDepartName.m_strSelDepartName = strDepartName
             End If
             ' These two flags on the open department are set from this save whether or not the
             ' saved row is that department.

@@ -41,7 +41,9 @@ Public Class frmMain
         "设置|营业时段设置|frmRunsList|",
         "设置|点单人员管理|frmOrderManList|",
         "设置|系统参数配置|frmConfig|",
-        "设置|切换分店|frmReSetCurrentChain|"}
+        "设置|切换分店|frmReSetCurrentChain|",
+        "会员|充值凭证打印|frmVIPConsumeSelList|",
+        "会员|会员类型折扣率|frmVIPTypeRateEdit|"}
 
     Private Sub frmMain_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Load
         If Not InitSystem() Then
@@ -169,6 +171,10 @@ Public Class frmMain
     '按名称打开功能窗口
     Public Sub ShowForm(ByVal p_strFormName As String)
         Dim p_frm As Form = CType(Activator.CreateInstance(Type.GetType("TDepartPos." & p_strFormName)), Form)
+        If TypeOf p_frm Is frmVIPTypeRateEdit AndAlso Not SelectVIPType(CType(p_frm, frmVIPTypeRateEdit)) Then
+            p_frm.Dispose()
+            Exit Sub
+        End If
         p_frm.ShowDialog(Me)
         Select Case p_strFormName
             Case "frmConfig"
@@ -184,6 +190,16 @@ Public Class frmMain
         p_frm.Dispose()
         RefreshStatus()
     End Sub
+
+    '会员类型折扣率: 先选会员类型 (折扣率按会员类型, 未保存到任何表)
+    Private Function SelectVIPType(ByVal p_frmRate As frmVIPTypeRateEdit) As Boolean
+        Dim p_frmType As New frmVIPTypeList
+        p_frmType.ShowDialog(Me)
+        SelectVIPType = p_frmType.m_blnUpdateFlag AndAlso p_frmType.m_strSelVipType <> ""
+        p_frmRate.m_strVIPTypeName = p_frmType.m_strSelVipType
+        p_frmRate.m_fltRateValue = 100
+        p_frmType.Dispose()
+    End Function
 
     Private Sub frmMain_FormClosing(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosingEventArgs) Handles Me.FormClosing
         If m_blnStartOk AndAlso main_ParamList.m_blnExitAppShowMsg Then

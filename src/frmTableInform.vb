@@ -391,8 +391,9 @@ L0:
 
     Private Sub ButtonT1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ButtonT1.Click
         Dim mstrTypeListNo As String = ""
+        Dim mstrTypeName As String = ""
         If ListView2.Items.Count > 0 Then
-            If ListView2.SelectedItems.Count > 0 Then mstrTypeListNo = Trim(ListView2.SelectedItems(0).Tag)
+            If ListView2.SelectedItems.Count > 0 Then mstrTypeListNo = Trim(ListView2.SelectedItems(0).Tag) : mstrTypeName = Trim(ListView2.SelectedItems(0).Text)
         End If
         ' A new table needs a type, and the selected type's ListNo becomes the new table's type.
         If mstrTypeListNo.Length < 1 Then MsgBox("请先选择要添加桌台的类型！", MsgBoxStyle.Exclamation + vbOKOnly, "提示") : Exit Sub
@@ -401,6 +402,7 @@ L0:
         With mFrmTableEdit
             .m_strListNo = ""
             .m_strTypeListNo = mstrTypeListNo
+            .m_strTypeName = mstrTypeName
             .m_blnNewFlag = True
             .ShowDialog()
             If .m_blnUpdateFlag Then Call RefreshTableList()

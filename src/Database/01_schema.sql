@@ -825,9 +825,18 @@ CREATE TABLE VIP_Type_Chain (
   PRIMARY KEY (Type_Name, Chain_No)
 );
 
+-- member top-ups, written by the member system; frmVIPConsumeSelList lists them for the voucher
 CREATE TABLE VIP_Consume_List (
-  List_No INT          NOT NULL AUTO_INCREMENT,
-  Remarks VARCHAR(500) NOT NULL DEFAULT '',
+  List_No     INT           NOT NULL AUTO_INCREMENT,
+  Remarks     VARCHAR(500)  NOT NULL DEFAULT '',        -- "PayID:" + the scan-pay bill number
+  Sub_No      VARCHAR(30)   NOT NULL DEFAULT '',        -- card (VIP_Item.Sub_No)
+  VIP_ChainNo VARCHAR(20)   NOT NULL DEFAULT '',        -- the member's branch
+  PayType     VARCHAR(50)   NOT NULL DEFAULT '',
+  PayFor      DECIMAL(18,2) NOT NULL DEFAULT 0,
+  PayFree     DECIMAL(18,2) NOT NULL DEFAULT 0,         -- given on top
+  LeaveSum    DECIMAL(18,2) NOT NULL DEFAULT 0,         -- balance after the top-up
+  SalerName   VARCHAR(50)   NOT NULL DEFAULT '',
+  TradeTime   DATETIME      NULL,
   PRIMARY KEY (List_No)
 );
 

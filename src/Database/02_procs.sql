@@ -1202,6 +1202,12 @@ CREATE OR REPLACE PROCEDURE TCP_StockAutoScanItem(IN p_DListNo INT)
 BEGIN
 END //
 
+-- Deleting a table type deletes its tables, as frmTableInform tells the user before it deletes one.
+CREATE OR REPLACE TRIGGER TCP_Table_Type_Delete AFTER DELETE ON TCP_Table_Type FOR EACH ROW
+BEGIN
+  DELETE FROM TCP_Table_Inform WHERE TypeListNo = OLD.ListNo;
+END //
+
 -- Carries a renamed basic-data item into the chain's records that store the name.
 CREATE OR REPLACE PROCEDURE TRS_BasicItemSaveDo(IN p_ItemType VARCHAR(50), IN p_Old VARCHAR(100), IN p_New VARCHAR(100),
   IN p_ChainNo VARCHAR(20))

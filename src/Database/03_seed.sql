@@ -277,6 +277,9 @@ INSERT INTO VIP_Main (VIP_No, VIP_Type, VIP_LiftSum, VIP_IntegVal, VIP_HangFlag)
 
 INSERT INTO VIP_Item (Sub_No, VIP_No, Sub_Name) VALUES ('88880001', 'V000001', '张三');
 
+INSERT INTO VIP_Consume_List (Remarks, Sub_No, VIP_ChainNo, PayType, PayFor, PayFree, LeaveSum, SalerName, TradeTime) VALUES
+  ('', '88880001', '0001', '现金', 450.00, 50.00, 500.00, '李经理', '2026-01-02 10:00:00');
+
 INSERT INTO TR_Custom_Inform (Chain_No, CustomNo, CustomName, CustomType, HangLimit, HangSumAll, HangFlag, CustomPswd, Remarks) VALUES
   ('0001', 'C001', '新华贸易公司', '协议单位', 5000.00, 0.00, 1, '', '月结');
 

@@ -85,6 +85,17 @@ Namespace DevComponents.Editors.DateTimeAdv
             End Set
         End Property
 
+        ''' <summary>Takes any date, as a time of day on 0001-01-01 (CDate of a bare time); one before
+        ''' the picker's first day keeps its time of day on that day.</summary>
+        Public Shadows Property Value As Date
+            Get
+                Return MyBase.Value
+            End Get
+            Set(ByVal value As Date)
+                MyBase.Value = If(value < MinDate, MinDate.Date + value.TimeOfDay, value)
+            End Set
+        End Property
+
         Public Sub BeginInit() Implements ISupportInitialize.BeginInit
         End Sub
 
