@@ -85,8 +85,8 @@ Namespace DevComponents.Editors.DateTimeAdv
             End Set
         End Property
 
-        ''' <summary>Takes any date, as a time of day on 0001-01-01 (CDate of a bare time); one before
-        ''' the picker's first day keeps its time of day on that day.</summary>
+        ''' <summary>Takes any date, as the editor does: one before the picker's first day, such as CDate
+        ''' of a bare time (0001-01-01), keeps its time of day on that first day.</summary>
         Public Shadows Property Value As Date
             Get
                 Return MyBase.Value

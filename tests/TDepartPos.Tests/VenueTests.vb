@@ -6,8 +6,8 @@ Imports TDepartPos.mdlPublic
 ''' <summary>
 ''' Venue and system settings: departments and their users, table types and tables, shifts,
 ''' waiters, frmConfig, the branch switch, the home background and the member top-up voucher.
-''' Each test works in a department of its own (department 1 stays as seeded) and signs in again
-''' at the end, which brings back department 1 and its first shift.
+''' A test that changes data works in a department of its own (department 1 stays as seeded) and
+''' signs in again at the end, which brings back department 1 and its first shift.
 ''' </summary>
 Public Class VenueTests
 
@@ -375,6 +375,29 @@ Public Class VenueTests
             Assert.Equal({"Center1", "Stretch2", "Zoom3", "Tile0"}, p_layouts)
         Finally
             Assert.True(SignIn())
+        End Try
+    End Sub
+
+    <Fact>
+    Public Sub ConfigSetsTheVersionNumberInTheDatabase()
+        Assert.True(SignIn())
+        Try
+            Dim p_strShown As String = ""
+            Ui.Run(Sub()
+                       Dim f As New frmConfig
+                       f.Show()
+                       Ui.OnDialog(Of frmSysVerNo)(Sub(d)
+                                                       p_strShown = d.LabelT1.Text & "|" & d.TextBoxX1.Text
+                                                       d.ButtonX1.PerformClick()
+                                                       d.Button1.PerformClick()
+                                                   End Sub)
+                       f.ButtonX4.PerformClick()
+                       f.Close()
+                   End Sub)
+            Assert.Equal("10038|0", p_strShown)
+            Assert.Equal(10038L, CLng(Scalar("SELECT DepartAppVerNo FROM VIP_Config WHERE ListNo=1")))
+        Finally
+            Exec("UPDATE VIP_Config SET DepartAppVerNo=0 WHERE ListNo=1")
         End Try
     End Sub
 
