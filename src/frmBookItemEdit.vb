@@ -39,24 +39,8 @@ Public Class frmBookItemEdit
 
     Private Sub Button1_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles Button1.Click
         On Error GoTo PROC_ERR
-        Dim fltPrice As Double
-        Dim fltCount As Double
-        If Not IsNumeric(Trim(Me.TextBox1.Text)) Or Not IsNumeric(Trim(Me.TextBox2.Text)) Then
-            ShowTostMessage(Me, "请输入正确的单价和数量！", 1000, True)
-            Exit Sub
-        End If
-        fltPrice = main_ParamList.StringToDouble(Me.TextBox1.Text)
-        fltCount = main_ParamList.StringToDouble(Me.TextBox2.Text)
-        If fltPrice < 0 Then
-            ShowTostMessage(Me, "单价不能小于0！", 1000, True)
-            Exit Sub
-        End If
-        If fltCount <= 0 Then
-            ShowTostMessage(Me, "数量必须大于0！", 1000, True)
-            Exit Sub
-        End If
-        Me.m_fltItemPrice = fltPrice
-        Me.m_fltItemCount = fltCount
+        Me.m_fltItemPrice = main_ParamList.StringToDouble(Me.TextBox1.Text)
+        Me.m_fltItemCount = main_ParamList.StringToDouble(Me.TextBox2.Text)
         Me.m_strRemarks = Trim(Me.TextBox3.Text)
         m_blnUpdateFlag = True
         Me.Close()

@@ -76,6 +76,17 @@ Namespace DevComponents.Editors.DateTimeAdv
         Public ReadOnly Property MonthCalendar As New MonthCalendarAdv
         Public Property Style As DevComponents.DotNetBar.eDotNetBarStyle
 
+        ''' <summary>A time alone (CDate("10:30"), day 0001-01-01) keeps its time on the earliest day the picker holds.</summary>
+        Public Shadows Property Value As Date
+            Get
+                Return MyBase.Value
+            End Get
+            Set(ByVal value As Date)
+                If value < MinDate Then value = MinDate.Date.Add(value.TimeOfDay)
+                MyBase.Value = value
+            End Set
+        End Property
+
         Public Shadows Property Format As eDateTimePickerFormat
             Get
                 Return If(MyBase.Format = DateTimePickerFormat.Custom, eDateTimePickerFormat.Custom, eDateTimePickerFormat.Long)
