@@ -19,6 +19,7 @@ Public Class frmListViewPrintSet
     Private m_strConfigKey As String
     Private m_intPrintRow As Integer
     Private m_intPageNo As Integer
+    Private m_sngTextScale As Single = 1
 
     Private Sub frmListViewPrintSet_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles MyBase.KeyDown
         If e.KeyCode = Keys.Escape Then
@@ -135,6 +136,8 @@ L0:
     Private Sub PrintDocument1_BeginPrint(ByVal sender As Object, ByVal e As System.Drawing.Printing.PrintEventArgs) Handles PrintDocument1.BeginPrint
         m_intPrintRow = 0
         m_intPageNo = 0
+        'Mono 的打印页上文字坐标按磅(1/72英寸)计，线条按页面单位(1/100英寸)；预览不受影响
+        m_sngTextScale = IIf(Type.GetType("Mono.Runtime") IsNot Nothing AndAlso Not Me.PrintDocument1.PrintController.IsPreview, 0.72F, 1.0F)
     End Sub
 
     Private Sub PrintDocument1_PrintPage(ByVal sender As Object, ByVal e As System.Drawing.Printing.PrintPageEventArgs) Handles PrintDocument1.PrintPage
@@ -142,7 +145,7 @@ L0:
         Dim p_objFont As New Font("宋体", 9)
         Dim p_objFontBold As New Font("宋体", 9, FontStyle.Bold)
         Dim p_objPen As New Pen(Color.Black)
-        Dim p_objFormat As New StringFormat(StringFormatFlags.NoWrap)
+        Dim p_objFormat As New StringFormat(StringFormatFlags.NoWrap Or StringFormatFlags.NoClip)
         Dim p_rctPage As Rectangle = e.MarginBounds
         Dim p_intWidths() As Integer = GetColumnWidths()
         Dim p_intTotal As Integer, p_intI As Integer, p_intPrinted As Integer
@@ -166,11 +169,11 @@ L0:
             '标题、副标题
             p_fltY = p_rctPage.Top
             p_objFormat.Alignment = StringAlignment.Center
-            e.Graphics.DrawString(m_strReportTitle, p_objFontTitle, Brushes.Black,
+            DrawText(e.Graphics, m_strReportTitle, p_objFontTitle,
                                   New RectangleF(p_rctPage.Left, p_fltY, IIf(m_blnAutoPaygeWidth, p_rctPage.Width, p_fltTable), p_objFontTitle.GetHeight(e.Graphics) + 4), p_objFormat)
             p_fltY += p_objFontTitle.GetHeight(e.Graphics) + 8
             p_objFormat.Alignment = StringAlignment.Near
-            e.Graphics.DrawString(m_strReportSubTitle, p_objFont, Brushes.Black, New RectangleF(p_rctPage.Left, p_fltY, p_rctPage.Width, p_fltRow), p_objFormat)
+            DrawText(e.Graphics, m_strReportSubTitle, p_objFont, New RectangleF(p_rctPage.Left, p_fltY, p_rctPage.Width, p_fltRow), p_objFormat)
             p_fltY += p_fltRow
 
             '列标题
@@ -199,7 +202,7 @@ L0:
 
             '页码
             p_objFormat.Alignment = StringAlignment.Center
-            e.Graphics.DrawString("第 " & m_intPageNo & " 页", p_objFont, Brushes.Black, New RectangleF(p_rctPage.Left, p_rctPage.Bottom - p_fltRow, p_rctPage.Width, p_fltRow), p_objFormat)
+            DrawText(e.Graphics, "第 " & m_intPageNo & " 页", p_objFont, New RectangleF(p_rctPage.Left, p_rctPage.Bottom - p_fltRow, p_rctPage.Width, p_fltRow), p_objFormat)
 
             e.HasMorePages = (m_intPrintRow < m_objListView.Items.Count)
         Finally
@@ -234,10 +237,18 @@ L0:
                     Case HorizontalAlignment.Center : p_objFormat.Alignment = StringAlignment.Center
                     Case Else : p_objFormat.Alignment = StringAlignment.Near
                 End Select
-                p_objGraphics.DrawString(p_strText, p_objFont, Brushes.Black, New RectangleF(p_fltX, p_fltY, p_fltWidth, p_fltRow), p_objFormat)
+                DrawText(p_objGraphics, p_strText, p_objFont, New RectangleF(p_fltX, p_fltY, p_fltWidth, p_fltRow), p_objFormat)
                 p_fltX += p_fltWidth
             End If
         Next
+    End Sub
+
+    '在矩形中画文字，裁剪到矩形 (文字本身不裁剪: Mono 打印页上的文字裁剪位置不对)
+    Private Sub DrawText(ByVal p_objGraphics As Graphics, ByVal p_strText As String, ByVal p_objFont As Font, ByVal p_rctText As RectangleF, ByVal p_objFormat As StringFormat)
+        p_objGraphics.SetClip(p_rctText)
+        p_objGraphics.DrawString(p_strText, p_objFont, Brushes.Black, New RectangleF(p_rctText.X * m_sngTextScale, p_rctText.Y * m_sngTextScale,
+                                 p_rctText.Width * m_sngTextScale, p_rctText.Height * m_sngTextScale), p_objFormat)
+        p_objGraphics.ResetClip()
     End Sub
 
     Private Sub ButtonX2_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ButtonX2.Click

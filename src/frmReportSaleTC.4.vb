@@ -84,7 +84,7 @@ Partial Public Class frmReportSaleTC
         End If
         Dim strSearchFlag As String
         strSearchFlag = Replace(Trim(Me.TextBox1.Text), "'", "''")
-        If strSearchFlag.Length > 0 Then
+        If Len(strSearchFlag) > 0 Then
             sqlstr = sqlstr & " And (a.Bill_No='" & strSearchFlag & "' OR a.TableNo='" & strSearchFlag & "')"
         End If
         sqlstr = sqlstr & " Group By b.DepartName,a.Bill_No,a.TableNo,a.TradeTime,a.ReckonTime,a.ServerMan,a.PrintTemp union "
@@ -108,7 +108,7 @@ Partial Public Class frmReportSaleTC
             sqlstr = sqlstr & " And b.CheckFlag<1"
         End If
         strSearchFlag = Replace(Trim(Me.TextBox1.Text), "'", "''")
-        If strSearchFlag.Length > 0 Then
+        If Len(strSearchFlag) > 0 Then
             ' The returns half also matches item number, item name substring and item type. The
             ' sales half matches only bill or table number. So a bill found only through an item
             ' search lists its returns with zero amounts.
