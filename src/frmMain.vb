@@ -17,6 +17,7 @@ Public Class frmMain
         "营业|收银报告|frmReportPayFor|",
         "营业|分单出品打印记录|frmItemPrintList|",
         "营业|出品划单操作|frmItemLineList|",
+        "营业|微信订单|frmWXBillList|men_bar580,men_bar581,men_bar582",
         "菜品|消费项目管理|frmItemList|men_bar1129,men_bar1130,men_bar1131,men_bar1132,men_bar1133,men_bar1134",
         "菜品|分单出品设置|frmItemProduct|men_bar1209",
         "菜品|套餐项目设置|frmPackage|men_bar1176,men_bar1177,men_bar1178",

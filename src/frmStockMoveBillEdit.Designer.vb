@@ -212,7 +212,7 @@ Partial Class frmStockMoveBillEdit
         Me.LabelT1.Font = New System.Drawing.Font("宋体", 10.5!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(134, Byte))
         Me.LabelT1.Location = New System.Drawing.Point(60, 14)
         Me.LabelT1.Name = "LabelT1"
-        Me.LabelT1.Size = New System.Drawing.Size(200, 14)
+        Me.LabelT1.Size = New System.Drawing.Size(200, 18)
         Me.LabelT1.TabIndex = 2
         Me.LabelT1.Text = ""
         '
@@ -232,7 +232,7 @@ Partial Class frmStockMoveBillEdit
         Me.LabelT2.Font = New System.Drawing.Font("宋体", 10.5!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(134, Byte))
         Me.LabelT2.Location = New System.Drawing.Point(338, 14)
         Me.LabelT2.Name = "LabelT2"
-        Me.LabelT2.Size = New System.Drawing.Size(330, 14)
+        Me.LabelT2.Size = New System.Drawing.Size(330, 18)
         Me.LabelT2.TabIndex = 4
         Me.LabelT2.Text = ""
         '
@@ -454,7 +454,7 @@ Partial Class frmStockMoveBillEdit
         Me.LabelT3.Font = New System.Drawing.Font("宋体", 10.5!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(134, Byte))
         Me.LabelT3.Location = New System.Drawing.Point(430, 405)
         Me.LabelT3.Name = "LabelT3"
-        Me.LabelT3.Size = New System.Drawing.Size(240, 14)
+        Me.LabelT3.Size = New System.Drawing.Size(240, 18)
         Me.LabelT3.TabIndex = 23
         Me.LabelT3.Text = ""
         '

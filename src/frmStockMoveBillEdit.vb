@@ -2,9 +2,10 @@
 ''' A transfer note (移库单) moving stock items from one warehouse to another. The note itself is
 ''' TCP_MoveTo_Bill; its lines are kept as two stock bills: an issue from the source warehouse
 ''' (OutBill_No, Trade_Type 3, Item_CountOut) and a receipt into the target warehouse (InBill_No,
-''' Trade_Type 2, Item_CountIn), both at the source's average cost. Both are written unaudited
-''' (CheckFlag 0), like the note, and count in stock once audited. A line may move no more than
-''' the audited stock on hand. An audited note opens read-only.
+''' Trade_Type 2, Item_CountIn), both at the source's average cost. Both are written audited
+''' (CheckFlag 1), so the stock moves when the note is saved; the note stays editable until it is
+''' audited, and its bills go with it when it is deleted. A line may move no more than the stock
+''' on hand. An audited note opens read-only.
 ''' </summary>
 Public Class frmStockMoveBillEdit
     Public m_blnUpdateFlag As Boolean
@@ -14,6 +15,9 @@ Public Class frmStockMoveBillEdit
     Private m_strOutBillNo As String = ""
     Private m_strInBillNo As String = ""
     Private m_strOldOrderNo As String = ""
+    ' What the saved note moves out of its source warehouse, per item: stock it may move again.
+    Private m_strOldOutStock As String = ""
+    Private m_objOldCount As New Dictionary(Of String, Double)
     ' True while the form fills itself, so the warehouse box does not reprice the lines.
     Private m_blnIsLoading As Boolean
 
@@ -122,6 +126,7 @@ L0:
             Me.LabelT2.Text = RowText(objRow, "Trade_Man")
             If Not IsDBNull(objRow("Trade_Date")) Then Me.LabelT2.Text = Me.LabelT2.Text & "  " & CDate(objRow("Trade_Date")).ToString("yyyy-MM-dd HH:mm")
             strOutStock = RowText(objRow, "OutStock_Name")
+            m_strOldOutStock = strOutStock
             SetComboText(Me.ComboBox1, strOutStock)
             SetComboText(Me.ComboBox2, RowText(objRow, "InStock_Name"))
             m_strOutBillNo = RowText(objRow, "OutBill_No")
@@ -157,7 +162,8 @@ L0:
                     Dim fltStock As Double = 0
                     If Not IsDBNull(objRow("Item_CountOut")) Then fltCount = objRow("Item_CountOut")
                     If Not IsDBNull(objRow("Item_Price")) Then fltPrice = objRow("Item_Price")
-                    GetItemAvgPrice(True, RowText(objRow, "Item_No"), strOutStock, fltStock)
+                    m_objOldCount(RowText(objRow, "Item_No")) = fltCount
+                    GetLineStock(RowText(objRow, "Item_No"), strOutStock, fltStock)
                     AddLine(RowText(objRow, "Item_No"), RowText(objRow, "ItemName"), RowText(objRow, "ItemUnite"), fltCount, fltPrice, fltStock)
                 Next
             End If
@@ -223,6 +229,15 @@ L0:
     End Function
 
     ''' <summary>
+    ''' Average cost and stock on hand of an item in a warehouse, counting back what this note
+    ''' already moves out of it.
+    ''' </summary>
+    Private Function GetLineStock(ByVal p_strItemNo As String, ByVal p_strStockName As String, ByRef p_fltStock As Double) As Double
+        GetLineStock = GetItemAvgPrice(True, p_strItemNo, p_strStockName, p_fltStock)
+        If p_strStockName = m_strOldOutStock AndAlso m_objOldCount.ContainsKey(p_strItemNo) Then p_fltStock = p_fltStock + m_objOldCount(p_strItemNo)
+    End Function
+
+    ''' <summary>
     ''' Checks a quantity against the stock on hand in the source warehouse and reprices the line
     ''' at its average cost. Returns False, after a message, when the stock does not cover it.
     ''' </summary>
@@ -230,7 +245,7 @@ L0:
         Dim fltStock As Double = 0
         Dim fltPrice As Double
         CheckLineStock = False
-        fltPrice = GetItemAvgPrice(True, CStr(p_objItem.Tag), Trim(Me.ComboBox1.Text), fltStock)
+        fltPrice = GetLineStock(CStr(p_objItem.Tag), Trim(Me.ComboBox1.Text), fltStock)
         SetLineValue(p_objItem, main_ParamList.StringToDouble(p_objItem.SubItems(4).Text), fltPrice, fltStock)
         If p_fltCount > fltStock Then
             ShowTostMessage(Me, p_objItem.SubItems(2).Text & " 库存不足！" & vbCrLf & vbCrLf & "当前库存：" & Trim(fltStock.ToString), 2000, True)
@@ -323,7 +338,7 @@ L0:
         Dim fltPrice As Double
         For Each objItem As ListViewItem In Me.ListView1.Items
             fltStock = 0
-            fltPrice = GetItemAvgPrice(True, CStr(objItem.Tag), Trim(Me.ComboBox1.Text), fltStock)
+            fltPrice = GetLineStock(CStr(objItem.Tag), Trim(Me.ComboBox1.Text), fltStock)
             SetLineValue(objItem, main_ParamList.StringToDouble(objItem.SubItems(4).Text), fltPrice, fltStock)
         Next
         RefreshTotal()
@@ -344,7 +359,7 @@ L0:
         If p_strStockBillNo = "" Then
             Dim strNewNo As String = Trim(GetNewStockBillNo(p_intBillType))
             If strNewNo = "" Then Exit Function
-            sqlstr = "INSERT INTO TCP_Stock_Bill(Bill_No,DListNo,StockName,CheckFlag,Trade_Type,OrderNo) VALUES(@p0,@p1,@p2,0,@p3,@p4)"
+            sqlstr = "INSERT INTO TCP_Stock_Bill(Bill_No,DListNo,StockName,CheckFlag,Trade_Type,OrderNo) VALUES(@p0,@p1,@p2,1,@p3,@p4)"
             If RunCommSql(sqlstr, True, False, False, strNewNo, lngDListNo, p_strStockName, p_intTradeType, p_strOrderNo) = False Then Exit Function
             p_strStockBillNo = strNewNo
         Else
@@ -414,11 +429,18 @@ L0:
         fltValue = Math.Round(fltValue, 2)
 
         Me.Button1.Enabled = False
-        If m_blnNewFlag = False Then
-            ' A note or stock bill audited meanwhile is not changed.
+        Dim strNewNo As String = ""
+        If m_blnNewFlag = True Then
+            strNewNo = Trim(GetNewStockBillNo(3))
+            If strNewNo = "" Then
+                ShowTostMessage(Me, "取移库单号失败！", 1500, True)
+                Me.Button1.Enabled = True
+                Exit Sub
+            End If
+        Else
+            ' A note audited meanwhile is not changed.
             sqlstr = "SELECT COUNT(Bill_No) AS BillCount FROM TCP_MoveTo_Bill WHERE Bill_No=@p0 AND Check_Flag>0"
-            sqlstr = sqlstr & " UNION ALL SELECT COUNT(Bill_No) AS BillCount FROM TCP_Stock_Bill WHERE (Bill_No=@p1 OR Bill_No=@p2) AND CheckFlag>0"
-            ds = GetDateSet(sqlstr, True, False, Trim(m_strBillNo), m_strOutBillNo, m_strInBillNo)
+            ds = GetDateSet(sqlstr, True, False, Trim(m_strBillNo))
             If ds Is Nothing Then
                 Me.Button1.Enabled = True
                 Exit Sub
@@ -441,12 +463,6 @@ L0:
         End If
 
         If m_blnNewFlag = True Then
-            Dim strNewNo As String = Trim(GetNewStockBillNo(3))
-            If strNewNo = "" Then
-                ShowTostMessage(Me, "取移库单号失败！", 1500, True)
-                Me.Button1.Enabled = True
-                Exit Sub
-            End If
             sqlstr = "INSERT INTO TCP_MoveTo_Bill(Bill_No,DListNo,Trade_Date,Trade_Man,Check_Flag,Item_Count,Item_Value,OutStock_Name,OutBill_No," & _
                      "InStock_Name,InBill_No,OutDepart_Name,OutReci_Man,Remarks) VALUES(@p0,@p1,@p2,@p3,0,@p4,@p5,@p6,@p7,@p8,@p9,@p10,@p11,@p12)"
             If RunCommSql(sqlstr, True, False, False, strNewNo, main_ParamList.StringToLong(main_ParamList.m_SelDepartName.m_strSelDepartListNo), _

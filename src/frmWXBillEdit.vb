@@ -13,9 +13,9 @@ Public Class frmWXBillEdit
 
         ' This runs after InitWXBillInform, so it replaces the Button3 state set there. When
         ' m_intWXCanPayFor is 1, accepting stays off. Otherwise it is on only for state 0
-        ' (unpaid).
+        ' (unpaid) and a user with the accept right.
         If main_ParamList.m_SelDepartName.m_intWXCanPayFor <> 1 Then
-            If m_intWXBillState < 1 Then
+            If m_intWXBillState < 1 And GetUserLimits("men_bar581") Then
                 Button3.Enabled = True
             Else
                 Button3.Enabled = False

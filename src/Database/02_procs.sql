@@ -1236,19 +1236,32 @@ BEGIN
   END IF;
 END //
 
--- Next stock bill number of a department and day: RK (type 1) or CK (2) + DListNo + '-' + yyyyMMdd + 4-digit sequence.
+-- Next stock bill number of a department and day: RK (type 1) or CK (2) in TCP_Stock_Bill, YK (3) in TCP_MoveTo_Bill,
+-- + DListNo + '-' + yyyyMMdd + 4-digit sequence.
 CREATE OR REPLACE FUNCTION TCP_GetNewSTOrderNo(p_DListNo VARCHAR(20), p_Date DATETIME, p_Type INT) RETURNS VARCHAR(30)
 READS SQL DATA
 BEGIN
   DECLARE v_Head VARCHAR(30);
   DECLARE v_Seq INT;
-  IF p_Type NOT IN (1, 2) OR p_Date IS NULL THEN
+  IF p_Type NOT IN (1, 2, 3) OR p_Date IS NULL THEN
     RETURN '';
   END IF;
-  SET v_Head = CONCAT(IF(p_Type = 2, 'CK', 'RK'), TRIM(p_DListNo), '-', DATE_FORMAT(p_Date, '%Y%m%d'));
-  SELECT IFNULL(MAX(CAST(SUBSTRING(Bill_No, CHAR_LENGTH(v_Head) + 1) AS UNSIGNED)), 0) + 1 INTO v_Seq
-    FROM TCP_Stock_Bill WHERE Bill_No LIKE CONCAT(v_Head, '%');
+  SET v_Head = CONCAT(ELT(p_Type, 'RK', 'CK', 'YK'), TRIM(p_DListNo), '-', DATE_FORMAT(p_Date, '%Y%m%d'));
+  IF p_Type = 3 THEN
+    SELECT IFNULL(MAX(CAST(SUBSTRING(Bill_No, CHAR_LENGTH(v_Head) + 1) AS UNSIGNED)), 0) + 1 INTO v_Seq
+      FROM TCP_MoveTo_Bill WHERE Bill_No LIKE CONCAT(v_Head, '%');
+  ELSE
+    SELECT IFNULL(MAX(CAST(SUBSTRING(Bill_No, CHAR_LENGTH(v_Head) + 1) AS UNSIGNED)), 0) + 1 INTO v_Seq
+      FROM TCP_Stock_Bill WHERE Bill_No LIKE CONCAT(v_Head, '%');
+  END IF;
   RETURN CONCAT(v_Head, IF(v_Seq > 9999, v_Seq, LPAD(v_Seq, 4, '0')));
+END //
+
+-- A transfer note's issue and receipt bills go with it when it is deleted.
+CREATE OR REPLACE TRIGGER TCP_MoveTo_Bill_Delete AFTER DELETE ON TCP_MoveTo_Bill FOR EACH ROW
+BEGIN
+  DELETE FROM TCP_Stock_Bill_Item WHERE Bill_No IN (OLD.OutBill_No, OLD.InBill_No);
+  DELETE FROM TCP_Stock_Bill WHERE Bill_No IN (OLD.OutBill_No, OLD.InBill_No);
 END //
 
 DELIMITER ;

@@ -223,6 +223,15 @@ INSERT INTO TCP_Item_Stock_Item (MListNo, SItemListNo, ItemCount) VALUES
   (3, 14, 0.050),
   (1, 15, 0.300);
 
+-- Opening stock in 总仓库 (an audited receipt): 鸡胸肉 20 kg at 24.00, 花生米 10 kg at 16.00, 黄瓜 30 kg at 6.00
+INSERT INTO TCP_Stock_Bill (Bill_No, DListNo, StockName, CheckFlag, Trade_Type, OrderNo) VALUES
+  ('RK1-202601010001', 1, '总仓库', 1, 0, 'CG20260101');
+
+INSERT INTO TCP_Stock_Bill_Item (Bill_No, Item_No, Item_Price, Item_CountIn, Item_CountOut) VALUES
+  ('RK1-202601010001', '9001', 24.0000, 20.000, 0.000),
+  ('RK1-202601010001', '9002', 16.0000, 10.000, 0.000),
+  ('RK1-202601010001', '9003', 6.0000, 30.000, 0.000);
+
 -- Set meal 双人套餐: three fixed lines and one of two optional dishes
 INSERT INTO TCP_Package (ListNo, DListNo, ItemNo, ItemName, ItemCount, ItemValue, SelFlag, SelCount, Remarks) VALUES
   (1, 1, '01', '双人套餐', 5.000, 98.00, 1, 1, '宫保鸡丁、拍黄瓜、可乐两瓶,另选一道热菜');
@@ -261,6 +270,21 @@ INSERT INTO TCP_Product_Type (PListNo, TypeListNo) VALUES
 INSERT INTO TCP_All_Printer (DListNo, PrinterName, PrinterType) VALUES
   (1, '传菜口打印机', 0),
   (1, '热菜厨房打印机', 1);
+
+-- WeChat orders from the web shop, not completed: two unpaid on A05 and A06, one accepted on V03
+INSERT INTO WX_Bill_Inform (Bill_No, BillState, ItemCount, ItemValue, SendOutTime, SendOutMan, ReceiveTel, ReceiveMan,
+                            ReceiveAddr, TableNo, ManCount) VALUES
+  ('WX2026010100001', 0, 3, 42.00, NULL, '', '13900000001', '陈先生', '', 'A05', 2),
+  ('WX2026010100002', 0, 3, 44.00, NULL, '', '13900000002', '刘女士', '', 'A06', 3),
+  ('WX2026010100003', 2, 2, 40.00, '2026-01-01 12:05:00', '收银员', '13900000003', '周先生', '', 'V03', 4);
+
+INSERT INTO WX_Bill_Item (Bill_No, Item_No, Item_Name, wxitemtype, Item_Unite, Item_Price, Item_Count, Remarks) VALUES
+  ('WX2026010100001', '0201', '宫保鸡丁', '热菜', '份', 38.00, 1.000, '少辣'),
+  ('WX2026010100001', '0401', '米饭', '主食', '碗', 2.00, 2.000, ''),
+  ('WX2026010100002', '0202', '鱼香肉丝', '热菜', '份', 32.00, 1.000, ''),
+  ('WX2026010100002', '0301', '可乐', '酒水饮料', '瓶', 6.00, 2.000, ''),
+  ('WX2026010100003', '0101', '拍黄瓜', '凉菜', '份', 18.00, 1.000, ''),
+  ('WX2026010100003', '0402', '扬州炒饭', '主食', '份', 22.00, 1.000, '');
 
 -- ---------------------------------------------------------------------------------------------
 -- Members, hang-account customer, voucher
