@@ -96,17 +96,6 @@ Namespace DevComponents.Editors.DateTimeAdv
             End Set
         End Property
 
-        ''' <summary>Takes any date, as the editor does: one before the picker's first day, such as CDate
-        ''' of a bare time (0001-01-01), keeps its time of day on that first day.</summary>
-        Public Shadows Property Value As Date
-            Get
-                Return MyBase.Value
-            End Get
-            Set(ByVal value As Date)
-                MyBase.Value = If(value < MinDate, MinDate.Date + value.TimeOfDay, value)
-            End Set
-        End Property
-
         Public Sub BeginInit() Implements ISupportInitialize.BeginInit
         End Sub
 

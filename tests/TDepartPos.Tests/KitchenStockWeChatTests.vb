@@ -4,7 +4,7 @@ Imports TDepartPos.mdlPublic
 ''' <summary>
 ''' Kitchen tickets (frmItemPrintList, frmItemLineList), stock transfer notes (frmStockMoveBill)
 ''' and WeChat orders (frmWXBillList, frmWXBillEdit). Tables: A04 (kitchen), A05/A06/V03 (seeded
-''' WeChat orders), V02 (merge); stock items 9001-9003 in 总仓库/厨房仓库.
+''' WeChat orders), W02 (its own, merge); stock items 9001-9003 in 总仓库/厨房仓库.
 ''' </summary>
 Public Class KitchenStockWeChatTests
 
@@ -258,12 +258,13 @@ Public Class KitchenStockWeChatTests
     <Fact>
     Public Sub WeChatAcceptMergesOntoTheOpenBillAndRefusesAnUnknownTableOrAUserWithoutTheRight()
         Assert.True(SignIn())
-        ' the web shop writes two orders: one for V02, one for a table no department has
+        ' a table of this test's own; the web shop writes two orders: one for it, one for a table no department has
+        Exec("INSERT INTO TCP_Table_Inform (TypeListNo, TableNo, TableName, TableState, Remarks, ManCount) VALUES (1,'W02','微信2号',0,'',4)")
         Exec("INSERT INTO WX_Bill_Inform (Bill_No,BillState,ItemCount,ItemValue,TableNo,ManCount) VALUES " &
-                      "('WXT-MERGE',0,1,6.00,'V02',2),('WXT-NOTABLE',0,1,6.00,'Z99',2)")
+                      "('WXT-MERGE',0,1,6.00,'W02',2),('WXT-NOTABLE',0,1,6.00,'Z99',2)")
         Exec("INSERT INTO WX_Bill_Item (Bill_No,Item_No,Item_Name,Item_Unite,Item_Price,Item_Count) VALUES " &
                       "('WXT-MERGE','0301','可乐','瓶',6.00,1),('WXT-NOTABLE','0301','可乐','瓶',6.00,1)")
-        Dim p_strBillNo = OpenBill("V02")
+        Dim p_strBillNo = OpenBill("W02")
         WithWXBillList(Sub(f)
                            OpenOrder(f, "WXT-MERGE", Sub(e) e.Button3.PerformClick())
                            OpenOrder(f, "WXT-NOTABLE", Sub(e) e.Button3.PerformClick())
@@ -271,7 +272,7 @@ Public Class KitchenStockWeChatTests
         Assert.Contains("未找到 台号：Z99 信息，不能接单开台！", Ui.LastMessage())
         Assert.Equal(0, CInt(Program.Scalar("SELECT BillState FROM WX_Bill_Inform WHERE Bill_No='WXT-NOTABLE'")))
         Assert.Equal(2, CInt(Program.Scalar("SELECT BillState FROM WX_Bill_Inform WHERE Bill_No='WXT-MERGE'")))
-        Assert.Equal(1, CInt(Program.Scalar("SELECT COUNT(*) FROM TCP_Bill_Inform WHERE TableNo='V02' AND BillState=1")))
+        Assert.Equal(1, CInt(Program.Scalar("SELECT COUNT(*) FROM TCP_Bill_Inform WHERE TableNo='W02' AND BillState=1")))
         Assert.Equal(1, CInt(Program.Scalar("SELECT COUNT(*) FROM TCP_Bill_Item WHERE Bill_No=@p0 AND ItemNo='0301'", p_strBillNo)))
         Assert.Contains("WXT-MERGE", CStr(Program.Scalar("SELECT Remarks FROM TCP_Bill_Inform WHERE Bill_No=@p0", p_strBillNo)))
 
