@@ -40,6 +40,7 @@ Public Class frmMain
         "设置|桌台信息设置|frmTableInform|men_bar1136,men_bar1137,men_bar1138,men_bar1139,men_bar1140,men_bar1141",
         "设置|营业时段设置|frmRunsList|",
         "设置|点单人员管理|frmOrderManList|",
+        "设置|基础信息设置|frmBasicTypeList|",
         "设置|系统参数配置|frmConfig|",
         "设置|切换分店|frmReSetCurrentChain|"}
 
