@@ -634,7 +634,7 @@ L0:
         If ListView2.Items.Count > 0 Then
             If ListView2.SelectedItems.Count > 0 Then
                 strTypeListNo = Trim(ListView2.SelectedItems(0).Tag)
-                strTypeName = Trim(ListView2.SelectedItems(0).Text)
+                strTypeName = Trim(ListView2.SelectedItems(0).SubItems(1).Text)
             End If
         End If
         If strTypeListNo.Length < 1 Then

@@ -3,7 +3,7 @@ Imports DevComponents.DotNetBar
 ''' <summary>
 ''' Menu master data (issue 12) through the program's own forms: item types and items, kitchen
 ''' points, set meals, discount schemes, cost cards, the dictionary and sold-out counts. The tests
-''' make their own types and items (TypeNo 9x) and open bills on tables V02, V03 and A06.
+''' make their own types and items (TypeNo 9x) and open bills on tables V01, V02, V03 and A06.
 ''' </summary>
 Public Class MenuTests
 
@@ -22,12 +22,15 @@ Public Class MenuTests
     End Sub
 
     ''' <summary>
-    ''' Runs a dialog's answer from the dialog's own message loop, outside the timer tick that found
-    ''' it: Mono's timer does not tick again while its handler runs, so a dialog opened from the
-    ''' answer would not be answered.
+    ''' Answers the next dialog of type T once it has loaded, from the dialog's own message loop:
+    ''' Mono's timer does not tick again while its handler runs, so a dialog or message box opened
+    ''' from inside the tick that found the dialog would never be answered.
     ''' </summary>
-    Private Shared Sub Later(ByVal p_frm As Form, ByVal p_action As Action)
-        p_frm.BeginInvoke(p_action)
+    Private Shared Sub Answer(Of T As Form)(ByVal p_action As Action(Of T))
+        Ui.OnDialog(Of T)(Sub(d) d.BeginInvoke(New MethodInvoker(Sub()
+                                                                      Ui.Pump(300)
+                                                                      p_action(d)
+                                                                  End Sub)))
     End Sub
 
     ''' <summary>Opens a new bill on the table the way the table board does and saves its header.</summary>
@@ -56,6 +59,11 @@ Public Class MenuTests
         Ui.Run(Sub() Assert.True(mdlDataBase.RunCommSql(p_strSql, True, False, False, p_objParams)))
     End Sub
 
+    ''' <summary>The rows of a query, fields joined by "|" and rows by ",".</summary>
+    Private Shared Function Rows(ByVal p_strSql As String) As String
+        Return String.Join(",", Query(p_strSql).Rows.Cast(Of DataRow)().Select(Function(r) String.Join("|", r.ItemArray)))
+    End Function
+
     ''' <summary>A type of department 1 with one menu item of its own; returns the item's ListNo.</summary>
     Private Shared Function NewItem(ByVal p_strTypeNo As String, ByVal p_strItemNo As String, ByVal p_strItemName As String) As Integer
         Exec("INSERT INTO TCP_Item_Type(DListNo,TypeNo,TypeName) VALUES(1,@p0,@p1)", p_strTypeNo, "测试类" & p_strTypeNo)
@@ -67,36 +75,37 @@ Public Class MenuTests
     <Fact>
     Public Sub ItemTypeAndItemAreAddedEditedAndFoundByQuickCode()
         Assert.True(SignIn())
-        Dim p_strFound As String = ""
+        Dim p_strFound As String = "", p_strTypeShown As String = ""
         Ui.Run(Sub()
                    Dim f As New frmItemList
                    ShowPumped(f)
-                   Ui.OnDialog(Of frmItemTypeEdit)(Sub(d)
-                                                       d.TextBoxX1.Text = "91"
-                                                       d.TextBoxX2.Text = "测试菜类"
-                                                       d.Button1.PerformClick()
-                                                   End Sub)
+                   Answer(Of frmItemTypeEdit)(Sub(d)
+                                                  d.TextBoxX1.Text = "91"
+                                                  d.TextBoxX2.Text = "测试菜类"
+                                                  d.Button1.PerformClick()
+                                              End Sub)
                    f.ButtonX1.PerformClick()
                    SelectRow(f.ListView2, "测试菜类", 1)
-                   Ui.OnDialog(Of frmItemTypeEdit)(Sub(d)
-                                                       d.TextBoxX2.Text = "测试热菜"
-                                                       d.Button1.PerformClick()
-                                                   End Sub)
+                   Answer(Of frmItemTypeEdit)(Sub(d)
+                                                  d.TextBoxX2.Text = "测试热菜"
+                                                  d.Button1.PerformClick()
+                                              End Sub)
                    f.ButtonX2.PerformClick()
                    SelectRow(f.ListView2, "测试热菜", 1)
-                   Ui.OnDialog(Of frmItemListEdit)(Sub(d)
-                                                       d.TextBoxX1.Text = "9101"
-                                                       d.TextBoxX2.Text = "测试鸭"
-                                                       d.TextBoxX6.Text = "58"
-                                                       d.Button1.PerformClick()
-                                                       d.Button2.PerformClick()
-                                                   End Sub)
+                   Answer(Of frmItemListEdit)(Sub(d)
+                                                  d.TextBoxX1.Text = "9101"
+                                                  d.TextBoxX2.Text = "测试鸭"
+                                                  d.TextBoxX6.Text = "58"
+                                                  p_strTypeShown = d.ComboBoxEx1.Text
+                                                  d.Button1.PerformClick()
+                                                  d.Button2.PerformClick()
+                                              End Sub)
                    f.ButtonT1.PerformClick()
                    SelectRow(f.ListView1, "9101")
-                   Ui.OnDialog(Of frmItemListEdit)(Sub(d)
-                                                       d.TextBoxX2.Text = "测试烤鸭"
-                                                       d.Button1.PerformClick()
-                                                   End Sub)
+                   Answer(Of frmItemListEdit)(Sub(d)
+                                                  d.TextBoxX2.Text = "测试烤鸭"
+                                                  d.Button1.PerformClick()
+                                              End Sub)
                    f.ButtonT2.PerformClick()
                    f.Close()
                    Dim b = OpenBill("A06")
@@ -105,13 +114,50 @@ Public Class MenuTests
                    Dim p_strName As String = "", p_strUnit As String = "", p_strType As String = ""
                    Dim p_flt As Double, p_bln As Boolean, p_int As Integer
                    Ui.Raise(b.ItemView1.ViewPanel.Controls(0), "OnMouseDown", New MouseEventArgs(MouseButtons.Left, 1, 1, 1, 0))
-                   p_strFound = b.ItemView1.GetSelectItemNo(p_strName, p_strUnit, p_flt, p_strType, p_bln, p_bln, p_bln, p_int, p_bln) & "|" & p_strName & "|" & b.ListView1.Items(0).SubItems(1).Text
+                   p_strFound = b.ItemView1.GetSelectItemNo(p_strName, p_strUnit, p_flt, p_strType, p_bln, p_bln, p_bln, p_int, p_bln) &
+                                "|" & p_strName & "|" & b.ListView1.Items(0).SubItems(1).Text
                    b.Dispose()
                End Sub)
         Assert.Equal("91|测试热菜", String.Join("|", Query("SELECT TypeNo,TypeName FROM TCP_Item_Type WHERE TypeNo='91'").Rows(0).ItemArray))
         Assert.Equal("测试烤鸭|CSKY|58.00", String.Join("|", Query("SELECT ItemName,ItemSpell,ItemPrice FROM TCP_Item_List WHERE ItemNo='9101'").Rows(0).ItemArray))
         Assert.Equal("9101|测试烤鸭|测试烤鸭", p_strFound)
+        Assert.EndsWith("|测试热菜", p_strTypeShown)
     End Sub
+
+    <Fact>
+    Public Sub DuplicateTypeNameAndItemCodeAreRefused()
+        Assert.True(SignIn())
+        NewItem("88", "8801", "测试原名菜")
+        Ui.Messages.Clear()
+        ToastNotification.Messages.Clear()
+        Ui.Run(Sub()
+                   Dim f As New frmItemList
+                   ShowPumped(f)
+                   Answer(Of frmItemTypeEdit)(Sub(d)
+                                                  d.TextBoxX2.Text = "热菜"
+                                                  d.Button1.PerformClick()
+                                                  d.Button2.PerformClick()
+                                              End Sub)
+                   f.ButtonX1.PerformClick()
+                   SelectRow(f.ListView2, "测试类88", 1)
+                   Answer(Of frmItemTypeEdit)(Sub(d) d.Button1.PerformClick())
+                   f.ButtonX2.PerformClick()
+                   Answer(Of frmItemListEdit)(Sub(d)
+                                                  d.TextBoxX1.Text = "0201"
+                                                  d.TextBoxX2.Text = "测试重号菜"
+                                                  d.Button1.PerformClick()
+                                                  d.Button2.PerformClick()
+                                              End Sub)
+                   f.ButtonT1.PerformClick()
+                   f.Close()
+               End Sub)
+        Assert.Equal({"已经存在项目类型名称为 热菜 的信息！"}, ToastNotification.Messages.ToArray())
+        Assert.Contains("已经存在项目编号为:0201或项目名称为:测试重号菜 的信息！", Ui.LastMessage())
+        Assert.Equal(1, CInt(Scalar("SELECT COUNT(*) FROM TCP_Item_Type WHERE TypeName='热菜'")))
+        Assert.Equal(1, CInt(Scalar("SELECT COUNT(*) FROM TCP_Item_Type WHERE TypeName='测试类88'")))
+        Assert.Equal(0, CInt(Scalar("SELECT COUNT(*) FROM TCP_Item_List WHERE ItemName='测试重号菜'")))
+    End Sub
+
     <Fact>
     Public Sub ItemInASetMealCannotBeDeletedAnotherCan()
         Assert.True(SignIn())
@@ -147,17 +193,17 @@ Public Class MenuTests
         Ui.Run(Sub()
                    Dim f As New frmItemProduct
                    ShowPumped(f)
-                   Ui.OnDialog(Of frmItemProductEdit)(Sub(d)
-                                                           d.TextBoxX2.Text = "测试档口"
-                                                           d.Button1.PerformClick()
-                                                       End Sub)
+                   Answer(Of frmItemProductEdit)(Sub(d)
+                                                     d.TextBoxX2.Text = "测试档口"
+                                                     d.Button1.PerformClick()
+                                                 End Sub)
                    f.ButtonX1.PerformClick()
                    SelectRow(f.ListView2, "测试档口")
-                   Ui.OnDialog(Of frmItemTypeSelList)(Sub(d)
-                                                           Row(d.ListView1, "测试类94", 1).Checked = True
-                                                           Row(d.ListView1, "测试类95", 1).Checked = True
-                                                           d.Button2.PerformClick()
-                                                       End Sub)
+                   Answer(Of frmItemTypeSelList)(Sub(d)
+                                                     Row(d.ListView1, "测试类94", 1).Checked = True
+                                                     Row(d.ListView1, "测试类95", 1).Checked = True
+                                                     d.Button2.PerformClick()
+                                                 End Sub)
                    f.ButtonT1.PerformClick()
                    p_strList = String.Join(",", f.ListView1.Items.Cast(Of ListViewItem)().Select(Function(i) i.SubItems(1).Text))
                    f.Close()
@@ -173,77 +219,75 @@ Public Class MenuTests
         Ui.Run(Sub()
                    Dim f As New frmPackage
                    ShowPumped(f)
-                   Ui.OnDialog(Of frmPackageEdit)(
-                       Sub(d) Later(d, Sub()
-                           d.TextBox6.Text = "96"
-                           d.TextBox1.Text = "测试套餐B"
-                           d.Button1.PerformClick()
-                           For Each p_strCode In {"9601", "0301"}
-                               Ui.OnDialog(Of frmPackageItemEdit)(
-                                   Sub(i) Later(i, Sub()
-                                       Ui.OnDialog(Of frmItemSelList)(Sub(s)
-                                                                          s.TextBox1.Text = p_strCode
-                                                                          s.Button0.PerformClick()
-                                                                          s.Button2.PerformClick()
-                                                                      End Sub)
-                                       i.ButtonX1.PerformClick()
-                                       i.TextBoxX6.Text = "2"
-                                       i.Button1.PerformClick()
-                                   End Sub))
-                               d.ButtonX1.PerformClick()
-                           Next
-                           d.Button2.PerformClick()
-                       End Sub))
+                   Answer(Of frmPackageEdit)(Sub(d)
+                                                 d.TextBox6.Text = "96"
+                                                 d.TextBox1.Text = "测试套餐B"
+                                                 d.Button1.PerformClick()
+                                                 For Each p_strCode In {"9601", "0301"}
+                                                     Answer(Of frmPackageItemEdit)(Sub(i)
+                                                                                       Answer(Of frmItemSelList)(Sub(s)
+                                                                                                                     s.TextBox1.Text = p_strCode
+                                                                                                                     s.Button0.PerformClick()
+                                                                                                                     s.Button2.PerformClick()
+                                                                                                                 End Sub)
+                                                                                       i.ButtonX1.PerformClick()
+                                                                                       i.TextBoxX6.Text = "2"
+                                                                                       i.Button1.PerformClick()
+                                                                                   End Sub)
+                                                     d.ButtonX1.PerformClick()
+                                                 Next
+                                                 d.Button2.PerformClick()
+                                             End Sub)
                    f.ButtonX1.PerformClick()
                    f.Close()
                End Sub)
         Assert.Equal("4.000|52.00", String.Join("|", Query("SELECT ItemCount,ItemValue FROM TCP_Package WHERE ItemName='测试套餐B'").Rows(0).ItemArray))
-        Assert.Equal("0301|可乐|2.000,9601|测试主菜|2.000", String.Join(",", Query("SELECT a.ItemNo,a.ItemName,a.ItemCount FROM TCP_Package_List a JOIN TCP_Package b ON a.PListNo=b.ListNo " &
-                                                                             "WHERE b.ItemName='测试套餐B' ORDER BY a.ItemNo").Rows.Cast(Of DataRow)().Select(Function(r) String.Join("|", r.ItemArray))))
+        Assert.Equal("0301|可乐|2.000,9601|测试主菜|2.000", Rows("SELECT a.ItemNo,a.ItemName,a.ItemCount FROM TCP_Package_List a JOIN TCP_Package b ON a.PListNo=b.ListNo " &
+                                                            "WHERE b.ItemName='测试套餐B' ORDER BY a.ItemNo"))
     End Sub
 
     <Fact>
     Public Sub DiscountSchemeGetsRatesPerTypeAndAppliesOnABill()
         Assert.True(SignIn())
         NewItem("97", "9701", "测试折扣菜")
+        Exec("INSERT INTO TCP_Item_List(TypeListNo,ItemNo,ItemName,ItemPrice,RateFlag,OrderFlag) SELECT TypeListNo,'9702','测试不折菜',20,0,1 FROM TCP_Item_List WHERE ItemNo='9701'")
         Dim p_strRates As String = ""
         Ui.Run(Sub()
                    Dim f As New frmRateType
                    ShowPumped(f)
-                   Ui.OnDialog(Of frmRateTypeEdit)(
-                       Sub(d) Later(d, Sub()
-                           d.TextBoxX1.Text = "测试八折"
-                           d.Button1.PerformClick()
-                           SelectRow(d.ListView1, "测试类97", 1)
-                           Ui.OnDialog(Of frmRateTypeEditSub)(Sub(s)
-                                                                  s.TextBoxX2.Text = "80"
-                                                                  s.Button1.PerformClick()
-                                                              End Sub)
-                           d.ButtonX1.PerformClick()
-                           p_strRates = Row(d.ListView1, "测试类97", 1).SubItems(3).Text
-                           d.Button2.PerformClick()
-                       End Sub))
+                   Answer(Of frmRateTypeEdit)(Sub(d)
+                                                  d.TextBoxX1.Text = "测试八折"
+                                                  d.Button1.PerformClick()
+                                                  SelectRow(d.ListView1, "测试类97", 1)
+                                                  Answer(Of frmRateTypeEditSub)(Sub(s)
+                                                                                    s.TextBoxX2.Text = "80"
+                                                                                    s.Button1.PerformClick()
+                                                                                End Sub)
+                                                  d.ButtonX1.PerformClick()
+                                                  p_strRates = Row(d.ListView1, "测试类97", 1).SubItems(3).Text
+                                                  d.Button2.PerformClick()
+                                              End Sub)
                    f.ButtonX1.PerformClick()
                    f.Close()
                    Dim b = OpenBill("V03")
                    OrderByCode(b, "9701")
+                   OrderByCode(b, "9702")
                    b.ButtonB1.PerformClick()
-                   Ui.OnDialog(Of frmBillSetRate)(Sub(s)
-                                                      SelectRow(s.ListView2, "测试八折")
-                                                      s.Button3.PerformClick()
-                                                  End Sub)
+                   Answer(Of frmBillSetRate)(Sub(s)
+                                                 SelectRow(s.ListView2, "测试八折")
+                                                 s.Button3.PerformClick()
+                                             End Sub)
                    b.ButtonB4.PerformClick()
                    b.Dispose()
                End Sub)
         Assert.Equal("80.00%", p_strRates)
-        Assert.Equal("80.00|16.00", String.Join("|", Query("SELECT ItemRate,ItemValue FROM TCP_Bill_Item WHERE ItemNo='9701'").Rows(0).ItemArray))
+        Assert.Equal("9701|80.00|16.00,9702|100.00|20.00", Rows("SELECT ItemNo,ItemRate,ItemValue FROM TCP_Bill_Item WHERE ItemNo LIKE '970%' ORDER BY ItemNo"))
     End Sub
 
     <Fact>
     Public Sub CostCardLineIsAddedOnceAMaterial()
         Assert.True(SignIn())
         Dim p_intItem = NewItem("98", "9801", "测试炒花生")
-        Ui.Messages.Clear()
         ToastNotification.Messages.Clear()
         Ui.Run(Sub()
                    Dim f As New frmItemStockList
@@ -251,23 +295,23 @@ Public Class MenuTests
                    SelectRow(f.ListView2, "测试类98", 1)
                    SelectRow(f.ListView1, "9801")
                    For p_intI = 1 To 2
-                       Ui.OnDialog(Of frmItemStockEdit)(Sub(d) Later(d, Sub()
-                                                             Ui.OnDialog(Of frmItemSelList)(Sub(s)
-                                                                                                SelectRow(s.ListView1, "9002")
-                                                                                                s.Button2.PerformClick()
-                                                                                            End Sub)
-                                                             d.ButtonX1.PerformClick()
-                                                             d.TextBoxX2.Text = "0.2"
-                                                             d.Button1.PerformClick()
-                                                             d.Button2.PerformClick()
-                                                         End Sub))
+                       Answer(Of frmItemStockEdit)(Sub(d)
+                                                       Answer(Of frmItemSelList)(Sub(s)
+                                                                                     SelectRow(s.ListView1, "9002")
+                                                                                     s.Button2.PerformClick()
+                                                                                 End Sub)
+                                                       d.ButtonX1.PerformClick()
+                                                       d.TextBoxX2.Text = "0.2"
+                                                       d.Button1.PerformClick()
+                                                       d.Button2.PerformClick()
+                                                   End Sub)
                        f.ButtonX1.PerformClick()
                    Next
                    Assert.Equal("花生米", Row(f.ListView3, "9002", 1).SubItems(2).Text)
                    f.Close()
                End Sub)
         Assert.Contains("该库存项目已在成本卡中！", ToastNotification.Messages)
-        Assert.Equal("14|0.200", String.Join(",", Query("SELECT SItemListNo,ItemCount FROM TCP_Item_Stock_Item WHERE MListNo=@p0", p_intItem).Rows.Cast(Of DataRow)().Select(Function(r) String.Join("|", r.ItemArray))))
+        Assert.Equal("14|0.200", Rows("SELECT SItemListNo,ItemCount FROM TCP_Item_Stock_Item WHERE MListNo=" & p_intItem))
     End Sub
 
     <Fact>
@@ -278,10 +322,10 @@ Public Class MenuTests
                    Dim f As New frmBasicTypeList
                    ShowPumped(f)
                    f.ComboBox1.Text = "CP付款方式"
-                   Ui.OnDialog(Of frmBasicTypeEdit)(Sub(d)
-                                                         d.TextBoxX3.Text = "测试储值"
-                                                         d.ButtonX1.PerformClick()
-                                                     End Sub)
+                   Answer(Of frmBasicTypeEdit)(Sub(d)
+                                                   d.TextBoxX3.Text = "测试储值"
+                                                   d.ButtonX1.PerformClick()
+                                               End Sub)
                    f.ButtonX1.PerformClick()
                    Assert.NotNull(Row(f.ListView1, "测试储值"))
                    f.Close()
@@ -307,10 +351,10 @@ Public Class MenuTests
                    ShowPumped(f)
                    f.ComboBox1.Text = "项目单位"
                    SelectRow(f.ListView1, "测试盅")
-                   Ui.OnDialog(Of frmBasicTypeEdit)(Sub(d)
-                                                         d.TextBoxX3.Text = "测试煲"
-                                                         d.ButtonX1.PerformClick()
-                                                     End Sub)
+                   Answer(Of frmBasicTypeEdit)(Sub(d)
+                                                   d.TextBoxX3.Text = "测试煲"
+                                                   d.ButtonX1.PerformClick()
+                                               End Sub)
                    f.ButtonX2.PerformClick()
                    f.Close()
                End Sub)
@@ -329,10 +373,10 @@ Public Class MenuTests
                    f.TabControl1.SelectedTabIndex = 1
                    Ui.Pump(200)
                    SelectRow(f.ListView2, "9091")
-                   Ui.OnDialog(Of frmItemSellClearEdit)(Sub(d)
-                                                             d.TextBoxX1.Text = "1"
-                                                             d.Button1.PerformClick()
-                                                         End Sub)
+                   Answer(Of frmItemSellClearEdit)(Sub(d)
+                                                       d.TextBoxX1.Text = "1"
+                                                       d.Button1.PerformClick()
+                                                   End Sub)
                    Ui.Raise(f.ListView2, "OnDoubleClick")
                    Ui.Pump(300)
                    f.Close()
@@ -351,6 +395,25 @@ Public Class MenuTests
                    f.Button5.PerformClick()
                    f.Close()
                End Sub)
-        Assert.Equal("0|0.000", String.Join("|", Query("SELECT SellClearFlag,SellClearCount FROM TCP_Item_List WHERE ItemNo='9091'").Rows(0).ItemArray))
+        Assert.Equal("0|0.000", Rows("SELECT SellClearFlag,SellClearCount FROM TCP_Item_List WHERE ItemNo='9091'"))
+    End Sub
+
+    <Fact>
+    Public Sub SavingMoreThanTheSoldOutCountLeftIsRefused()
+        Assert.True(SignIn())
+        NewItem("89", "8991", "测试余二菜")
+        Exec("UPDATE TCP_Item_List SET SellClearFlag=1,SellClearCount=2 WHERE ItemNo='8991'")
+        Ui.Messages.Clear()
+        Ui.Run(Sub()
+                   Dim b = OpenBill("V01")
+                   For p_intI = 1 To 3
+                       OrderByCode(b, "8991")
+                   Next
+                   b.ButtonB1.PerformClick()
+                   b.Dispose()
+               End Sub)
+        Assert.Contains("菜品：8991|测试余二菜 已沽清不能保存点单！", String.Join(";", Ui.Messages))
+        Assert.Equal("2.000", Scalar("SELECT SellClearCount FROM TCP_Item_List WHERE ItemNo='8991'").ToString)
+        Assert.Equal(0, CInt(Scalar("SELECT COUNT(*) FROM TCP_Bill_Item WHERE ItemNo='8991'")))
     End Sub
 End Class
