@@ -907,7 +907,7 @@ Err_:
 
         intLeavePayCount = intPayCount  '还剩下的可用付款
         ' When vouchers are present, one fewer slot is left for the other payment methods.
-        If strVoucherString.Length > 1 Then intLeavePayCount = intLeavePayCount - 1
+        If strVoucherString.Length > 0 Then intLeavePayCount = intLeavePayCount - 1
         '开始赋值5种项目付款
         intForNum = 0
         intPayItemCount = ListView1.Items.Count
@@ -945,7 +945,7 @@ Err_:
             lngPayValue(intForI) = 0
         Next
         '赋值部分
-        If strVoucherString.Length > 1 Then
+        If strVoucherString.Length > 0 Then
             strVouchers(4) = "电子券"
             lngPayValue(4) = main_ParamList.StringToDouble(TextBoxD1.Text)
         End If

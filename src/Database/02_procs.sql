@@ -198,8 +198,10 @@ BEGIN
   SELECT DListNo, TableNo INTO v_DListNo, v_TableNo FROM TCP_Bill_Inform WHERE Bill_No = p_BillNo;
   SELECT IFNULL(SUM(ItemCount), 0), IFNULL(SUM(ROUND(ItemCount * ItemPrice, 2)), 0), IFNULL(SUM(ItemValue), 0)
     INTO v_Count, v_Value, v_Should FROM TCP_Bill_Item WHERE Bill_No = p_BillNo;
-  SELECT IFNULL(SUM(PayForVal), 0), GROUP_CONCAT(DISTINCT PayForType ORDER BY PayForType SEPARATOR ',')
-    INTO v_Paid, v_Types FROM TCP_Bill_PayFor WHERE Bill_No = p_BillNo AND PayForVal <> 0;
+  -- PrintTemp is what the receipt prints as its payment methods and amounts: 现金:52.00,会员卡:30.00
+  SELECT IFNULL(SUM(v), 0), GROUP_CONCAT(CONCAT(PayForType, ':', v) ORDER BY PayForType SEPARATOR ',')
+    INTO v_Paid, v_Types FROM (SELECT PayForType, SUM(PayForVal) AS v FROM TCP_Bill_PayFor WHERE Bill_No = p_BillNo
+                               GROUP BY PayForType HAVING SUM(PayForVal) <> 0) t;
   IF p_State = 2 THEN
     UPDATE TCP_Bill_Inform
        SET BillState = 2, ReckonTime = NOW(), ReckonMan = IFNULL(p_User, ''), ItemCount = v_Count, ItemValue = v_Value,
