@@ -2,6 +2,8 @@ Partial Public Class frmBillView
     Inherits System.Windows.Forms.Form
 
     Friend WithEvents ListViewA1 As ListViewDoubleBuffered
+    ''' <summary>Set when a saved handover asks the main form for a new login.</summary>
+    Public m_blnReLoginFlag As Boolean
 
 #Region "***操作单据类***"
 
@@ -502,6 +504,12 @@ errHandle:
         f.m_strDefUserName = ""
         f.m_strDefDListNo = "0"
         f.ShowDialog()
+        ' With "交班后自动切换工号" on, a saved handover closes this screen and the main form asks
+        ' for the next login.
+        If f.m_blnUpdateFlag AndAlso main_ParamList.m_blnPayOtherReSetUserNo Then
+            m_blnReLoginFlag = True
+            Me.Close()
+        End If
         f.Dispose()
         f = Nothing
         Exit Sub

@@ -171,6 +171,18 @@ Public Class frmMain
         Dim p_frm As Form = CType(Activator.CreateInstance(Type.GetType("TDepartPos." & p_strFormName)), Form)
         p_frm.ShowDialog(Me)
         Select Case p_strFormName
+            Case "frmBillView"
+                '交班后自动切换工号: 重新登录 (部门与班次), 不登录则退出
+                If CType(p_frm, frmBillView).m_blnReLoginFlag Then
+                    Dim p_frmLogin As New frmLogin
+                    p_frmLogin.m_frmMain = Me
+                    If p_frmLogin.ShowDialog(Me) = DialogResult.OK AndAlso LoadUserDepart() Then
+                        BuildMenu()
+                    Else
+                        Me.BeginInvoke(New MethodInvoker(AddressOf Me.Close))
+                    End If
+                    p_frmLogin.Dispose()
+                End If
             Case "frmConfig"
                 If CType(p_frm, frmConfig).m_blnColorUpdate Then LoadSystemConfigPart()
             Case "frmReSetCurrentChain"

@@ -386,6 +386,9 @@ L2:
     Private Sub ButtonX2_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ButtonX2.Click
         '进入打印阶段
         Me.m_blnStartPrint = True
+        ' Mono's preview control leaves its preview controller on the document, so the printer's
+        ' own controller is set back before printing.
+        PrintDocument1.PrintController = New System.Drawing.Printing.StandardPrintController()
         PrintDocument1.Print()
 
         Me.Close()

@@ -46,13 +46,14 @@ ErrorHand:
 
                 objListItem = New Windows.Forms.ListViewItem
                 objListItem.Text = m_objListView.Items(lngIndex).Text
-                ' The flag column is source sub-item 21 but goes second here, matching the 标识
-                ' header; columns 1 to 20 follow. A source row with fewer than 22 sub-items raises
-                ' an error that ends the fill early.
-                objListItem.SubItems.Add(m_objListView.Items(lngIndex).SubItems(21).Text)
+                ' The flag column is source sub-item 22 but goes second here, matching the 标识
+                ' header; columns 1 to 21 follow, without 付款单号 (17), which this list has no
+                ' header for. A source row with fewer than 23 sub-items raises an error that ends
+                ' the fill early.
+                objListItem.SubItems.Add(m_objListView.Items(lngIndex).SubItems(22).Text)
 
-                For lngI As Integer = 1 To 20
-                    objListItem.SubItems.Add(m_objListView.Items(lngIndex).SubItems(lngI).Text)
+                For lngI As Integer = 1 To 21
+                    If lngI <> 17 Then objListItem.SubItems.Add(m_objListView.Items(lngIndex).SubItems(lngI).Text)
                 Next
 
                 ListView1.Items.Add(objListItem)

@@ -445,7 +445,7 @@ ErrorHandler:
                 frmE.m_blnCheckFlag = False
             End If
             frmE.m_strCheckMan = Trim(CStr(ListView1.SelectedItems(0).SubItems(2).Tag))
-            frmE.m_strRemarks = Trim(ListView1.SelectedItems(0).SubItems(14).Text)
+            frmE.m_strRemarks = Trim(ListView1.SelectedItems(0).SubItems(15).Text)
             frmE.ShowDialog()
             If frmE.m_blnUpdateFlag Then
                 Call RefreshReport()
