@@ -174,7 +174,7 @@ Partial Class frmReckonBackDo
         Me.LabelT1.Font = New System.Drawing.Font("宋体", 10.5!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(134, Byte))
         Me.LabelT1.Location = New System.Drawing.Point(95, 20)
         Me.LabelT1.Name = "LabelT1"
-        Me.LabelT1.Size = New System.Drawing.Size(250, 14)
+        Me.LabelT1.Size = New System.Drawing.Size(250, 18)
         Me.LabelT1.TabIndex = 2
         Me.LabelT1.Text = ""
         '
@@ -194,7 +194,7 @@ Partial Class frmReckonBackDo
         Me.LabelT2.Font = New System.Drawing.Font("宋体", 10.5!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(134, Byte))
         Me.LabelT2.Location = New System.Drawing.Point(95, 48)
         Me.LabelT2.Name = "LabelT2"
-        Me.LabelT2.Size = New System.Drawing.Size(250, 14)
+        Me.LabelT2.Size = New System.Drawing.Size(250, 18)
         Me.LabelT2.TabIndex = 4
         Me.LabelT2.Text = ""
         '
@@ -214,7 +214,7 @@ Partial Class frmReckonBackDo
         Me.LabelT3.Font = New System.Drawing.Font("宋体", 10.5!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(134, Byte))
         Me.LabelT3.Location = New System.Drawing.Point(95, 76)
         Me.LabelT3.Name = "LabelT3"
-        Me.LabelT3.Size = New System.Drawing.Size(250, 14)
+        Me.LabelT3.Size = New System.Drawing.Size(250, 18)
         Me.LabelT3.TabIndex = 6
         Me.LabelT3.Text = ""
         '
