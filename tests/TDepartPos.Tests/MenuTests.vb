@@ -3,7 +3,7 @@ Imports DevComponents.DotNetBar
 ''' <summary>
 ''' Menu master data (issue 12) through the program's own forms: item types and items, kitchen
 ''' points, set meals, discount schemes, cost cards, the dictionary and sold-out counts. The tests
-''' make their own types and items (TypeNo 9x) and open bills on tables V01, V02, V03 and A06.
+''' make their own types and items (TypeNo 9x) and open bills on tables of their own, M01 to M04.
 ''' </summary>
 Public Class MenuTests
 
@@ -35,6 +35,8 @@ Public Class MenuTests
 
     ''' <summary>Opens a new bill on the table the way the table board does and saves its header.</summary>
     Private Shared Function OpenBill(ByVal p_strTableNo As String) As frmBillEdit
+        mdlDataBase.RunCommSql("INSERT INTO TCP_Table_Inform (TypeListNo, TableNo, TableName, TableState, Remarks, ManCount) SELECT 1,@p0,@p0,0,'',4 FROM DUAL " &
+                   "WHERE NOT EXISTS (SELECT 1 FROM TCP_Table_Inform WHERE TableNo=@p0)", True, False, False, p_strTableNo)
         Dim p_frm As New frmBillEdit
         p_frm.m_blnIsNewFlag = True
         p_frm.m_blnReadOnly = False
@@ -108,7 +110,7 @@ Public Class MenuTests
                                               End Sub)
                    f.ButtonT2.PerformClick()
                    f.Close()
-                   Dim b = OpenBill("A06")
+                   Dim b = OpenBill("M01")
                    b.ItemView1.TextBox1.Text = "CSKY"
                    Ui.Pump(100)
                    Dim p_strName As String = "", p_strUnit As String = "", p_strType As String = ""
@@ -269,7 +271,7 @@ Public Class MenuTests
                                               End Sub)
                    f.ButtonX1.PerformClick()
                    f.Close()
-                   Dim b = OpenBill("V03")
+                   Dim b = OpenBill("M02")
                    OrderByCode(b, "9701")
                    OrderByCode(b, "9702")
                    b.ButtonB1.PerformClick()
@@ -380,7 +382,7 @@ Public Class MenuTests
                    Ui.Raise(f.ListView2, "OnDoubleClick")
                    Ui.Pump(300)
                    f.Close()
-                   Dim b = OpenBill("V02")
+                   Dim b = OpenBill("M03")
                    OrderByCode(b, "9091")
                    b.ButtonB1.PerformClick()
                    OrderByCode(b, "9091")
@@ -405,7 +407,7 @@ Public Class MenuTests
         Exec("UPDATE TCP_Item_List SET SellClearFlag=1,SellClearCount=2 WHERE ItemNo='8991'")
         Ui.Messages.Clear()
         Ui.Run(Sub()
-                   Dim b = OpenBill("V01")
+                   Dim b = OpenBill("M04")
                    For p_intI = 1 To 3
                        OrderByCode(b, "8991")
                    Next

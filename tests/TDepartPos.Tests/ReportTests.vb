@@ -300,7 +300,7 @@ Public Class ReportTests
                       "合计:|3|9|11|182|0|182|1|181|6|20.11|60.33|"}, p_byWaiter)
         Assert.Equal(4, p_byBill.Count)
         Assert.Contains("王强|", p_byBill(1))
-        Assert.EndsWith("|3|36|0|36|1|35|0|中餐厅|信用卡", p_byBill(1))
+        Assert.EndsWith("|3|36|0|36|1|35|0|中餐厅|信用卡:35.00", p_byBill(1))
         Assert.Equal("合计:|||||11|182|0|182|1|181|6||", p_byBill.Last())
         Assert.Matches("信用卡", p_strText)
     End Sub
