@@ -402,13 +402,13 @@ errdeal:
                                     Dim l_blnTimeFlag As Boolean = False
                                     Dim l_blnPriceFlag As Boolean = False
                                     If Not (IsDBNull(mds.Tables(0).Rows(l_intRows).Item("RateFlag"))) Then
-                                        If (mds.Tables(0).Rows(l_intRows).Item("RateFlag") = True) Then l_blnRateFlag = True
+                                        If (mds.Tables(0).Rows(l_intRows).Item("RateFlag") > 0) Then l_blnRateFlag = True
                                     End If
                                     If Not (IsDBNull(mds.Tables(0).Rows(l_intRows).Item("TimeFlag"))) Then
-                                        If (mds.Tables(0).Rows(l_intRows).Item("TimeFlag") = True) Then l_blnTimeFlag = True
+                                        If (mds.Tables(0).Rows(l_intRows).Item("TimeFlag") > 0) Then l_blnTimeFlag = True
                                     End If
                                     If Not (IsDBNull(mds.Tables(0).Rows(l_intRows).Item("PriceFlag"))) Then
-                                        If (mds.Tables(0).Rows(l_intRows).Item("PriceFlag") = True) Then l_blnPriceFlag = True
+                                        If (mds.Tables(0).Rows(l_intRows).Item("PriceFlag") > 0) Then l_blnPriceFlag = True
                                     End If
 
                                     Dim l_strTypeListNo As String
