@@ -187,7 +187,7 @@ L0:
                         Else
                             fltItemRate = 100       '普通菜品费率默认100%
                         End If
-                        strItemReMark = Trim(Me.ListView1.Items(intIndex).SubItems(8).Text)
+                        strItemReMark = Trim(Me.ListView1.Items(intIndex).SubItems(9).Text)
                         strFreeFlag = Trim(CType(Me.ListView1.Items(intIndex).SubItems(8).Tag, String))
                         strPrFlag = Trim(CType(Me.ListView1.Items(intIndex).SubItems(9).Tag, String))
                         If Trim(Me.ListView1.Items(intIndex).SubItems(10).Text) = "1" Then

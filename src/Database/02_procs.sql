@@ -334,18 +334,25 @@ BEGIN
 END //
 
 -- Makes a saved line free (免单): price to FreePrice, price and value 0, logged in TCP_Item_Free_List.
+-- A line marked free before it was saved comes in at price 0; its menu price is the one given away.
 CREATE OR REPLACE PROCEDURE TCP_BillFreeItem(IN p_ListNo INT, IN p_User VARCHAR(50), IN p_Remarks VARCHAR(200))
 BEGIN
+  DECLARE v_Price DECIMAL(18,2) DEFAULT NULL;
   DECLARE EXIT HANDLER FOR SQLEXCEPTION BEGIN ROLLBACK; RESIGNAL; END;
   START TRANSACTION;
-  INSERT INTO TCP_Item_Free_List (DListNo, Bill_No, TableNo, RunName, ItemNo, ItemName, ItemSpell, ItemType, ItemUnite,
-         ItemPrice, ItemCount, FreeMan, FreeTime, Remarks, TradeMan, TradeTime)
-  SELECT b.DListNo, b.Bill_No, b.TableNo, b.RunName, i.ItemNo, i.ItemName, i.ItemSpell, i.ItemType, i.ItemUnite,
-         i.ItemPrice, i.ItemCount, IFNULL(p_User, ''), NOW(), LEFT(IFNULL(p_Remarks, ''), 200), i.TradeMan, i.TradeTime
+  SELECT IF(i.ItemPrice <> 0, i.ItemPrice,
+            IFNULL((SELECT a.ItemPrice FROM TCP_Item_List a JOIN TCP_Item_Type t ON a.TypeListNo = t.ListNo
+                     WHERE a.ItemNo = i.ItemNo AND t.DListNo = b.DListNo ORDER BY a.OrderFlag DESC, a.ListNo LIMIT 1), 0))
+    INTO v_Price
     FROM TCP_Bill_Item i JOIN TCP_Bill_Inform b ON b.Bill_No = i.Bill_No
-   WHERE i.ListNo = p_ListNo AND i.ItemPrice <> 0 AND b.BillState IN (1, 9);
-  IF ROW_COUNT() > 0 THEN
-    UPDATE TCP_Bill_Item SET FreePrice = ItemPrice, ItemPrice = 0, ItemValue = 0 WHERE ListNo = p_ListNo;
+   WHERE i.ListNo = p_ListNo AND i.FreePrice = 0 AND b.BillState IN (1, 9) FOR UPDATE;
+  IF v_Price IS NOT NULL THEN
+    INSERT INTO TCP_Item_Free_List (DListNo, Bill_No, TableNo, RunName, ItemNo, ItemName, ItemSpell, ItemType, ItemUnite,
+           ItemPrice, ItemCount, FreeMan, FreeTime, Remarks, TradeMan, TradeTime)
+    SELECT b.DListNo, b.Bill_No, b.TableNo, b.RunName, i.ItemNo, i.ItemName, i.ItemSpell, i.ItemType, i.ItemUnite,
+           v_Price, i.ItemCount, IFNULL(p_User, ''), NOW(), LEFT(IFNULL(p_Remarks, ''), 200), i.TradeMan, i.TradeTime
+      FROM TCP_Bill_Item i JOIN TCP_Bill_Inform b ON b.Bill_No = i.Bill_No WHERE i.ListNo = p_ListNo;
+    UPDATE TCP_Bill_Item SET FreePrice = v_Price, ItemPrice = 0, ItemValue = 0 WHERE ListNo = p_ListNo;
   END IF;
   COMMIT;
 END //

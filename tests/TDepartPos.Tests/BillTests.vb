@@ -167,11 +167,11 @@ Public Class BillTests
         ClickDone()
         Ui.Run(Sub() p_board.Close())
         Dim p_strBill = CStr(Scalar("SELECT Bill_No FROM TCP_Bill_Inform WHERE TableNo='A01' AND BillState=1"))
-        Dim p_lines = Query("SELECT ItemNo,ItemName,ItemCount,ItemPrice,PrintFlag FROM TCP_Bill_Item WHERE Bill_No=@p0 ORDER BY ItemNo", p_strBill)
+        Dim p_lines = Query("SELECT ItemNo,ItemName,ItemSpell,ItemPrice,PrintFlag FROM TCP_Bill_Item WHERE Bill_No=@p0 ORDER BY ItemNo", p_strBill)
         Assert.Equal(p_intIdle, p_intColorBefore)
         Assert.Equal(p_intUsed, p_intColorAfter)
-        Assert.Equal({"00000|酸辣汤|12.00", "0201|宫保鸡丁|38.00", "0202|鱼香肉丝|32.00"},
-                     p_lines.Rows.Cast(Of DataRow)().Select(Function(r) r("ItemNo") & "|" & r("ItemName") & "|" & r("ItemPrice")).ToArray())
+        Assert.Equal({"00000|酸辣汤|SLT|12.00", "0201|宫保鸡丁|GBJD|38.00", "0202|鱼香肉丝|YXRS|32.00"},
+                     p_lines.Rows.Cast(Of DataRow)().Select(Function(r) r("ItemNo") & "|" & r("ItemName") & "|" & r("ItemSpell") & "|" & r("ItemPrice")).ToArray())
         Assert.All(p_lines.Rows.Cast(Of DataRow)(), Sub(r) Assert.Equal(2, CInt(r("PrintFlag"))))
         Assert.Equal(1, CInt(Scalar("SELECT TableState FROM TCP_Table_Inform WHERE TableNo='A01'")))
         Assert.Equal(3L, CLng(Scalar("SELECT COUNT(DISTINCT IListNo) FROM TCP_Product_Print_List WHERE Bill_No=@p0 AND PrintState=0", p_strBill)))
@@ -309,6 +309,31 @@ Public Class BillTests
         Dim p_row = Row(p_intLine)
         Assert.Equal("0.00|0.00|18.00", p_row("ItemPrice") & "|" & p_row("ItemValue") & "|" & p_row("FreePrice"))
         Assert.Equal("老顾客赠送", CStr(Scalar("SELECT Remarks FROM TCP_Item_Free_List WHERE Bill_No=@p0 AND ItemNo='0101' ORDER BY ListNo DESC", p_strBill)))
+    End Sub
+
+    <Fact>
+    Public Sub DishFreedBeforeSavingIsLoggedAtItsPrice()
+        Assert.True(SignIn())
+        Dim p_strBill = OpenBill("A03")
+        Dim p_edit = Editor(p_strBill, "A03")
+        Ui.Run(Sub()
+                   Dim p_dish = p_edit.ItemView1.ViewPanel.Controls.Cast(Of ItemSuit)().First(Function(s) s.Visible AndAlso s.m_strItemNo = "0102")
+                   Ui.Raise(p_dish, "OnMouseDown", New MouseEventArgs(MouseButtons.Left, 1, 5, 5, 0))
+                   Dim p_line = p_edit.BillView1.ViewPanel.Controls.Cast(Of BillItem)().First(Function(b) b.Visible AndAlso b.m_strListNo = "0")
+                   Ui.Raise(p_line, "OnMouseDown", New MouseEventArgs(MouseButtons.Left, 1, 5, 5, 0))
+                   Ui.Raise(p_line, "OnClick")
+                   Ui.OnDialog(Of frmSendPrintMsg)(Sub(f)
+                                                       f.ListView1.Items.Cast(Of ListViewItem)().First(Function(i) i.Text = "上菜慢补偿").Checked = True
+                                                       f.Button1.PerformClick()
+                                                   End Sub)
+                   p_edit.BillItemEdit1.ButtonM1.PerformClick()
+                   p_edit.BillItemEdit1.Button6.PerformClick()
+                   p_edit.ButtonB1.PerformClick()
+                   p_edit.Close()
+               End Sub)
+        Dim p_row = Query("SELECT ItemPrice,FreePrice FROM TCP_Bill_Item WHERE Bill_No=@p0 AND ItemNo='0102' ORDER BY ListNo DESC", p_strBill).Rows(0)
+        Assert.Equal("0.00|16.00", p_row("ItemPrice") & "|" & p_row("FreePrice"))
+        Assert.Equal("16.00|上菜慢补偿", Scalar("SELECT CONCAT(ItemPrice,'|',Remarks) FROM TCP_Item_Free_List WHERE Bill_No=@p0 AND ItemNo='0102' ORDER BY ListNo DESC", p_strBill))
     End Sub
 
     <Fact>
@@ -611,6 +636,39 @@ Public Class BillTests
                End Sub)
         Assert.Equal("100", p_strFact)
         Assert.Equal(Math.Round(CDbl(p_strDue) - 100, 2), CDbl(p_strOff))
+    End Sub
+
+    <Fact>
+    Public Sub CheckoutStopsRunningTimersBeforeTakingPayment()
+        Assert.True(SignIn())
+        Dim p_strBill = OpenBill("A03")
+        Dim p_intLine = AddLine(p_strBill, "0501", 1)
+        Exec("UPDATE TCP_Bill_Item SET TradeTime=DATE_SUB(NOW(), INTERVAL 200 MINUTE) WHERE ListNo=@p0", p_intLine)
+        Dim p_edit = Editor(p_strBill, "A03")
+        Ui.Run(Sub()
+                   p_edit.ButtonB5.PerformClick()
+                   p_edit.Close()
+               End Sub)
+        Assert.Equal(2, CInt(Row(p_intLine)("TimeFlag")))
+        Assert.Equal(105D, CDec(Row(p_intLine)("ItemPrice")))
+        Assert.Contains(Ui.Messages, Function(m) m.Contains("金额有变化请确认收款金额"))
+    End Sub
+
+    <Fact>
+    Public Sub InUseTableWithoutABillIsSetFree()
+        Assert.True(SignIn())
+        Dim p_strTable = CStr(Scalar("SELECT a.TableNo FROM TCP_Table_Inform a WHERE a.TypeListNo=1 AND a.TableState=0 AND NOT EXISTS (SELECT 1 FROM TCP_Bill_Inform e WHERE e.TableNo=a.TableNo AND e.BillState<2) ORDER BY a.TableNo DESC"))
+        Exec("UPDATE TCP_Table_Inform SET TableState=1 WHERE TableNo=@p0", p_strTable)
+        Dim p_board = Board()
+        Dim p_strState As String = ""
+        Ui.Run(Sub()
+                   p_strState = Tile(p_board, p_strTable).m_strRoomState
+                   ClickTile(p_board, p_strTable)
+                   p_board.Close()
+               End Sub)
+        Assert.Equal("使用", p_strState)
+        Assert.Contains(Ui.Messages, Function(m) m.Contains("无订单信息，是否将该桌台更改为空闲状态"))
+        Assert.Equal(0, CInt(Scalar("SELECT TableState FROM TCP_Table_Inform WHERE TableNo=@p0", p_strTable)))
     End Sub
 
 End Class
