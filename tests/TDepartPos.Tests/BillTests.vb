@@ -2,8 +2,9 @@ Imports TDepartPos.mdlPublic
 
 ''' <summary>
 ''' Table board and bill editor (issues 7 and 8). Uses the 大厅 tables A01-A06 only: A01 for the
-''' board test, A02 and A03 for bills that several tests add their own lines to, A04/A05 for the
-''' move and A06 for the merge (into A02's bill).
+''' board test, A02 and A03 for bills that several tests add their own lines to, A04 for clearing a
+''' table and as the move source, A05 as the move target, A06 merged into A02's bill; the bill-less
+''' table test borrows a free one of them and leaves it free.
 ''' </summary>
 Public Class BillTests
 
@@ -122,14 +123,9 @@ Public Class BillTests
         Assert.True(SignIn())
         Dim p_intIdle = CInt(Scalar("SELECT State_Color FROM TCP_Table_State WHERE State_Name='空闲'"))
         Dim p_intUsed = CInt(Scalar("SELECT State_Color FROM TCP_Table_State WHERE State_Name='使用'"))
-        Dim p_board As frmBillView = Nothing
+        Dim p_board = Board()
         Dim p_intColorBefore, p_intColorAfter As Integer
-        Ui.Run(Sub()
-                   p_board = New frmBillView
-                   p_board.Show()
-                   Ui.Pump(300)
-                   p_intColorBefore = Tile(p_board, "A01").BackColor.ToArgb()
-               End Sub)
+        Ui.Run(Sub() p_intColorBefore = Tile(p_board, "A01").BackColor.ToArgb())
         Dim p_edit = ClickTileFor(Of frmBillEdit)(p_board, "A01")
         Ui.Run(Sub()
                    p_edit.ButtonA1.PerformClick()
