@@ -667,4 +667,25 @@ Public Class BillTests
         Assert.Equal(0, CInt(Scalar("SELECT TableState FROM TCP_Table_Inform WHERE TableNo=@p0", p_strTable)))
     End Sub
 
+    <Fact>
+    Public Sub BookedTableIsSeatedFromItsBookingBill()
+        Assert.True(SignIn())
+        Dim p_strTable = CStr(Scalar("SELECT a.TableNo FROM TCP_Table_Inform a WHERE a.TypeListNo=1 AND a.TableState=0 AND NOT EXISTS (SELECT 1 FROM TCP_Bill_Inform e WHERE e.TableNo=a.TableNo AND e.BillState<2) ORDER BY a.TableNo DESC"))
+        Dim p_board = Board()
+        Dim p_edit = ClickTileFor(Of frmBillEdit)(p_board, p_strTable)
+        Ui.Run(Sub() p_edit.ButtonA3.PerformClick())
+        ClickDone()
+        Dim p_strBooked As String = ""
+        Ui.Run(Sub() p_strBooked = Tile(p_board, p_strTable).m_strRoomState)
+        Dim p_book = ClickTileFor(Of frmBillEditBook)(p_board, p_strTable)
+        Ui.Run(Sub() p_book.ButtonA2.PerformClick())
+        ClickDone()
+        Ui.Run(Sub() p_board.Close())
+        Dim p_strBill = CStr(Scalar("SELECT Bill_No FROM TCP_Bill_Inform WHERE TableNo=@p0 AND BillState=1", p_strTable))
+        Dim p_intState = CInt(Scalar("SELECT TableState FROM TCP_Table_Inform WHERE TableNo=@p0", p_strTable))
+        Exec("CALL TCP_BillCancelDo(@p0,'管理员')", p_strBill)
+        Assert.Equal("预订", p_strBooked)
+        Assert.Equal(1, p_intState)
+    End Sub
+
 End Class
