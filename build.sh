@@ -12,4 +12,4 @@ bash stubs/SqlServer/start-db.sh --fresh
 bash stubs/Printer/setup-printer.sh
 RUNNER="$(ls -d "${NUGET_PACKAGES:-$HOME/.nuget/packages}"/xunit.runner.console/2.9.3/tools/net4*/ | sort | tail -1)xunit.console.exe"
 export LANG=zh_CN.UTF-8 LC_ALL=zh_CN.UTF-8 MONO_IOMAP=all
-xvfb-run -a -s "-screen 0 1280x1024x24" mono "$RUNNER" tests/TDepartPos.Tests/bin/Release/net48/TDepartPos.Tests.dll -noshadow -parallel none "${@:2}"
+timeout 2400 xvfb-run -a -s "-screen 0 1280x1024x24" mono "$RUNNER" tests/TDepartPos.Tests/bin/Release/net48/TDepartPos.Tests.dll -noshadow -parallel none "${@:2}"

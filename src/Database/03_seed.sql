@@ -274,8 +274,8 @@ INSERT INTO TCP_All_Printer (DListNo, PrinterName, PrinterType) VALUES
 -- WeChat orders from the web shop, not completed: two unpaid on A05 and A06, one accepted on V03
 INSERT INTO WX_Bill_Inform (Bill_No, BillState, ItemCount, ItemValue, SendOutTime, SendOutMan, ReceiveTel, ReceiveMan,
                             ReceiveAddr, TableNo, ManCount) VALUES
-  ('WX2026010100001', 0, 3, 42.00, NULL, '', '13900000001', '陈先生', '', 'A05', 2),
-  ('WX2026010100002', 0, 3, 44.00, NULL, '', '13900000002', '刘女士', '', 'A06', 3),
+  ('WX2026010100001', 0, 3, 42.00, NULL, '', '13900000001', '陈先生', '', 'K03', 2),
+  ('WX2026010100002', 0, 3, 44.00, NULL, '', '13900000002', '刘女士', '', 'K04', 3),
   ('WX2026010100003', 2, 2, 40.00, '2026-01-01 12:05:00', '收银员', '13900000003', '周先生', '', 'V03', 4);
 
 INSERT INTO WX_Bill_Item (Bill_No, Item_No, Item_Name, wxitemtype, Item_Unite, Item_Price, Item_Count, Remarks) VALUES

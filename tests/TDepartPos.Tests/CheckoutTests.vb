@@ -5,7 +5,7 @@ Imports TDepartPos.mdlPublic
 ''' <summary>
 ''' Checkout (issue 9): bills are opened as frmBillEdit saves them (TCP_SaveBillMain, then
 ''' SaveItemToBill), then settled from frmBillEdit's 结账 button through frmReckon and its dialogs.
-''' Tables used: V03 梅花厅 and A06 大厅6号; each test leaves its table free again.
+''' Tables used: C03 and C06, its own; each test leaves its table free again.
 ''' </summary>
 Public Class CheckoutTests
 
@@ -13,6 +13,7 @@ Public Class CheckoutTests
     Private Shared Function OpenBill(ByVal p_strTable As String, ParamArray p_objItems() As Object) As String
         Dim p_strBillNo As String = ""
         Assert.True(SignIn())
+        EnsureTable(p_strTable)
         Ui.Run(Sub()
                    Dim p_ds = GetDateSet("EXECUTE TCP_SaveBillMain @p0,@p1,@p2,@p3,2,'','','',0,'','',''", True, False,
                                          CInt(main_ParamList.m_SelDepartName.m_strSelDepartListNo), p_strTable,
@@ -85,9 +86,9 @@ Public Class CheckoutTests
 
     <Fact>
     Public Sub CashWithChange()
-        Dim p_strBillNo = OpenBill("V03", "0201", 38, 2, "0301", 6, 1)
+        Dim p_strBillNo = OpenBill("C03", "0201", 38, 2, "0301", 6, 1)
         Dim p_strChange As String = ""
-        Checkout(p_strBillNo, "V03", Sub(r)
+        Checkout(p_strBillNo, "C03", Sub(r)
                                          r.TextBoxP1.Text = "100"
                                          p_strChange = r.TextBoxP2.Text
                                          r.Button1.PerformClick()
@@ -97,13 +98,13 @@ Public Class CheckoutTests
         Assert.Equal(2, CInt(p_row("BillState")))
         Assert.Equal(82D, CDec(p_row("FactValue")))
         Assert.Equal(82D, Paid(p_strBillNo, "现金"))
-        Assert.Equal(0, CInt(Scalar("SELECT TableState FROM TCP_Table_Inform WHERE TableNo='V03'")))
+        Assert.Equal(0, CInt(Scalar("SELECT TableState FROM TCP_Table_Inform WHERE TableNo='C03'")))
     End Sub
 
     <Fact>
     Public Sub TwoMethods()
-        Dim p_strBillNo = OpenBill("V03", "0201", 38, 2, "0301", 6, 1)
-        Checkout(p_strBillNo, "V03", Sub(r)
+        Dim p_strBillNo = OpenBill("C03", "0201", 38, 2, "0301", 6, 1)
+        Checkout(p_strBillNo, "C03", Sub(r)
                                          PayRow(r, 1, "50")
                                          r.Button1.PerformClick()
                                      End Sub)
@@ -114,14 +115,14 @@ Public Class CheckoutTests
 
     <Fact>
     Public Sub MemberCard()
-        Dim p_strBillNo = OpenBill("V03", "0201", 38, 2, "0301", 6, 1)
+        Dim p_strBillNo = OpenBill("C03", "0201", 38, 2, "0301", 6, 1)
         Dim p_decBefore = CDec(Scalar("SELECT VIP_LiftSum FROM VIP_Main WHERE VIP_No='V000001'"))
         Ui.OnDialog(Of frmVIPReadCard)(Sub(c)
                                            c.TextBoxX1.Text = "88880001"
                                            c.Button1.PerformClick()
                                        End Sub)
         Ui.OnDialog(Of frmVIPReadInform)(Sub(i) i.Button1.PerformClick())
-        Checkout(p_strBillNo, "V03", Sub(r)
+        Checkout(p_strBillNo, "C03", Sub(r)
                                          PayRow(r, 3, "82")
                                          r.Button1.PerformClick()
                                      End Sub)
@@ -132,7 +133,7 @@ Public Class CheckoutTests
 
     <Fact>
     Public Sub OnAccountChecksPassword()
-        Dim p_strBillNo = OpenBill("V03", "0201", 38, 2, "0301", 6, 1)
+        Dim p_strBillNo = OpenBill("C03", "0201", 38, 2, "0301", 6, 1)
         Ui.Run(Sub() RunCommSql("INSERT INTO TR_Custom_Inform (Chain_No,CustomNo,CustomName,CustomType,HangLimit,HangSumAll,HangFlag,CustomPswd,Remarks) " &
               "SELECT '0001','C901','结账测试单位','协议单位',1000,0,1,'8888','' FROM DUAL WHERE NOT EXISTS (SELECT 1 FROM TR_Custom_Inform WHERE CustomNo='C901')", True, False, False))
         Dim p_strFirst As String = ""
@@ -149,7 +150,7 @@ Public Class CheckoutTests
                                                    c.Button1.PerformClick()
                                                    If c.Visible Then p_strFirst = LastToast() : c.Close()
                                                End Sub)
-            Checkout(p_strBillNo, "V03", Sub(r)
+            Checkout(p_strBillNo, "C03", Sub(r)
                                              PayRow(r, 2, "82")
                                              r.Button1.PerformClick()
                                          End Sub)
@@ -163,8 +164,8 @@ Public Class CheckoutTests
 
     <Fact>
     Public Sub Voucher()
-        Dim p_strBillNo = OpenBill("V03", "0201", 38, 2, "0301", 6, 1)
-        Checkout(p_strBillNo, "V03", Sub(r)
+        Dim p_strBillNo = OpenBill("C03", "0201", 38, 2, "0301", 6, 1)
+        Checkout(p_strBillNo, "C03", Sub(r)
                                          Ui.OnDialog(Of frmVoucherPayFor)(Sub(v)
                                                                               v.TextBoxX1.Text = "DY0001"
                                                                               v.ButtonX1.PerformClick()
@@ -181,10 +182,10 @@ Public Class CheckoutTests
 
     <Fact>
     Public Sub ChargedToRoom()
-        Dim p_strBillNo = OpenBill("V03", "0201", 38, 2, "0301", 6, 1)
+        Dim p_strBillNo = OpenBill("C03", "0201", 38, 2, "0301", 6, 1)
         main_ParamList.m_blnLockHaveUsed = True
         Try
-            Checkout(p_strBillNo, "V03", Sub(r)
+            Checkout(p_strBillNo, "C03", Sub(r)
                                              Ui.OnDialog(Of frmRoomReader)(Sub(c)
                                                                                c.TextBoxX1.Text = "8201"
                                                                                c.Button1.PerformClick()
@@ -202,10 +203,10 @@ Public Class CheckoutTests
 
     <Fact>
     Public Sub SuspendAndReopen()
-        Dim p_strBillNo = OpenBill("A06", "0102", 16, 1)
-        Checkout(p_strBillNo, "A06", Sub(r) r.Button7.PerformClick())
+        Dim p_strBillNo = OpenBill("C06", "0102", 16, 1)
+        Checkout(p_strBillNo, "C06", Sub(r) r.Button7.PerformClick())
         Assert.Equal(9, CInt(Bill(p_strBillNo)("BillState")))
-        Assert.Equal(0, CInt(Scalar("SELECT TableState FROM TCP_Table_Inform WHERE TableNo='A06'")))
+        Assert.Equal(0, CInt(Scalar("SELECT TableState FROM TCP_Table_Inform WHERE TableNo='C06'")))
         ' Reopened from the cashier screen's list of suspended bills, then settled.
         Ui.OnDialog(Of frmBillEdit)(Sub(f) Later(f, Sub()
                                                         Ui.OnDialog(Of frmReckon)(Sub(r) Later(r, Sub() r.Button1.PerformClick()))
@@ -228,9 +229,9 @@ Public Class CheckoutTests
 
     <Fact>
     Public Sub ReceiptPrintsItemsAndTotals()
-        Dim p_strBillNo = OpenBill("V03", "0201", 38, 2, "0301", 6, 1)
+        Dim p_strBillNo = OpenBill("C03", "0201", 38, 2, "0301", 6, 1)
         Dim p_datStart = Date.Now.AddSeconds(-1)
-        Checkout(p_strBillNo, "V03", Sub(r) r.Button1.PerformClick(), Sub(p) p.Button1.PerformClick())
+        Checkout(p_strBillNo, "C03", Sub(r) r.Button1.PerformClick(), Sub(p) p.Button1.PerformClick())
         Dim p_strText As String = ""
         For i As Integer = 1 To 60
             For Each p_strPdf In IO.Directory.GetFiles("/var/spool/cups-pdf/out", "*.pdf").Where(Function(s) IO.File.GetLastWriteTime(s) >= p_datStart).OrderByDescending(Function(s) IO.File.GetLastWriteTime(s))
@@ -250,15 +251,15 @@ Public Class CheckoutTests
 
     <Fact>
     Public Sub ScanPayReportsNoPayment()
-        Dim p_strBillNo = OpenBill("V03", "0201", 38, 1)
-        Checkout(p_strBillNo, "V03", Sub(r) r.Button3.PerformClick())
+        Dim p_strBillNo = OpenBill("C03", "0201", 38, 1)
+        Checkout(p_strBillNo, "C03", Sub(r) r.Button3.PerformClick())
         Assert.Contains("未找到支付服务系统", Ui.LastMessage())
         Assert.Equal(1, CInt(Bill(p_strBillNo)("BillState")))
         Assert.Equal(0D, Paid(p_strBillNo, "扫码支付"))
         ' A payment the service reports as made settles the bill through the 19-value call.
         PayService.ScanPayService.SetTestPaid(True)
         Try
-            Checkout(p_strBillNo, "V03", Sub(r) r.Button3.PerformClick())
+            Checkout(p_strBillNo, "C03", Sub(r) r.Button3.PerformClick())
         Finally
             PayService.ScanPayService.SetTestPaid(False)
         End Try
@@ -269,9 +270,9 @@ Public Class CheckoutTests
 
     <Fact>
     Public Sub OverpaidOrEmptyPaymentIsRefused()
-        Dim p_strBillNo = OpenBill("V03", "0201", 38, 2, "0301", 6, 1)
+        Dim p_strBillNo = OpenBill("C03", "0201", 38, 2, "0301", 6, 1)
         Dim p_lstToasts As New List(Of String)
-        Checkout(p_strBillNo, "V03", Sub(r)
+        Checkout(p_strBillNo, "C03", Sub(r)
                                          PayRow(r, 0, "100")
                                          r.Button1.PerformClick()
                                          p_lstToasts.Add(LastToast())
@@ -282,16 +283,16 @@ Public Class CheckoutTests
         Assert.Equal({"本次应付金额,未分配完成！不能继续结账！", "本次应付金额,未分配完成！不能继续结账！"}, p_lstToasts.ToArray())
         Assert.Equal(1, CInt(Bill(p_strBillNo)("BillState")))
         Assert.Equal(0, CInt(Scalar("SELECT COUNT(*) FROM TCP_Bill_PayFor WHERE Bill_No=@p0", p_strBillNo)))
-        Checkout(p_strBillNo, "V03", Sub(r) r.Button1.PerformClick())
+        Checkout(p_strBillNo, "C03", Sub(r) r.Button1.PerformClick())
     End Sub
 
     <Fact>
     Public Sub CardAndAccountDepositsAreTakenOffTheCheckout()
-        Dim p_strBillNo = OpenBill("V03", "0201", 38, 2, "0301", 6, 1)
+        Dim p_strBillNo = OpenBill("C03", "0201", 38, 2, "0301", 6, 1)
         Dim p_decCard = CDec(Scalar("SELECT VIP_LiftSum FROM VIP_Main WHERE VIP_No='V000001'"))
         Dim p_decDebt = CDec(Scalar("SELECT HangSumAll FROM TR_Custom_Inform WHERE CustomNo='C001'"))
         Dim p_strHadPaid As String = ""
-        Checkout(p_strBillNo, "V03", Sub(r)
+        Checkout(p_strBillNo, "C03", Sub(r)
                                          p_strHadPaid = r.TextBox3.Text
                                          r.Button1.PerformClick()
                                      End Sub,
@@ -331,14 +332,14 @@ Public Class CheckoutTests
 
     <Fact>
     Public Sub CardButtonChargesMemberPrices()
-        Dim p_strBillNo = OpenBill("V03", "0201", 38, 2, "0301", 6, 1)
+        Dim p_strBillNo = OpenBill("C03", "0201", 38, 2, "0301", 6, 1)
         Dim p_decBefore = CDec(Scalar("SELECT VIP_LiftSum FROM VIP_Main WHERE VIP_No='V000001'"))
         Ui.OnDialog(Of frmVIPReadCard)(Sub(c)
                                            c.TextBoxX1.Text = "88880001"
                                            c.Button1.PerformClick()
                                        End Sub)
         Ui.OnDialog(Of frmVIPReadInform)(Sub(i) i.Button1.PerformClick())
-        Checkout(p_strBillNo, "V03", Nothing, p_edit:=Sub(f) f.ButtonB7.PerformClick())
+        Checkout(p_strBillNo, "C03", Nothing, p_edit:=Sub(f) f.ButtonB7.PerformClick())
         ' 宫保鸡丁 costs 35.00 for the 金卡会员 type (ItemPriceV1, department PriceVipType1).
         Assert.Equal(2, CInt(Bill(p_strBillNo)("BillState")))
         Assert.Equal(76D, Paid(p_strBillNo, "会员卡"))
@@ -347,7 +348,7 @@ Public Class CheckoutTests
 
     <Fact>
     Public Sub CardWithTooLowBalanceIsRefused()
-        Dim p_strBillNo = OpenBill("V03", "0204", 68, 8)
+        Dim p_strBillNo = OpenBill("C03", "0204", 68, 8)
         Dim p_strToast As String = ""
         Ui.OnDialog(Of frmVIPReadCard)(Sub(c)
                                            c.TextBoxX1.Text = "88880001"
@@ -358,19 +359,19 @@ Public Class CheckoutTests
                                              p_strToast = LastToast()
                                              i.Close()
                                          End Sub)
-        Checkout(p_strBillNo, "V03", Sub(r)
+        Checkout(p_strBillNo, "C03", Sub(r)
                                          PayRow(r, 3, "544")
                                          r.Button1.PerformClick()
                                      End Sub)
         Assert.StartsWith("对不起，会员卡余额不足！", p_strToast)
         Assert.Equal(1, CInt(Bill(p_strBillNo)("BillState")))
-        Checkout(p_strBillNo, "V03", Sub(r) r.Button1.PerformClick())
+        Checkout(p_strBillNo, "C03", Sub(r) r.Button1.PerformClick())
     End Sub
 
     <Fact>
     Public Sub MasterAccountOfATemporaryOrder()
-        Dim p_strBillNo = OpenBill("V03", "0201", 38, 2, "0301", 6, 1)
-        Checkout(p_strBillNo, "V03", Sub(r)
+        Dim p_strBillNo = OpenBill("C03", "0201", 38, 2, "0301", 6, 1)
+        Checkout(p_strBillNo, "C03", Sub(r)
                                          Ui.OnDialog(Of frmRoomWrite)(Sub(w) Later(w, Sub()
                                                                                           Ui.OnDialog(Of frmRoomTemp)(Sub(t) Later(t, Sub() t.Button2.PerformClick()))
                                                                                           w.ButtonX2.PerformClick()

@@ -3,7 +3,7 @@ Imports TDepartPos.mdlPublic
 
 ''' <summary>
 ''' Kitchen tickets (frmItemPrintList, frmItemLineList), stock transfer notes (frmStockMoveBill)
-''' and WeChat orders (frmWXBillList, frmWXBillEdit). Tables: A04 (kitchen), A05/A06/V03 (seeded
+''' and WeChat orders (frmWXBillList, frmWXBillEdit). Tables: KW4 (its own, kitchen), K03/K04/V03 (seeded
 ''' WeChat orders), W02 (its own, merge); stock items 9001-9003 in 总仓库/厨房仓库.
 ''' </summary>
 Public Class KitchenStockWeChatTests
@@ -11,6 +11,7 @@ Public Class KitchenStockWeChatTests
     ''' <summary>Opens a bill on a free table as frmBillEdit does and returns its number.</summary>
     Private Function OpenBill(ByVal p_strTableNo As String) As String
         Dim p_strBillNo As String = ""
+        EnsureTable(p_strTableNo)
         Ui.Run(Sub()
                    Dim p_ds = GetDateSet("EXECUTE TCP_SaveBillMain " & main_ParamList.m_SelDepartName.m_strSelDepartListNo & ",'" & p_strTableNo &
                                          "','" & main_ParamList.m_strUserName & "','" & main_ParamList.m_SelDepartName.m_strSelRunsName & "',2,'','','',0,'','',''", True, False)
@@ -74,7 +75,7 @@ Public Class KitchenStockWeChatTests
     <Fact>
     Public Sub KitchenLogListsQueuedTicketsAndLineListMarksADishServed()
         Assert.True(SignIn())
-        Dim p_strBillNo = OpenBill("A04")
+        Dim p_strBillNo = OpenBill("KW4")
         Ui.Run(Sub()
                    Assert.True(mdlBillInform.SaveItemToBill(p_strBillNo, "0201", "宫保鸡丁", 38, 1, ""))
                    Assert.True(mdlBillInform.SaveItemToBill(p_strBillNo, "0101", "拍黄瓜", 18, 1, ""))
@@ -239,18 +240,18 @@ Public Class KitchenStockWeChatTests
                            OpenOrder(f, "WX2026010100003", Sub(e) e.Button4.PerformClick())
                            p_after = Rows(f.ListView1)
                        End Sub)
-        Assert.Contains("WX2026010100001|未支付|A05|2|3|42|陈先生|13900000001", p_before)
+        Assert.Contains("WX2026010100001|未支付|K03|2|3|42|陈先生|13900000001", p_before)
         Assert.Contains("WX2026010100003|已接单|V03|4|2|40|周先生|13900000003", p_before)
-        Assert.Contains("WX2026010100001|已接单|A05|2|3|42|陈先生|13900000001", p_after)
+        Assert.Contains("WX2026010100001|已接单|K03|2|3|42|陈先生|13900000001", p_after)
         Assert.DoesNotContain(p_after, Function(r) r.StartsWith("WX2026010100002") OrElse r.StartsWith("WX2026010100003"))
 
-        Dim p_bill = Program.Query("SELECT Bill_No,BillState,ManCount FROM TCP_Bill_Inform WHERE TableNo='A05' AND Remarks LIKE '%WX2026010100001%'")
+        Dim p_bill = Program.Query("SELECT Bill_No,BillState,ManCount FROM TCP_Bill_Inform WHERE TableNo='K03' AND Remarks LIKE '%WX2026010100001%'")
         Assert.Equal(1, p_bill.Rows.Count)
         Assert.Equal(1, CInt(p_bill.Rows(0)("BillState")))
         Assert.Equal(2, CInt(p_bill.Rows(0)("ManCount")))
         Dim p_items = Program.Query("SELECT ItemNo,ItemCount,ItemValue FROM TCP_Bill_Item WHERE Bill_No=@p0 ORDER BY ItemNo", p_bill.Rows(0)("Bill_No"))
         Assert.Equal("0201:1.000:38.00,0401:2.000:4.00", String.Join(",", p_items.Rows.Cast(Of DataRow)().Select(Function(r) r(0) & ":" & r(1) & ":" & r(2))))
-        Assert.Equal(1, CInt(Program.Scalar("SELECT TableState FROM TCP_Table_Inform WHERE TableNo='A05'")))
+        Assert.Equal(1, CInt(Program.Scalar("SELECT TableState FROM TCP_Table_Inform WHERE TableNo='K03'")))
         Assert.Equal(4, CInt(Program.Scalar("SELECT BillState FROM WX_Bill_Inform WHERE Bill_No='WX2026010100002'")))
         Assert.Equal(3, CInt(Program.Scalar("SELECT BillState FROM WX_Bill_Inform WHERE Bill_No='WX2026010100003'")))
     End Sub

@@ -15,6 +15,12 @@ Public Module Program
         Return p_ok
     End Function
 
+    ''' <summary>A hall table of the calling test's own (type 1, department 1), added once.</summary>
+    Public Sub EnsureTable(ByVal p_strTableNo As String)
+        Ui.Run(Sub() RunCommSql("INSERT INTO TCP_Table_Inform (TypeListNo, TableNo, TableName, TableState, Remarks, ManCount) SELECT 1,@p0,@p0,0,'',4 FROM DUAL " &
+                                "WHERE NOT EXISTS (SELECT 1 FROM TCP_Table_Inform WHERE TableNo=@p0)", True, False, False, p_strTableNo))
+    End Sub
+
     Public Function Query(ByVal p_strSql As String, ParamArray p_objParams() As Object) As DataTable
         Dim p_ds As DataSet = Nothing
         Ui.Run(Sub() p_ds = GetDateSet(p_strSql, False, False, p_objParams))

@@ -3,7 +3,7 @@ Imports TDepartPos.mdlPublic
 
 ''' <summary>
 ''' Settled bills, reopening, suspended bills, shift hand-over and the cashier report. Bills are
-''' opened on tables V03 and A06 (department 1) and order 2 x 0201 宫保鸡丁 (76.00); the room
+''' opened on tables of its own, S03 and S06, (department 1) and order 2 x 0201 宫保鸡丁 (76.00); the room
 ''' charge goes to the seeded guest in room 8201 (order R2026010100001).
 ''' </summary>
 Public Class SettledBillTests
@@ -11,7 +11,7 @@ Public Class SettledBillTests
     <Fact>
     Public Sub SettledBillSearchFlagsEditsInvoiceAndReprints()
         Assert.True(SignIn())
-        Dim p_strBill = SettleBill("V03", 50, 26)
+        Dim p_strBill = SettleBill("S03", 50, 26)
         Dim p_datPrint = Now
         Dim p_strGroupRow As String = ""
         Ui.Run(Sub()
@@ -19,7 +19,7 @@ Public Class SettledBillTests
                    f.Show()
                    Ui.Pump(300)
                    f.ComboBox2.Text = "管理员"
-                   f.TextBox1.Text = "V03"
+                   f.TextBox1.Text = "S03"
                    f.Button1.PerformClick()
                    Dim p_item = FindRow(f.ListView1, p_strBill)
                    p_item.Checked = True
@@ -42,7 +42,7 @@ Public Class SettledBillTests
                    f.Button3.PerformClick()
                    f.Close()
                End Sub)
-        Assert.Equal(" |V03", p_strGroupRow)
+        Assert.Equal(" |S03", p_strGroupRow)
         Dim p_row = Query("SELECT CheckFlag,InvoiceVal FROM TCP_Bill_Inform WHERE Bill_No=@p0", p_strBill).Rows(0)
         Assert.Equal(1, CInt(p_row("CheckFlag")))
         Assert.Equal(88D, CDec(p_row("InvoiceVal")))
@@ -52,26 +52,26 @@ Public Class SettledBillTests
     <Fact>
     Public Sub SettledBillIsReopenedFromTheCashierScreenAndSettledAgain()
         Assert.True(SignIn())
-        Dim p_strBill = SettleBill("V03", 50, 26)
+        Dim p_strBill = SettleBill("S03", 50, 26)
         ReopenInBillView(p_strBill, "点错菜")
         Dim p_row = Query("SELECT BillState,Remarks FROM TCP_Bill_Inform WHERE Bill_No=@p0", p_strBill).Rows(0)
         Assert.Equal(1, CInt(p_row("BillState")))
         Assert.Contains("返单:点错菜", p_row("Remarks").ToString())
-        Assert.Equal(1, CInt(Scalar("SELECT TableState FROM TCP_Table_Inform WHERE TableNo='V03'")))
+        Assert.Equal(1, CInt(Scalar("SELECT TableState FROM TCP_Table_Inform WHERE TableNo='S03'")))
         Assert.Equal(0L, CLng(Scalar("SELECT COUNT(*) FROM TCP_Bill_PayFor WHERE Bill_No=@p0", p_strBill)))
-        PayInReckon(p_strBill, "V03", 76, 0)
+        PayInReckon(p_strBill, "S03", 76, 0)
         Assert.Equal(2, CInt(Scalar("SELECT BillState FROM TCP_Bill_Inform WHERE Bill_No=@p0", p_strBill)))
-        Assert.Equal(0, CInt(Scalar("SELECT TableState FROM TCP_Table_Inform WHERE TableNo='V03'")))
+        Assert.Equal(0, CInt(Scalar("SELECT TableState FROM TCP_Table_Inform WHERE TableNo='S03'")))
     End Sub
 
     <Fact>
     Public Sub SuspendedBillIsListedOnItsTab()
         Assert.True(SignIn())
-        Dim p_strBill = OpenBill("A06")
+        Dim p_strBill = OpenBill("S06")
         Ui.Run(Sub()
                    Dim f As New frmReckon
                    f.m_strBillNo = p_strBill
-                   f.m_strTableNo = "A06"
+                   f.m_strTableNo = "S06"
                    f.m_fltFactValue = 76
                    f.Show()
                    f.Button7.PerformClick()
@@ -87,14 +87,14 @@ Public Class SettledBillTests
                    If p_item IsNot Nothing Then p_strRow = p_item.SubItems(1).Text & "|" & p_item.SubItems(13).Text
                    f.Close()
                End Sub)
-        PayInReckon(p_strBill, "A06", 76, 0)
-        Assert.Equal("A06|76", p_strRow)
+        PayInReckon(p_strBill, "S06", 76, 0)
+        Assert.Equal("S06|76", p_strRow)
     End Sub
 
     <Fact>
     Public Sub HandOverIsSavedAuditedListedPrintedAndDeleted()
         Assert.True(SignIn())
-        Dim p_strBill = SettleBill("A06", 60, 16)
+        Dim p_strBill = SettleBill("S06", 60, 16)
         Dim p_strShown As String = ""
         Ui.Run(Sub()
                    Dim f As New frmBillView
@@ -151,7 +151,7 @@ Public Class SettledBillTests
     <Fact>
     Public Sub CashierReportShowsPaymentsPerCashierAndMethod()
         Assert.True(SignIn("002", "456"))
-        SettleBill("A06", 70, 6)
+        SettleBill("S06", 70, 6)
         Assert.True(SignIn())
         Dim p_expected = Query("SELECT a.PayForType,SUM(a.PayForVal) AS V FROM TCP_Bill_PayFor a JOIN TCP_Bill_Inform b ON a.Bill_No=b.Bill_No " &
                                "WHERE b.BillState=2 AND b.DListNo=1 AND b.ReckonMan='收银员' AND b.ReckonTime>=CURDATE() GROUP BY a.PayForType ORDER BY a.PayForType")
@@ -182,11 +182,11 @@ Public Class SettledBillTests
     <Fact>
     Public Sub ReopenIsRefusedWhileTheTableIsInUseOrTheBillIsHandedOver()
         Assert.True(SignIn())
-        Dim p_strBill = SettleBill("V03", 76, 0)
-        Dim p_strOther = OpenBill("V03")
+        Dim p_strBill = SettleBill("S03", 76, 0)
+        Dim p_strOther = OpenBill("S03")
         ReopenInBillView(p_strBill, "换桌")
-        Assert.Contains("台号 V03 被占用，不能继续返单！", LastToast())
-        PayInReckon(p_strOther, "V03", 76, 0)
+        Assert.Contains("台号 S03 被占用，不能继续返单！", LastToast())
+        PayInReckon(p_strOther, "S03", 76, 0)
 
         Ui.Run(Sub() RunCommSql("EXECUTE TCP_SavePayUpList 1,'管理员','2001-01-01 00:00:00','" & GetServerDate().ToString("yyyy-MM-dd HH:mm:ss") & "',0,0,0,0,0,0,0,0,0,'返单测试'", True, False, False))
         Dim p_strListNo = Scalar("SELECT ListNo FROM TCP_PayUp_List WHERE Remarks='返单测试'").ToString()
@@ -199,8 +199,8 @@ Public Class SettledBillTests
     <Fact>
     Public Sub RoomChargeIsReversedBeforeTheBillIsReopened()
         Assert.True(SignIn())
-        Dim p_strBill = OpenBill("A06")
-        Ui.Run(Sub() Assert.True(RunCommSql("EXECUTE TCP_SaveReckonRoom '" & p_strBill & "','A06','管理员','R2026010100001','8201',76,1", True, False, False)))
+        Dim p_strBill = OpenBill("S06")
+        Ui.Run(Sub() Assert.True(RunCommSql("EXECUTE TCP_SaveReckonRoom '" & p_strBill & "','S06','管理员','R2026010100001','8201',76,1", True, False, False)))
         Dim p_strRoom As String = ""
         ' The room reversal cancelled: the bill stays settled.
         Ui.OnDialog(Of frmRoomReckBack)(Sub(g) g.BeginInvoke(New MethodInvoker(Sub() g.ButtonX3.PerformClick())))
@@ -216,13 +216,13 @@ Public Class SettledBillTests
         Assert.Equal("8201", p_strRoom)
         Assert.Equal(0L, CLng(Scalar("SELECT COUNT(*) FROM TR_Consume_List WHERE Bill_No=@p0", p_strBill)))
         Assert.Equal(1, CInt(Scalar("SELECT BillState FROM TCP_Bill_Inform WHERE Bill_No=@p0", p_strBill)))
-        PayInReckon(p_strBill, "A06", 76, 0)
+        PayInReckon(p_strBill, "S06", 76, 0)
     End Sub
 
     <Fact>
     Public Sub HandOverIsRefusedWhenTheTotalsChangedMeanwhile()
         Assert.True(SignIn())
-        Dim p_strBill = SettleBill("V03", 76, 0)
+        Dim p_strBill = SettleBill("S03", 76, 0)
         Dim p_lngBefore = CLng(Scalar("SELECT COUNT(*) FROM TCP_PayUp_List"))
         Ui.Run(Sub()
                    Dim f As New frmReportPayUp
@@ -231,7 +231,7 @@ Public Class SettledBillTests
                    f.Show()
                    Ui.Pump(300)
                    ' Another till reopens the bill after the totals were read.
-                   RunCommSql("EXECUTE TCP_ReckonBackDo '" & p_strBill & "','V03','加菜','管理员'", True, False, False)
+                   RunCommSql("EXECUTE TCP_ReckonBackDo '" & p_strBill & "','S03','加菜','管理员'", True, False, False)
                    Ui.OnDialog(Of frmReportPayUpEdit)(Sub(h) h.BeginInvoke(New MethodInvoker(Sub()
                                                                                                    h.Button1.PerformClick()
                                                                                                    h.Close()
@@ -241,7 +241,7 @@ Public Class SettledBillTests
                End Sub)
         Assert.Contains("交款金额和交款明细不一致", Ui.LastMessage())
         Assert.Equal(p_lngBefore, CLng(Scalar("SELECT COUNT(*) FROM TCP_PayUp_List")))
-        PayInReckon(p_strBill, "V03", 76, 0)
+        PayInReckon(p_strBill, "S03", 76, 0)
     End Sub
 
     <Fact>
@@ -280,6 +280,7 @@ Public Class SettledBillTests
     ''' <summary>Opens a bill on the table as frmBillEdit does and orders 2 x 宫保鸡丁 (76.00) through mdlBillInform.</summary>
     Private Function OpenBill(ByVal p_strTable As String) As String
         Dim p_strBill As String = ""
+        EnsureTable(p_strTable)
         Ui.Run(Sub()
                    p_strBill = GetDateSet("EXECUTE TCP_SaveBillMain 1,'" & p_strTable & "','" & main_ParamList.m_strUserName & "'", True, False).Tables(0).Rows(0)("RetCode").ToString()
                    Assert.True(p_strBill.Length > 10, "table " & p_strTable & ": " & p_strBill)

@@ -90,7 +90,17 @@ Public Module Ui
                     If p_pair.Key(p_form) Then p_found = p_pair.Value : m_handlers.Remove(p_pair) : Exit For
                 Next
             End SyncLock
-            If p_found IsNot Nothing Then p_found(p_form)
+            If p_found IsNot Nothing Then
+                Try
+                    p_found(p_form)
+                Catch ex As Exception
+                    ' a failing answer closes its dialog, so the test goes on and fails instead of hanging
+                    SyncLock Messages
+                        Messages.Add("answer failed: " & ex.Message)
+                    End SyncLock
+                    p_form.Close()
+                End Try
+            End If
         Next
     End Sub
 End Module
