@@ -108,13 +108,22 @@ Public Class frmMain
 
     '部门、部门操作员、班次、服务器日期
     Public Function LoadUserDepart() As Boolean
-        LoadSelDepartConfig(main_ParamList.m_strDefDepartName)
+        '启动时选择连锁店代开 (blnLoadCanSelChain): 分店、部门与班次由切换分店窗口选定
+        Dim p_blnChainSel As Boolean = False
+        If main_ParamList.m_blnLoadCanSelChain Then
+            Dim p_frmChain As New frmReSetCurrentChain
+            p_frmChain.ShowDialog(Me)
+            p_blnChainSel = p_frmChain.m_blnUpdateFlag
+            p_frmChain.Dispose()
+            If p_blnChainSel Then main_ParamList.GetTRConfigFromDB(main_ParamList.m_strCurrentChainNo)
+        End If
+        If Not p_blnChainSel Then LoadSelDepartConfig(main_ParamList.m_strDefDepartName)
         If Not GetUserHaveLimitSoft(main_ParamList.m_strUserNo) Then
             MsgBox("您不是营业部门[" & main_ParamList.m_SelDepartName.m_strSelDepartName & "]的操作员，不能登录！", vbExclamation, "登录")
             Return False
         End If
         LoadDepartInform()
-        SelectRunName()
+        If Not p_blnChainSel Then SelectRunName()
         GetServerDate()
         Return True
     End Function

@@ -21,6 +21,30 @@ Public Class StartTests
     End Sub
 
     <Fact>
+    Public Sub StartOffersTheBranchChoiceWhenTheSettingAsks()
+        Dim p_blnOffered As Boolean
+        Dim p_strDepart As String = ""
+        Ui.Run(Sub()
+                   Main = New frmMain
+                   Assert.True(Main.InitSystem() AndAlso Main.LoginUser("001", "123"))
+                   main_ParamList.m_blnLoadCanSelChain = True
+                   Ui.OnDialog(Of frmReSetCurrentChain)(Sub(f)
+                                                            p_blnOffered = True
+                                                            Ui.Pump(300)
+                                                            For Each p_item As ListViewItem In f.ListView1.Items
+                                                                p_item.Selected = (p_item.SubItems(2).Text = "中餐厅")
+                                                            Next
+                                                            f.ButtonX1.PerformClick()
+                                                        End Sub)
+                   Assert.True(Main.LoadUserDepart())
+                   main_ParamList.m_blnLoadCanSelChain = False
+                   p_strDepart = main_ParamList.m_SelDepartName.m_strSelDepartName & "|" & main_ParamList.m_SelDepartName.m_strSelRunsName
+               End Sub)
+        Assert.True(p_blnOffered)
+        Assert.Equal("中餐厅|午市", p_strDepart)
+    End Sub
+
+    <Fact>
     Public Sub WrongPasswordIsRefused()
         Assert.False(SignIn("001", "999"))
     End Sub
