@@ -25,6 +25,7 @@ Public Class StartTests
         Dim p_blnOffered As Boolean
         Dim p_strDepart As String = ""
         Ui.Run(Sub()
+                   main_ParamList = New clsParamList        ' a fresh start: no department chosen yet
                    Main = New frmMain
                    Assert.True(Main.InitSystem() AndAlso Main.LoginUser("001", "123"))
                    main_ParamList.m_blnLoadCanSelChain = True
@@ -35,6 +36,7 @@ Public Class StartTests
                                                                 p_item.Selected = (p_item.SubItems(2).Text = "中餐厅")
                                                             Next
                                                             f.ButtonX1.PerformClick()
+                                                            If f.Visible Then f.Close()
                                                         End Sub)
                    Assert.True(Main.LoadUserDepart())
                    main_ParamList.m_blnLoadCanSelChain = False

@@ -9,6 +9,7 @@ Public Module Ui
     Private m_host As Form
     Private m_timer As System.Windows.Forms.Timer
     Private ReadOnly m_handlers As New List(Of KeyValuePair(Of Func(Of Form, Boolean), Action(Of Form)))
+    Private ReadOnly m_answering As New HashSet(Of Form)
     Public ReadOnly Messages As New List(Of String)
     Public MessageAnswer As DialogResult = DialogResult.Yes
 
@@ -74,7 +75,7 @@ Public Module Ui
 
     Private Sub Tick(ByVal sender As Object, ByVal e As EventArgs)
         For Each p_form As Form In Application.OpenForms.Cast(Of Form)().ToList()
-            If Not p_form.Visible Then Continue For
+            If Not p_form.Visible OrElse m_answering.Contains(p_form) Then Continue For
             If p_form.GetType().Name.Contains("MessageBox") Then
                 Dim p_texts = p_form.GetType().GetFields(Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).
                               Where(Function(f) f.FieldType Is GetType(String)).Select(Function(f) CStr(f.GetValue(p_form)))
@@ -91,15 +92,22 @@ Public Module Ui
                 Next
             End SyncLock
             If p_found IsNot Nothing Then
-                Try
-                    p_found(p_form)
-                Catch ex As Exception
-                    ' a failing answer closes its dialog, so the test goes on and fails instead of hanging
-                    SyncLock Messages
-                        Messages.Add("answer failed: " & ex.Message)
-                    End SyncLock
-                    p_form.Close()
-                End Try
+                ' the answer runs after this tick, so the timer goes on answering the dialogs it opens
+                Dim p_dialog As Form = p_form
+                m_answering.Add(p_dialog)
+                m_host.BeginInvoke(New MethodInvoker(Sub()
+                                                         Try
+                                                             p_found(p_dialog)
+                                                         Catch ex As Exception
+                                                             ' a failing answer closes its dialog, so the test fails instead of hanging
+                                                             SyncLock Messages
+                                                                 Messages.Add("answer failed: " & ex.Message)
+                                                             End SyncLock
+                                                             p_dialog.Close()
+                                                         Finally
+                                                             m_answering.Remove(p_dialog)
+                                                         End Try
+                                                     End Sub))
             End If
         Next
     End Sub
