@@ -100,12 +100,6 @@ Public Class BillTests
         Return p_frm
     End Function
 
-    Private Shared Sub Exec(ByVal p_strSql As String, ParamArray p_objParams() As Object)
-        Dim p_blnOk As Boolean
-        Ui.Run(Sub() p_blnOk = mdlDataBase.RunCommSql(p_strSql, False, False, False, p_objParams))
-        Assert.True(p_blnOk, p_strSql)
-    End Sub
-
     Private Shared Function Row(ByVal p_intListNo As Integer) As DataRow
         Return Query("SELECT * FROM TCP_Bill_Item WHERE ListNo=@p0", p_intListNo).Rows(0)
     End Function

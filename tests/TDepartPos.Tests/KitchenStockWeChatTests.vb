@@ -26,10 +26,6 @@ Public Class KitchenStockWeChatTests
         Ui.OnDialog(Of T)(Sub(f) f.BeginInvoke(New MethodInvoker(Sub() p_action(f))))
     End Sub
 
-    Private Sub Exec(ByVal p_strSql As String, ParamArray p_objParams() As Object)
-        Ui.Run(Sub() Assert.True(RunCommSql(p_strSql, True, False, False, p_objParams)))
-    End Sub
-
     Private Function OnHand(ByVal p_strItemNo As String, ByVal p_strStock As String) As Double
         Dim p_fltCount As Double
         Ui.Run(Sub() GetItemAvgPrice(True, p_strItemNo, p_strStock, p_fltCount))
@@ -260,7 +256,7 @@ Public Class KitchenStockWeChatTests
     Public Sub WeChatAcceptMergesOntoTheOpenBillAndRefusesAnUnknownTableOrAUserWithoutTheRight()
         Assert.True(SignIn())
         ' a table of this test's own; the web shop writes two orders: one for it, one for a table no department has
-        Exec("INSERT INTO TCP_Table_Inform (TypeListNo, TableNo, TableName, TableState, Remarks, ManCount) VALUES (1,'W02','微信2号',0,'',4)")
+        EnsureTable("W02")
         Exec("INSERT INTO WX_Bill_Inform (Bill_No,BillState,ItemCount,ItemValue,TableNo,ManCount) VALUES " &
                       "('WXT-MERGE',0,1,6.00,'W02',2),('WXT-NOTABLE',0,1,6.00,'Z99',2)")
         Exec("INSERT INTO WX_Bill_Item (Bill_No,Item_No,Item_Name,Item_Unite,Item_Price,Item_Count) VALUES " &

@@ -35,8 +35,7 @@ Public Class MenuTests
 
     ''' <summary>Opens a new bill on the table the way the table board does and saves its header.</summary>
     Private Shared Function OpenBill(ByVal p_strTableNo As String) As frmBillEdit
-        mdlDataBase.RunCommSql("INSERT INTO TCP_Table_Inform (TypeListNo, TableNo, TableName, TableState, Remarks, ManCount) SELECT 1,@p0,@p0,0,'',4 FROM DUAL " &
-                   "WHERE NOT EXISTS (SELECT 1 FROM TCP_Table_Inform WHERE TableNo=@p0)", True, False, False, p_strTableNo)
+        EnsureTable(p_strTableNo)
         Dim p_frm As New frmBillEdit
         p_frm.m_blnIsNewFlag = True
         p_frm.m_blnReadOnly = False
@@ -57,10 +56,6 @@ Public Class MenuTests
     End Sub
 
     ''' <summary>Runs a statement of a test's own setup.</summary>
-    Private Shared Sub Exec(ByVal p_strSql As String, ParamArray p_objParams() As Object)
-        Ui.Run(Sub() Assert.True(mdlDataBase.RunCommSql(p_strSql, True, False, False, p_objParams)))
-    End Sub
-
     ''' <summary>The rows of a query, fields joined by "|" and rows by ",".</summary>
     Private Shared Function Rows(ByVal p_strSql As String) As String
         Return String.Join(",", Query(p_strSql).Rows.Cast(Of DataRow)().Select(Function(r) String.Join("|", r.ItemArray)))

@@ -15,10 +15,17 @@ Public Module Program
         Return p_ok
     End Function
 
+    ''' <summary>Runs a statement of the test's own data preparation; it must succeed.</summary>
+    Public Sub Exec(ByVal p_strSql As String, ParamArray p_objParams() As Object)
+        Dim p_blnOk As Boolean
+        Ui.Run(Sub() p_blnOk = RunCommSql(p_strSql, False, False, False, p_objParams))
+        Assert.True(p_blnOk, p_strSql)
+    End Sub
+
     ''' <summary>A hall table of the calling test's own (type 1, department 1), added once.</summary>
     Public Sub EnsureTable(ByVal p_strTableNo As String)
-        Ui.Run(Sub() RunCommSql("INSERT INTO TCP_Table_Inform (TypeListNo, TableNo, TableName, TableState, Remarks, ManCount) SELECT 1,@p0,@p0,0,'',4 FROM DUAL " &
-                                "WHERE NOT EXISTS (SELECT 1 FROM TCP_Table_Inform WHERE TableNo=@p0)", True, False, False, p_strTableNo))
+        Exec("INSERT INTO TCP_Table_Inform (TypeListNo, TableNo, TableName, TableState, Remarks, ManCount) SELECT 1,@p0,@p0,0,'',4 FROM DUAL " &
+             "WHERE NOT EXISTS (SELECT 1 FROM TCP_Table_Inform WHERE TableNo=@p0)", p_strTableNo)
     End Sub
 
     Public Function Query(ByVal p_strSql As String, ParamArray p_objParams() As Object) As DataTable

@@ -7,7 +7,7 @@ Public Class RemoteModeTests
     <Fact>
     Public Sub SignsInOpensAndSettlesABillThroughTheService()
         Assert.True(SignIn())
-        Ui.Run(Sub() RunCommSql("INSERT INTO TCP_Table_Inform (TypeListNo, TableNo, TableName, TableState, Remarks, ManCount) VALUES (1,'R01','远程1号',0,'',4)", True, False, False))
+        EnsureTable("R01")
         Dim p_strUrl = "http://127.0.0.1:" & New Random().Next(40000, 50000) & "/"
         Dim p_service = Process.Start(New ProcessStartInfo("mono", """" & IO.Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "GXIFService.exe") & """ """ &
                                       AppDomain.CurrentDomain.SetupInformation.ConfigurationFile & """ " & p_strUrl) With {.UseShellExecute = False})

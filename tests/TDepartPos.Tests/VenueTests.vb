@@ -20,10 +20,6 @@ Public Class VenueTests
         Return main_ParamList.m_SelDepartName.m_strSelDepartListNo
     End Function
 
-    Private Shared Sub Exec(ByVal p_strSql As String, ParamArray p_objParams() As Object)
-        Ui.Run(Sub() Assert.True(RunCommSql(p_strSql, False, False, False, p_objParams), p_strSql))
-    End Sub
-
     Private Shared Sub SelectRow(ByVal p_list As ListView, ByVal p_strText As String, Optional ByVal p_intColumn As Integer = 0)
         For Each p_item As ListViewItem In p_list.Items
             p_item.Selected = (p_item.SubItems(p_intColumn).Text = p_strText)
