@@ -1,7 +1,7 @@
 #!/bin/bash
 # Starts the database and printer stand-ins, then the program under Mono.
 # Needs the Debian packages: mono-complete mariadb-server cups printer-driver-cups-pdf fonts-wqy-zenhei
-# (and xvfb for "xvfb-run -a ./start.sh" on a machine without a display).
+# (and xvfb for xvfb-run -a -s "-screen 0 1400x1050x24" ./start.sh on a machine without a display).
 set -e
 cd "$(dirname "$0")"
 [ -f src/bin/Release/net48/TDepartPos.exe ] || ./build.sh

@@ -1,4 +1,4 @@
-Imports TDepartPos.mdlDataBase
+﻿Imports TDepartPos.mdlDataBase
 
 '************************************************************
 '* 主窗口: 系统启动、登录、部门与班次、功能菜单、退出
@@ -48,17 +48,11 @@ Public Class frmMain
         "会员|会员类型折扣率|frmVIPTypeRateEdit|"}
 
     Private Sub frmMain_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Load
-        If Not InitSystem() Then
-            Me.BeginInvoke(New MethodInvoker(AddressOf Me.Close))
-            Exit Sub
-        End If
+        '启动或登录未完成即结束程序 (启动画面仍在时, 主窗口不能在 Load 之后关闭)
+        If Not InitSystem() Then End
         Dim p_frmLogin As New frmLogin
         p_frmLogin.m_frmMain = Me
-        If p_frmLogin.ShowDialog(Me) <> DialogResult.OK OrElse Not LoadUserDepart() Then
-            p_frmLogin.Dispose()
-            Me.BeginInvoke(New MethodInvoker(AddressOf Me.Close))
-            Exit Sub
-        End If
+        If p_frmLogin.ShowDialog(Me) <> DialogResult.OK OrElse Not LoadUserDepart() Then End
         p_frmLogin.Dispose()
         ShowMainWindow()
     End Sub

@@ -22,10 +22,10 @@ L0:
         Dim sReturnAppPath As String = ""
         Dim sAppPath As String
         sAppPath = Trim(StartupPath.ToString())
-        ' Mid from the last index yields the final character, so a backslash is added only when
+        ' Mid from the last index yields the final character, so a separator is added only when
         ' missing.
-        If (Mid(sAppPath, sAppPath.Length) <> "\") Then
-            sAppPath = sAppPath & "\"
+        If (Mid(sAppPath, sAppPath.Length) <> IO.Path.DirectorySeparatorChar) Then
+            sAppPath = sAppPath & IO.Path.DirectorySeparatorChar
         End If
         LoadConfigPath = sAppPath
         Exit Function

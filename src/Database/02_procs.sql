@@ -165,9 +165,9 @@ BEGIN
   UPDATE TR_Custom_Inform SET HangSumAll = HangSumAll + p_Val WHERE ListNo = v_CListNo;
 END //
 
--- Takes an amount from a member card's balance (refused when too low unless VIP_HangFlag) and records it.
-CREATE OR REPLACE PROCEDURE TCPX_VipPay(IN p_SubNo VARCHAR(30), IN p_Val DECIMAL(18,2), IN p_Remarks VARCHAR(500),
-  OUT p_Name VARCHAR(50))
+-- Takes an amount from a member card's balance (refused when too low unless VIP_HangFlag); the payment
+-- row is the caller's (VIP_Consume_List holds top-ups only).
+CREATE OR REPLACE PROCEDURE TCPX_VipPay(IN p_SubNo VARCHAR(30), IN p_Val DECIMAL(18,2), OUT p_Name VARCHAR(50))
 BEGIN
   DECLARE v_VIPNo VARCHAR(30) DEFAULT NULL;
   DECLARE v_Left DECIMAL(18,2) DEFAULT 0;
@@ -181,7 +181,6 @@ BEGIN
     SIGNAL SQLSTATE '45000' SET MESSAGE_TEXT = '会员卡余额不足！';
   END IF;
   UPDATE VIP_Main SET VIP_LiftSum = VIP_LiftSum - p_Val WHERE VIP_No = v_VIPNo;
-  INSERT INTO VIP_Consume_List (Remarks) VALUES (LEFT(p_Remarks, 500));
 END //
 
 -- Refreshes a bill's totals and closes it as settled (2) or suspended (9, at p_FactValue), then frees its table.
@@ -538,7 +537,7 @@ BEGIN
     UPDATE TCP_Bill_Inform SET CustomNo = p_CustomNo WHERE Bill_No = p_BillNo;
   END IF;
   IF IFNULL(p_VipVal, 0) <> 0 THEN
-    CALL TCPX_VipPay(p_SubNo, p_VipVal, CONCAT('餐饮消费,单号:', p_BillNo, ',卡号:', p_SubNo, ',金额:', p_VipVal), v_Name);
+    CALL TCPX_VipPay(p_SubNo, p_VipVal, v_Name);
     INSERT INTO TCP_Bill_PayFor (Bill_No, TradeTime, TradeMan, PayForType, PayForVal, Remarks, ReckonFlag, Sub_No)
     VALUES (p_BillNo, NOW(), v_User, '会员卡', p_VipVal, CONCAT('会员:', p_SubNo, '|', v_Name), 1, p_SubNo);
     UPDATE TCP_Bill_Inform SET Sub_No = p_SubNo WHERE Bill_No = p_BillNo;
@@ -629,8 +628,7 @@ BEGIN
   ELSEIF NOT EXISTS (SELECT 1 FROM TCP_Bill_Inform WHERE Bill_No = p_No AND BillState IN (1, 9)) THEN
     SIGNAL SQLSTATE '45000' SET MESSAGE_TEXT = '单据状态不允许增加付款项目！';
   END IF;
-  CALL TCPX_VipPay(p_SubNo, p_Val, CONCAT(IF(p_Type = 1, '餐饮预订押金,预订:', '餐饮押金,单号:'), p_No, ',卡号:', p_SubNo,
-                   ',金额:', p_Val, ',部门:', IFNULL((SELECT DepartName FROM TCP_Depart_Inform WHERE ListNo = p_DListNo), '')), v_Name);
+  CALL TCPX_VipPay(p_SubNo, p_Val, v_Name);
   IF p_Type = 1 THEN
     INSERT INTO TCP_Book_PayFor (BListNo, TradeTime, TradeMan, PayForType, PayForVal, Remarks, PUListNo)
     VALUES (p_No, NOW(), IFNULL(p_User, ''), '会员卡', p_Val, IFNULL(p_Remarks, ''), 0);
@@ -1005,9 +1003,6 @@ BEGIN
            WHERE f.Bill_No = p_BillNo AND f.ReckonFlag = 1 AND f.PayForType = '会员卡' GROUP BY i.VIP_No) x
       ON x.VIP_No = m.VIP_No
      SET m.VIP_LiftSum = m.VIP_LiftSum + x.s;
-  INSERT INTO VIP_Consume_List (Remarks)
-  SELECT CONCAT('餐饮返单,单号:', p_BillNo, ',卡号:', Sub_No, ',金额:', -PayForVal) FROM TCP_Bill_PayFor
-   WHERE Bill_No = p_BillNo AND ReckonFlag = 1 AND PayForType = '会员卡';
   UPDATE TR_Vouchers_Item v JOIN TCP_Bill_PayFor f
       ON f.Bill_No = p_BillNo AND f.ReckonFlag = 1 AND f.PayForType = '电子券' AND FIND_IN_SET(v.ListNo, SUBSTRING(f.Remarks, 5)) > 0
      SET v.Item_State = 1

@@ -129,6 +129,7 @@ Public Class CheckoutTests
         Assert.Equal(2, CInt(Bill(p_strBillNo)("BillState")))
         Assert.Equal(82D, Paid(p_strBillNo, "会员卡"))
         Assert.Equal(p_decBefore - 82D, CDec(Scalar("SELECT VIP_LiftSum FROM VIP_Main WHERE VIP_No='V000001'")))
+        Assert.Equal(0, CInt(Scalar("SELECT COUNT(*) FROM VIP_Consume_List WHERE PayType=''")))   ' no empty top-up row
     End Sub
 
     <Fact>

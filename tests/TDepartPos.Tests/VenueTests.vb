@@ -351,6 +351,10 @@ Public Class VenueTests
     <Fact>
     Public Sub HomeBackgroundLayoutChangesFromItsMenu()
         Dim p_layouts As New List(Of String)
+        Dim p_strPicture = IO.Path.Combine(Application.StartupPath, "tcpimage.jpg")    ' the home picture beside the program
+        Using p_bmp As New Bitmap(40, 30)
+            p_bmp.Save(p_strPicture, Imaging.ImageFormat.Jpeg)
+        End Using
         Try
             Ui.Run(Sub()
                        Ui.OnDialog(Of frmLogin)(Sub(f)
@@ -362,6 +366,7 @@ Public Class VenueTests
                        Main = New frmMain
                        Main.Show()
                        Dim b = Main.MdiChildren.OfType(Of frmMainBk)().First()
+                       Assert.Equal(40, b.BackgroundImage.Width)
                        For Each p_item In {b.居中显示ToolStripMenuItem, b.缩放显示ToolStripMenuItem, b.按比例缩放ToolStripMenuItem, b.平铺显示ToolStripMenuItem}
                            p_item.PerformClick()
                            p_layouts.Add(b.BackgroundImageLayout.ToString & main_ParamList.m_intMainBackImageDisplayType)
@@ -370,6 +375,7 @@ Public Class VenueTests
                    End Sub)
             Assert.Equal({"Center1", "Stretch2", "Zoom3", "Tile0"}, p_layouts)
         Finally
+            IO.File.Delete(p_strPicture)
             Assert.True(SignIn())
         End Try
     End Sub
