@@ -6,6 +6,7 @@ set -e
 cd "$(dirname "$0")"
 dotnet build src/TDepartPos.vbproj -c Release -nologo -v q
 dotnet build stubs/GXIFService/GXIFService.vbproj -c Release -nologo -v q
+dotnet build stubs/KitchenPrint/KitchenPrint.vbproj -c Release -nologo -v q
 [ "$1" = test ] || exit 0
 dotnet build tests/TDepartPos.Tests/TDepartPos.Tests.vbproj -c Release -nologo -v q
 bash stubs/SqlServer/start-db.sh --fresh

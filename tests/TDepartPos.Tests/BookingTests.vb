@@ -54,7 +54,7 @@ Public Class BookingTests
     End Function
 
     ''' <summary>The text of the newest PDF printed since p_datStart that holds every needle (waits for cups-pdf).</summary>
-    Private Shared Function WaitForPdf(ByVal p_datStart As Date, ByVal ParamArray p_strNeedles() As String) As String
+    Friend Shared Function WaitForPdf(ByVal p_datStart As Date, ByVal ParamArray p_strNeedles() As String) As String
         For p_intTry As Integer = 1 To 60
             For Each p_file In New IO.DirectoryInfo("/var/spool/cups-pdf/out").GetFiles("*.pdf").
                                Where(Function(x) x.LastWriteTime >= p_datStart.AddSeconds(-1)).OrderByDescending(Function(x) x.LastWriteTime)

@@ -1,8 +1,10 @@
+Imports System.Diagnostics
 Imports TDepartPos.mdlDataBase
 Imports TDepartPos.mdlPublic
 
 ''' <summary>
-''' Kitchen tickets (frmItemPrintList, frmItemLineList), stock transfer notes (frmStockMoveBill)
+''' Kitchen tickets (ordered in frmBillEdit, printed by the kitchen print service stand-in, listed in
+''' frmItemPrintList, served in frmItemLineList, reprinted through frmBillEditPrintBD), stock transfer notes (frmStockMoveBill)
 ''' and WeChat orders (frmWXBillList, frmWXBillEdit). Tables: KW4 (its own, kitchen), K03/K04/V03 (seeded
 ''' WeChat orders), W02 (its own, merge); stock items 9001-9003 in 总仓库/厨房仓库.
 ''' </summary>
@@ -69,59 +71,78 @@ Public Class KitchenStockWeChatTests
     End Function
 
     <Fact>
-    Public Sub KitchenLogListsQueuedTicketsAndLineListMarksADishServed()
+    Public Sub KitchenServicePrintsOrderedDishesLineListMarksOneServedAndAReprintPrintsAgain()
         Assert.True(SignIn())
         Dim p_strBillNo = OpenBill("KW4")
-        Ui.Run(Sub()
-                   Assert.True(mdlBillInform.SaveItemToBill(p_strBillNo, "0201", "宫保鸡丁", 38, 1, ""))
-                   Assert.True(mdlBillInform.SaveItemToBill(p_strBillNo, "0101", "拍黄瓜", 18, 1, ""))
-                   Assert.True(RunCommSql("EXECUTE TCP_BillSendToPrint '" & p_strBillNo & "'", True, False, False))
-               End Sub)
+        Dim p_datStart = Date.Now
+        ' the kitchen print service stand-in runs beside the program, as start.sh starts it
+        Dim p_service = Process.Start(New ProcessStartInfo("mono", """" & IO.Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "KitchenPrint.exe") & """ """ &
+                                      AppDomain.CurrentDomain.SetupInformation.ConfigurationFile & """") With {.UseShellExecute = False})
+        Try
+            Dim p_edit As frmBillEdit = Nothing
+            Ui.Run(Sub()
+                       p_edit = New frmBillEdit With {.m_blnIsNewFlag = False, .m_strBillNo = p_strBillNo, .m_strTableNo = "KW4", .m_strTableName = ""}
+                       p_edit.Show()
+                       Ui.Pump(400)
+                       For Each p_strItemNo In {"0201", "0101"}
+                           Ui.Raise(p_edit.ItemView1.ViewPanel.Controls.Cast(Of ItemSuit)().First(Function(s) s.Visible AndAlso s.m_strItemNo = p_strItemNo),
+                                    "OnMouseDown", New MouseEventArgs(MouseButtons.Left, 1, 5, 5, 0))
+                       Next
+                       p_edit.ButtonB1.PerformClick()
+                   End Sub)
+            ' the bar takes the whole bill (整单) on one slip; each dish also goes to its own station (分单)
+            Assert.NotEqual("", BookingTests.WaitForPdf(p_datStart, "吧台", "KW4", p_strBillNo, "宫保鸡丁", "拍黄瓜"))
 
-        Dim p_log As List(Of String) = Nothing
-        Ui.Run(Sub()
-                   Dim f As New frmItemPrintList
-                   f.Show()
-                   Ui.Pump(300)
-                   f.TextBox1.Text = p_strBillNo
-                   f.Button1.PerformClick()
-                   p_log = Rows(f.ListView1)
-                   f.Close()
-               End Sub)
-        ' each dish goes to its own station (分单) and to the bar, which takes the whole bill (整单)
-        Assert.Equal(4, p_log.Count)
-        Assert.All(p_log, Sub(r) Assert.Contains("|未打印| |", r))
-        Assert.Contains(p_log, Function(r) r.Contains("|分单|") AndAlso r.Contains("|宫保鸡丁|") AndAlso r.Contains("|热菜厨房|"))
-        Assert.Contains(p_log, Function(r) r.Contains("|分单|") AndAlso r.Contains("|拍黄瓜|") AndAlso r.Contains("|凉菜间|"))
-        Assert.Equal(2, p_log.Where(Function(r) r.Contains("|整单|") AndAlso r.Contains("|吧台|")).Count)
+            Dim p_log As List(Of String) = Nothing
+            Dim p_waiting As List(Of String) = Nothing
+            Dim p_served As List(Of String) = Nothing
+            Ui.Run(Sub()
+                       Dim f As New frmItemPrintList
+                       f.Show()
+                       Ui.Pump(300)
+                       f.ComboBox1.Text = "已打印"
+                       f.TextBox1.Text = p_strBillNo
+                       f.Button1.PerformClick()
+                       p_log = Rows(f.ListView1)
+                       f.Close()
+                       Dim l As New frmItemLineList
+                       l.Show()
+                       Ui.Pump(300)
+                       l.TextBox1.Text = p_strBillNo
+                       l.Button1.PerformClick()
+                       l.ListView1.Items.Cast(Of ListViewItem)().First(Function(i) i.SubItems(7).Text = "宫保鸡丁").Selected = True
+                       Ui.OnDialog(Of frmItemLineEdit)(Sub(e) e.Button1.PerformClick())
+                       l.Button2.PerformClick()
+                       p_waiting = Rows(l.ListView1)
+                       l.ComboBox1.Text = "已划单"
+                       l.Button1.PerformClick()
+                       p_served = Rows(l.ListView1)
+                       l.Close()
+                   End Sub)
+            Assert.Equal(4, p_log.Count)
+            Assert.All(p_log, Sub(r) Assert.Contains("|已打印|", r))
+            Assert.Contains(p_log, Function(r) r.Contains("|分单|") AndAlso r.Contains("|宫保鸡丁|") AndAlso r.Contains("|热菜厨房|"))
+            Assert.Contains(p_log, Function(r) r.Contains("|分单|") AndAlso r.Contains("|拍黄瓜|") AndAlso r.Contains("|凉菜间|"))
+            Assert.Equal(2, p_log.Where(Function(r) r.Contains("|整单|") AndAlso r.Contains("|吧台|")).Count)
+            Assert.Equal(2, p_waiting.Count)
+            Assert.All(p_waiting, Sub(r) Assert.Contains("|未划单|", r))
+            Assert.All(p_waiting, Sub(r) Assert.Contains("|拍黄瓜|", r))
+            Assert.Equal(2, p_served.Count)
+            Assert.All(p_served, Sub(r) Assert.Contains("|已划单|", r))
+            Assert.All(p_served, Sub(r) Assert.Contains("|宫保鸡丁|", r))
+            Assert.Equal(4, CInt(Program.Scalar("SELECT PrintFlag FROM TCP_Bill_Item WHERE Bill_No=@p0 AND ItemNo='0201'", p_strBillNo)))
 
-        ' the outside kitchen print service prints the queued tickets
-        Exec("UPDATE TCP_Product_Print_List SET PrintState=1,PrintTime=NOW() WHERE Bill_No=@p0 AND PrintState=0", p_strBillNo)
-
-        Dim p_waiting As List(Of String) = Nothing
-        Dim p_served As List(Of String) = Nothing
-        Ui.Run(Sub()
-                   Dim f As New frmItemLineList
-                   f.Show()
-                   Ui.Pump(300)
-                   f.TextBox1.Text = p_strBillNo
-                   f.Button1.PerformClick()
-                   f.ListView1.Items.Cast(Of ListViewItem)().First(Function(i) i.SubItems(7).Text = "宫保鸡丁").Selected = True
-                   Ui.OnDialog(Of frmItemLineEdit)(Sub(e) e.Button1.PerformClick())
-                   f.Button2.PerformClick()
-                   p_waiting = Rows(f.ListView1)
-                   f.ComboBox1.Text = "已划单"
-                   f.Button1.PerformClick()
-                   p_served = Rows(f.ListView1)
-                   f.Close()
-               End Sub)
-        Assert.Equal(2, p_waiting.Count)
-        Assert.All(p_waiting, Sub(r) Assert.Contains("|未划单|", r))
-        Assert.All(p_waiting, Sub(r) Assert.Contains("|拍黄瓜|", r))
-        Assert.Equal(2, p_served.Count)
-        Assert.All(p_served, Sub(r) Assert.Contains("|已划单|", r))
-        Assert.All(p_served, Sub(r) Assert.Contains("|宫保鸡丁|", r))
-        Assert.Equal(4, CInt(Program.Scalar("SELECT PrintFlag FROM TCP_Bill_Item WHERE Bill_No=@p0 AND ItemNo='0201'", p_strBillNo)))
+            ' 补打分单 from the bill: the stations' slips print again, marked as reprints
+            p_datStart = Date.Now
+            Ui.OnDialog(Of frmBillEditPrintBD)(Sub(f) f.Button2.PerformClick())
+            Ui.Run(Sub()
+                       p_edit.ButtonPB.PerformClick()
+                       p_edit.Close()
+                   End Sub)
+            Assert.NotEqual("", BookingTests.WaitForPdf(p_datStart, "热菜厨房", "KW4", "宫保鸡丁", "补打"))
+        Finally
+            p_service.Kill()
+        End Try
     End Sub
 
     <Fact>
