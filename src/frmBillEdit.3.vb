@@ -213,6 +213,9 @@ ErrorHandle:
     End Sub
 
     Private Sub frmBillEdit_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
+        ' Maximized fills the screen only through a window manager, which Mono asks; without one the
+        ' form keeps its designed width, too narrow for both button groups of BillItemEdit1.
+        If Me.WindowState = FormWindowState.Maximized Then Me.Bounds = Screen.FromControl(Me).WorkingArea
 
         Timer1.Enabled = True
 

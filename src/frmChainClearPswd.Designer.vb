@@ -168,7 +168,7 @@ Partial Class frmChainClearPswd
         Me.LabelT1.Font = New System.Drawing.Font("宋体", 10.5!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(134, Byte))
         Me.LabelT1.Location = New System.Drawing.Point(75, 22)
         Me.LabelT1.Name = "LabelT1"
-        Me.LabelT1.Size = New System.Drawing.Size(200, 14)
+        Me.LabelT1.Size = New System.Drawing.Size(200, 18)
         Me.LabelT1.TabIndex = 2
         Me.LabelT1.Text = ""
         '

@@ -186,7 +186,7 @@ Partial Class frmCustomPswdCheck
         Me.LabelT1.Font = New System.Drawing.Font("宋体", 10.5!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(134, Byte))
         Me.LabelT1.Location = New System.Drawing.Point(95, 20)
         Me.LabelT1.Name = "LabelT1"
-        Me.LabelT1.Size = New System.Drawing.Size(200, 14)
+        Me.LabelT1.Size = New System.Drawing.Size(200, 18)
         Me.LabelT1.TabIndex = 2
         Me.LabelT1.Text = ""
         '
@@ -206,7 +206,7 @@ Partial Class frmCustomPswdCheck
         Me.LabelT2.Font = New System.Drawing.Font("宋体", 10.5!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(134, Byte))
         Me.LabelT2.Location = New System.Drawing.Point(95, 48)
         Me.LabelT2.Name = "LabelT2"
-        Me.LabelT2.Size = New System.Drawing.Size(200, 14)
+        Me.LabelT2.Size = New System.Drawing.Size(200, 18)
         Me.LabelT2.TabIndex = 4
         Me.LabelT2.Text = ""
         '
@@ -226,7 +226,7 @@ Partial Class frmCustomPswdCheck
         Me.LabelT3.Font = New System.Drawing.Font("宋体", 10.5!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(134, Byte))
         Me.LabelT3.Location = New System.Drawing.Point(95, 76)
         Me.LabelT3.Name = "LabelT3"
-        Me.LabelT3.Size = New System.Drawing.Size(200, 14)
+        Me.LabelT3.Size = New System.Drawing.Size(200, 18)
         Me.LabelT3.TabIndex = 6
         Me.LabelT3.Text = ""
         '
@@ -246,7 +246,7 @@ Partial Class frmCustomPswdCheck
         Me.LabelT4.Font = New System.Drawing.Font("宋体", 10.5!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(134, Byte))
         Me.LabelT4.Location = New System.Drawing.Point(95, 104)
         Me.LabelT4.Name = "LabelT4"
-        Me.LabelT4.Size = New System.Drawing.Size(200, 14)
+        Me.LabelT4.Size = New System.Drawing.Size(200, 18)
         Me.LabelT4.TabIndex = 8
         Me.LabelT4.Text = ""
         '
@@ -266,7 +266,7 @@ Partial Class frmCustomPswdCheck
         Me.LabelT5.Font = New System.Drawing.Font("宋体", 10.5!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(134, Byte))
         Me.LabelT5.Location = New System.Drawing.Point(95, 132)
         Me.LabelT5.Name = "LabelT5"
-        Me.LabelT5.Size = New System.Drawing.Size(200, 14)
+        Me.LabelT5.Size = New System.Drawing.Size(200, 18)
         Me.LabelT5.TabIndex = 10
         Me.LabelT5.Text = ""
         '

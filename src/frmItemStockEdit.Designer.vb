@@ -176,7 +176,7 @@ Partial Class frmItemStockEdit
         Me.LabelT1.Font = New System.Drawing.Font("宋体", 10.5!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(134, Byte))
         Me.LabelT1.Location = New System.Drawing.Point(95, 22)
         Me.LabelT1.Name = "LabelT1"
-        Me.LabelT1.Size = New System.Drawing.Size(250, 14)
+        Me.LabelT1.Size = New System.Drawing.Size(250, 18)
         Me.LabelT1.TabIndex = 2
         Me.LabelT1.Text = ""
         '
@@ -230,7 +230,7 @@ Partial Class frmItemStockEdit
         Me.LabelT2.Font = New System.Drawing.Font("宋体", 10.5!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(134, Byte))
         Me.LabelT2.Location = New System.Drawing.Point(95, 98)
         Me.LabelT2.Name = "LabelT2"
-        Me.LabelT2.Size = New System.Drawing.Size(170, 14)
+        Me.LabelT2.Size = New System.Drawing.Size(170, 18)
         Me.LabelT2.TabIndex = 7
         Me.LabelT2.Text = ""
         '

@@ -217,7 +217,7 @@ Partial Class frmVIPReadInform
         Me.LabelT1.Font = New System.Drawing.Font("宋体", 10.5!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(134, Byte))
         Me.LabelT1.Location = New System.Drawing.Point(95, 64)
         Me.LabelT1.Name = "LabelT1"
-        Me.LabelT1.Size = New System.Drawing.Size(200, 14)
+        Me.LabelT1.Size = New System.Drawing.Size(200, 18)
         Me.LabelT1.TabIndex = 4
         Me.LabelT1.Text = ""
         '
@@ -237,7 +237,7 @@ Partial Class frmVIPReadInform
         Me.LabelT2.Font = New System.Drawing.Font("宋体", 10.5!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(134, Byte))
         Me.LabelT2.Location = New System.Drawing.Point(95, 94)
         Me.LabelT2.Name = "LabelT2"
-        Me.LabelT2.Size = New System.Drawing.Size(200, 14)
+        Me.LabelT2.Size = New System.Drawing.Size(200, 18)
         Me.LabelT2.TabIndex = 6
         Me.LabelT2.Text = ""
         '
@@ -257,7 +257,7 @@ Partial Class frmVIPReadInform
         Me.LabelT3.Font = New System.Drawing.Font("宋体", 10.5!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(134, Byte))
         Me.LabelT3.Location = New System.Drawing.Point(95, 124)
         Me.LabelT3.Name = "LabelT3"
-        Me.LabelT3.Size = New System.Drawing.Size(200, 14)
+        Me.LabelT3.Size = New System.Drawing.Size(200, 18)
         Me.LabelT3.TabIndex = 8
         Me.LabelT3.Text = ""
         '
@@ -277,7 +277,7 @@ Partial Class frmVIPReadInform
         Me.LabelT4.Font = New System.Drawing.Font("宋体", 10.5!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(134, Byte))
         Me.LabelT4.Location = New System.Drawing.Point(95, 154)
         Me.LabelT4.Name = "LabelT4"
-        Me.LabelT4.Size = New System.Drawing.Size(200, 14)
+        Me.LabelT4.Size = New System.Drawing.Size(200, 18)
         Me.LabelT4.TabIndex = 10
         Me.LabelT4.Text = ""
         '
@@ -297,7 +297,7 @@ Partial Class frmVIPReadInform
         Me.LabelT5.Font = New System.Drawing.Font("宋体", 10.5!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(134, Byte))
         Me.LabelT5.Location = New System.Drawing.Point(95, 184)
         Me.LabelT5.Name = "LabelT5"
-        Me.LabelT5.Size = New System.Drawing.Size(200, 14)
+        Me.LabelT5.Size = New System.Drawing.Size(200, 18)
         Me.LabelT5.TabIndex = 12
         Me.LabelT5.Text = ""
         '

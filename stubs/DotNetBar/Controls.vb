@@ -162,11 +162,13 @@ Namespace DevComponents.DotNetBar.Controls
     End Class
 
     ''' <summary>A ComboBox. The forms ask for owner drawing, which they never do themselves,
-    ''' so DrawMode is kept and ignored and the list draws its items normally.</summary>
+    ''' so DrawMode is kept and ignored and the list draws its items normally; so is ItemHeight,
+    ''' as a normal list's rows take the font's height (Mono draws no text in a row too low for it).</summary>
     Public Class ComboBoxEx
         Inherits ComboBox
 
         Public Shadows Property DrawMode As DrawMode = DrawMode.Normal
+        Public Shadows Property ItemHeight As Integer
         Public Property AutoItemHeight As Boolean
         Public Property FocusHighlightEnabled As Boolean
         Public Property Images As ImageList

@@ -15,6 +15,9 @@ Namespace DevComponents.Editors
         Public Sub New()
             Minimum = Integer.MinValue
             Maximum = Integer.MaxValue
+            ' Mono docks the text box (Controls(1)) over the whole width, under the spin buttons, where
+            ' right-aligned digits hide; in front, it is docked after them, beside them.
+            Controls(1).BringToFront()
         End Sub
 
         ''' <summary>The value; one outside MinValue..MaxValue is brought into range.</summary>
@@ -92,7 +95,8 @@ Namespace DevComponents.Editors.DateTimeAdv
                 Return If(MyBase.Format = DateTimePickerFormat.Custom, eDateTimePickerFormat.Custom, eDateTimePickerFormat.Long)
             End Get
             Set(ByVal value As eDateTimePickerFormat)
-                MyBase.Format = If(value = eDateTimePickerFormat.Custom, DateTimePickerFormat.Custom, DateTimePickerFormat.Long)
+                ' a CustomFormat the designer gives (set before Format) is the one shown and edited
+                MyBase.Format = If(value = eDateTimePickerFormat.Custom OrElse CustomFormat <> "", DateTimePickerFormat.Custom, DateTimePickerFormat.Long)
             End Set
         End Property
 

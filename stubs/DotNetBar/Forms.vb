@@ -38,7 +38,10 @@ Namespace DevComponents.DotNetBar
                 .ForeColor = Color.White,
                 .Padding = New Padding(14, 10, 14, 10),
                 .TextAlign = ContentAlignment.MiddleCenter,
-                .BorderStyle = BorderStyle.FixedSingle}
+                .BorderStyle = BorderStyle.FixedSingle,
+                .UseCompatibleTextRendering = True}
+            ' Mono's preferred size counts the border only with compatible text rendering; a line that
+            ' does not fit in the box is not drawn.
             lbl.Size = lbl.GetPreferredSize(New Size(Math.Max(100, host.ClientSize.Width - 40), 0))
             If toastPosition = eToastPosition.BottomLeft Then
                 lbl.Location = New Point(10, host.ClientSize.Height - lbl.Height - 10)

@@ -168,6 +168,8 @@ Public Class VenueTests
                        f.ButtonX1.PerformClick()
                        Assert.Equal(1, f.ListView2.Items.Count)
                        SelectRow(f.ListView2, "早市")
+                       ' the pickers show the selected shift's times, as the user edits them
+                       Assert.Equal("07:00:00|09:59:59", f.DateTimeInput1.Text & "|" & f.DateTimeInput2.Text)
                        f.TextBoxX1.Text = "早茶"
                        f.DateTimeInput2.Value = New Date(2026, 1, 1, 10, 30, 0)
                        f.ButtonX2.PerformClick()
