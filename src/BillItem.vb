@@ -108,6 +108,7 @@ L0:
         m_pthRbr = GetRoundedRectPath(m_rectTempBorder, 2)         '填充圆角的背景和边框
         m_grpDraw.FillPath(m_brsItem, m_pthRbr)
         m_grpDraw.DrawPath(m_penBorder, m_pthRbr)
+        m_pthRbr.Dispose()
         m_rectTempBorder = New Rectangle()
         m_fltTempY = 15
         m_brsItem.Color = Color.SlateBlue
@@ -188,6 +189,7 @@ L0:
             Dim tl As Rectangle = New Rectangle(m_fltTempL, m_fltTempY, m_intTempW, Me.Height - 7)  '设置所要填充矩形的大小和位置
             m_grpDraw.DrawString(m_strItem, m_fotItem, m_brsItem, tl, m_strFormat)
             tl = New Rectangle()           '解放
+            m_strFormat.Dispose()
             m_strFormat = Nothing     '解放
         End If
 
@@ -235,6 +237,7 @@ L0:
         End If
         Me.BackgroundImage = m_bmpItem                      '贴图到背景
         '解放对象
+        m_grpDraw.Dispose()
         m_penBorder.Dispose()
         m_brsItem.Dispose()
         m_fotItem.Dispose()
