@@ -151,6 +151,8 @@ Error_Handle:
         m_intTimeFlag = 0
         m_strTimeText = ""
         m_strItemType = ""
+        m_intLiftFlag = 0
+        m_strPCListNo = "0"
 
         RefreshDisplay()
 
@@ -191,6 +193,7 @@ Error_Handle:
             Button4.Visible = True
             Button5.Visible = True
             Button7.Visible = True
+            Button7.Enabled = True
             Button2.Visible = True
         End If
         ' Enabled here on every refresh so the permission check further down has the final say.
@@ -238,6 +241,7 @@ Error_Handle:
         TextBoxT1.Text = Trim(m_fltItemPrice.ToString)
         TextBoxT2.Text = Trim(m_fltItemCount.ToString)
         TextBoxT3.Text = Trim(m_strRemarks)
+        TextBoxT3.Tag = "0"
         ' Timed lines have no editable quantity. The stop and resume button appears only once the
         ' line is saved.
         If m_intTimeFlag = 1 Then
@@ -279,6 +283,7 @@ Error_Handle:
         End If
 
         '权限控制
+        Button3.Enabled = True
         If m_strListNo <> "0" Then
             If m_blnCanDelItemFlag = False Then
                 Button3.Enabled = False
@@ -347,6 +352,7 @@ Error_Handle:
             m_strFreeDoRemarks = l_frmForm.m_strRemarks
             TextBoxT1.Text = "0"
         End If
+        l_frmForm.Dispose()
 
         Exit Sub
 Error_Handle:
@@ -499,6 +505,7 @@ Error_Handle:
 
             If RunCommSql(sqlstr, True, False, False) Then
                 ShowTostMessage(Me, "发送催菜请求成功！", 2000, True)
+                l_frmForm.Dispose()
                 Exit Sub
             End If
         End If
@@ -511,6 +518,7 @@ Error_Handle:
         Exit Sub
 Error_Handle:
         Button2.Enabled = True
+        If l_frmForm IsNot Nothing Then l_frmForm.Dispose()
         Err.Clear()
     End Sub
 
@@ -538,6 +546,7 @@ Error_Handle:
 
             If RunCommSql(sqlstr, True, False, False) Then
                 ShowTostMessage(Me, "发送整桌说明成功！", 2000, True)
+                l_frmForm.Dispose()
                 Exit Sub
             End If
         End If
