@@ -155,9 +155,9 @@ L0:
         ' From here on, m_intNowItemCount holds the number of list items.
         m_intNowItemCount = m_objListView.Items.Count
         If m_intNowItemCount > m_intItemFixCount Then
-            ' Example with 30 items and 14 rows: Int(30/14) is 2, plus 1 gives 3 pages. The check
-            ' after this adds a page while pages times rows is still short of the item count.
-            m_intItemPageCount = Int(m_intNowItemCount / m_intItemFixCount) + 1
+            ' Example with 30 items and 14 rows: Int(30/14) gives 2 pages. The check after this
+            ' adds a page while pages times rows is still short of the item count, giving 3.
+            m_intItemPageCount = Int(m_intNowItemCount / m_intItemFixCount)
             If m_intItemPageCount * m_intItemFixCount < m_intNowItemCount Then
                 m_intItemPageCount = m_intItemPageCount + 1
             End If
@@ -435,8 +435,11 @@ L0:
         Dim p_strTempListNo As String
         p_strTempListNo = ""
 
-        ' Every row control is scanned, hidden ones included.
-        p_iMaxItemCount = ViewPanel.Controls.Count
+        ' Only the rows filled for the current page are scanned.
+        p_iMaxItemCount = m_intNowItemCount - m_intNowPageIndex * m_intItemFixCount
+        If p_iMaxItemCount > m_intItemFixCount Then
+            p_iMaxItemCount = m_intItemFixCount
+        End If
         For p_iI = 0 To p_iMaxItemCount - 1
             p_objTParams = ViewPanel.Controls(p_iI)
             ' Empty and "0" list numbers are skipped.
