@@ -116,6 +116,7 @@ Public Class ItemSuit
             g.DrawString(l_strShowText, myFont, myBrush, l_rect, p_drawFormat)
 
             l_rect = New Rectangle(0, 0, 0, 0)
+            p_drawFormat.Dispose()
             p_drawFormat = Nothing
         End If
 
@@ -143,6 +144,8 @@ Public Class ItemSuit
         myPen.Dispose()
         myBrush.Dispose()
         myFont.Dispose()
+        b_path.Dispose()
+        g.Dispose()
 
         myPen = Nothing
         myBrush = Nothing
