@@ -97,6 +97,7 @@ ErrorHandler:
 
         bitGraph.FillPath(brushString, grapicPath)
         bitGraph.DrawPath(lineBoarder, grapicPath)
+        grapicPath.Dispose()
 
         rectBroad = Nothing
 
@@ -118,6 +119,7 @@ ErrorHandler:
         fltYpt = 13
         strName = m_strStartTime & " 至 " & m_strEndTime
         bitGraph.DrawString(strName, fntTextView, brushString, 120, fltYpt)
+        bitGraph.Dispose()
 
         ' Disposing the previous bitmap keeps each refresh from holding on to another full-size
         ' image.
@@ -143,6 +145,14 @@ ErrorHandler:
         Exit Sub
 ErrorHandler:
         Me.BackgroundImage = Nothing
+        If grapicPath IsNot Nothing Then grapicPath.Dispose()
+        If bitGraph IsNot Nothing Then bitGraph.Dispose()
+        If lineBoarder IsNot Nothing Then lineBoarder.Dispose()
+        If brushString IsNot Nothing Then brushString.Dispose()
+        If fntTextView IsNot Nothing Then fntTextView.Dispose()
+        If fntTextView1 IsNot Nothing Then fntTextView1.Dispose()
+        If fntTextView2 IsNot Nothing Then fntTextView2.Dispose()
+        If bitImage IsNot Nothing Then bitImage.Dispose()
         Err.Clear()
 
     End Sub
