@@ -224,6 +224,7 @@ Public Class TableSuit
         End If
         Me.BackgroundImage = bitImage
 
+        bitGraph.Dispose()
         lineBoarder.Dispose()
         brushString.Dispose()
 
@@ -244,7 +245,18 @@ Public Class TableSuit
 
         Exit Sub
 ErrorHandler:
+        Dim imgOld As Image = Me.BackgroundImage
         Me.BackgroundImage = Nothing
+        If imgOld IsNot Nothing Then imgOld.Dispose()
+        If bitGraph IsNot Nothing Then bitGraph.Dispose()
+        If bitImage IsNot Nothing Then bitImage.Dispose()
+        If lineBoarder IsNot Nothing Then lineBoarder.Dispose()
+        If brushString IsNot Nothing Then brushString.Dispose()
+        If fntTextView IsNot Nothing Then fntTextView.Dispose()
+        If fntTextView1 IsNot Nothing Then fntTextView1.Dispose()
+        If fntTextView2 IsNot Nothing Then fntTextView2.Dispose()
+        If fntTextView3 IsNot Nothing Then fntTextView3.Dispose()
+        If fntTextView4 IsNot Nothing Then fntTextView4.Dispose()
         Err.Clear()
 
     End Sub
