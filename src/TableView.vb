@@ -281,9 +281,9 @@ errl:
             If (m_mds.Tables(0).Rows.Count > 0) Then
                 If (m_mds.Tables(0).Rows.Count > m_intSumRoomFixCount) Then          '总房间数大于固定房间数
                     ' This is the page count. For example, with 12 tiles per page and 30 tables,
-                    ' Int(2.5) + 1 = 3 and 3 * 12 = 36 >= 30, so there are 3 pages. It needs
+                    ' Int(2.5) = 2 and 2 * 12 = 24 < 30, so one page is added and there are 3 pages. It needs
                     ' LoadTableViewConfig to have set m_intSumRoomFixCount above zero first.
-                    m_intPageCount = Int(m_mds.Tables(0).Rows.Count / m_intSumRoomFixCount) + 1   '至少是1页开始
+                    m_intPageCount = Int(m_mds.Tables(0).Rows.Count / m_intSumRoomFixCount)   '至少是1页开始
                     If m_intPageCount * m_intSumRoomFixCount < m_mds.Tables(0).Rows.Count Then   '当前页的数量
                         m_intPageCount += 1
                     End If
@@ -297,6 +297,9 @@ errl:
 
         '加载本页面的资料
         m_intNowRoomCount = 0
+        If (m_intNowPageIndex > m_intPageCount - 1) Then
+            m_intNowPageIndex = m_intPageCount - 1
+        End If
         ' This is the first record of the current page. For example, page index 2 with 12 tiles
         ' per page starts at record 24.
         intI = m_intNowPageIndex * m_intSumRoomFixCount
@@ -428,8 +431,8 @@ errl:
         End If
 
         RefreshPageButton()      '刷新分页按钮
-        ' blnDo stays False on every path, so the result is False whether or not rows were loaded.
-        Return blnDo
+        ' Reaching this point means the rows of the page were loaded.
+        Return True
 errl:
         Err.Clear()
         Return False
@@ -455,10 +458,8 @@ errl:
                 If (strTable = p_strTableNo) Then
                     If (IsDBNull(m_bst.Tables(0).Rows(intI)("BillCount")) = False) Then
                         intRtn = m_bst.Tables(0).Rows(intI)("BillCount")
-                        ' Each matched row is removed, so a second lookup for the same table
-                        ' returns 0 until a full refresh runs the bookings query again. A
-                        ' page-only refresh does not rerun it.
-                        m_bst.Tables(0).Rows.RemoveAt(intI)     '移走记录
+                        ' Each matched row is kept, so a page-only refresh, which does not
+                        ' rerun the bookings query, still finds the count.
                         Exit For
                     End If
                 End If
@@ -662,7 +663,7 @@ errl:
 
     Private Sub TableSuit1_MouseDoubleClick(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles TableSuit1.MouseDoubleClick
         On Error GoTo errl
-        m_intSelectIndex = sender.m_intSuitID
+        m_intSelectIndex = sender.m_intSuitIndex
         RaiseEvent MyDoubleClick(sender, e)                               '通知触发了
         Exit Sub
 errl:
@@ -671,7 +672,7 @@ errl:
 
     Private Sub TableSuit1_MouseDown(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles TableSuit1.MouseDown
         On Error GoTo errl
-        m_intSelectIndex = sender.m_intSuitID
+        m_intSelectIndex = sender.m_intSuitIndex
         RaiseEvent MyMouseDown(sender, e.X, e.Y)                               '通知触发了
         Exit Sub
 errl:
@@ -680,7 +681,7 @@ errl:
 
     Private Sub TableSuit1_MouseUp(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles TableSuit1.MouseUp
         On Error GoTo errl
-        m_intSelectIndex = sender.m_intSuitID
+        m_intSelectIndex = sender.m_intSuitIndex
         RaiseEvent MyMouseUp(sender, e.X, e.Y)                               '通知触发了
         Exit Sub
 errl:
