@@ -845,6 +845,7 @@ ErrorHandler:
                     If Not IsDBNull(mds.Tables(0).Rows(0).Item("Chain_Web")) Then
                         m_strCurrentChainSimpName = Trim(mds.Tables(0).Rows(0).Item("Chain_Web"))
                     End If
+                    GetTRChainInformFromDB = True
                 End If
             End If
             mds.Clear()
