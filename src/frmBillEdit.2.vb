@@ -195,9 +195,9 @@ L0:
         If m_blnIsNewFlag = True Then Exit Sub
 
         ' Both calculation and distribution depend on the same right.
-        ButtonB5.Enabled = m_blnCanReckonFlag       '优惠计算
-        ButtonB7.Enabled = m_blnCanReckonFlag                    '消费分布
-        ButtonB4.Enabled = m_blnCanRateFlag
+        ButtonB5.Enabled = m_blnCanReckonFlag And (m_intBillState = 1 Or m_intBillState = 9)       '优惠计算
+        ButtonB7.Enabled = m_blnCanReckonFlag And (m_intBillState = 1 Or m_intBillState = 9)                    '消费分布
+        ButtonB4.Enabled = m_blnCanRateFlag And (m_intBillState = 1 Or m_intBillState = 9)
         ' Printing follows the department print flag, not a user right.
         If main_ParamList.m_SelDepartName.m_blnUsedPrintFlag = True Then   '条码联机
             ButtonB6.Enabled = True
@@ -388,8 +388,8 @@ L0:
                 ButtonBM1.Enabled = False    '会员卡查询
             End If
         End If
-        ' For existing bills this runs last and replaces the B4, B5, B7 and B6 enabled states set
-        ' above with the user rights and the print flag, whatever the bill state. For new bills it
+        ' For existing bills this runs last and sets B4, B5 and B7 from the user rights, only for
+        ' bill states 1 and 9, and B6 from the print flag, whatever the bill state. For new bills it
         ' returns at once, so the fast-mode settings above stand without a rights check.
         RefreshButtomEnabled()
         Exit Sub
