@@ -283,13 +283,13 @@ ErrorHandle:
             If MsgBox("存在未保存的点单信息，是否要保存点单信息！", MsgBoxStyle.Question + MsgBoxStyle.YesNo, "提示") = MsgBoxResult.Yes Then
                 ' In temporary mode the bill header is saved before its items.
                 If m_blnIsTempModle Then
-                    Call SaveBillMain()
+                    If Not SaveBillMain() Then Exit Sub
                 End If
                 Call SaveBillItem()
             End If
         End If
-        ' Closing happens whether or not the user saves. An error while saving jumps past this
-        ' line and leaves the form open.
+        ' Closing happens whether or not the user saves. A failed header save, or an error while
+        ' saving, skips this line and leaves the form open.
         Me.Close()
         Exit Sub
 ErrorHandle:
