@@ -320,6 +320,7 @@ errHandle:
 
         If ListView1.Items.Count <= 0 Then Exit Sub
         If ListView1.SelectedItems.Count <= 0 Then Exit Sub
+        If Trim$(ListView1.SelectedItems(0).Text).StartsWith("合计:") Then Exit Sub
         BillNo = Trim$(ListView1.SelectedItems(0).Text)
         ' Cells 1 and 19 are TableNo and Remarks, following the column order built in
         ' RefreshReckonList.
@@ -395,6 +396,8 @@ errHandle:
         f.ShowDialog()
         ' The settled list is reloaded only when the reopen dialog reports a change.
         If f.m_blnUpdateFlag = True Then RefreshReckonList()
+        f.Dispose()
+        f = Nothing
         Exit Sub
 errHandle:
         Err.Clear()
