@@ -170,7 +170,7 @@ InitControlError:
         '单据信息
         If ComboBox1.Items.Count > 0 Then ComboBox1.SelectedIndex = 0
         ComboBox2.Text = ""
-        ComboBox2.Text = ""
+        ComboBox3.Text = ""
         Exit Sub
 InitBasicError:
         Err.Clear()
