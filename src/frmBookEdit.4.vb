@@ -172,7 +172,7 @@ ErrorHandler:
         frmBookItemEdit.m_strItemUnite = Trim(ListView3.SelectedItems(0).SubItems(4).Text)
         frmBookItemEdit.m_fltItemPrice = main_ParamList.StringToDouble(ListView3.SelectedItems(0).SubItems(6).Text)
         frmBookItemEdit.m_strRemarks = Trim(ListView3.SelectedItems(0).SubItems(8).Text)
-        frmBookItemEdit.m_fltItemCount = main_ParamList.StringToLong(ListView3.SelectedItems(0).SubItems(5).Text)
+        frmBookItemEdit.m_fltItemCount = main_ParamList.StringToDouble(ListView3.SelectedItems(0).SubItems(5).Text)
 
         frmBookItemEdit.ShowDialog()
         If frmBookItemEdit.m_blnUpdateFlag = True Then
