@@ -372,7 +372,7 @@ ProcError:
                                 ' counts, and only a booking in the same shift as m_strBookRuns
                                 ' marks the table as taken. Tag "1" on SubItems(1) is the flag
                                 ' that Button1_Click checks before saving.
-                                If lngCol = 5 AndAlso strState = m_strBookRuns Then
+                                If lngCol = 5 AndAlso strState = m_strBookRuns AndAlso Trim(mds.Tables(0).Rows(lngI).Item("ListNo").ToString) <> Trim(m_strBListNo) Then
                                     ListView1.Items(lngRow - 1).UseItemStyleForSubItems = False
                                     ListView1.Items(lngRow - 1).SubItems(4).BackColor = Color.Linen
                                     ListView1.Items(lngRow - 1).SubItems(1).Tag = "1"
