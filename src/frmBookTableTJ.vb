@@ -238,7 +238,7 @@ labError:
         End If
 
         strTableNo = ""
-        sqlstr = "SELECT a.ListNo,a.BillDate,a.BillRuns,b.TableNo FROM TCP_Book_Bill a,TCP_Book_Table b Where b.BListNo=a.ListNo And a.BillState<2 And a.DListNo=" & Trim(main_ParamList.m_SelDepartName.m_strSelDepartListNo) & " And a.BillDate>='" & DateTime1.Value.ToString("yyyy-MM-dd") & "'"
+        sqlstr = "SELECT a.ListNo,a.BillDate,a.BillRuns,b.TableNo FROM TCP_Book_Bill a,TCP_Book_Table b Where b.BListNo=a.ListNo And a.BillState<2 And a.DListNo=" & Trim(strDepartListNo) & " And a.BillDate>='" & DateTime1.Value.ToString("yyyy-MM-dd") & "'"
         ' The upper bound adds 23:59:59 to the sixth day after the start, so bookings at any time
         ' on the seventh shown day are included.
         sqlstr = sqlstr & " And a.BillDate<='" & DateTime1.Value.AddDays(6).ToString("yyyy-MM-dd") & " 23:59:59'"
