@@ -525,6 +525,8 @@ Err_:
             RunCommSql(sqlstr, True, False, False)
             '重新加载
             main_ParamList.GetTRConfigFromDB(Trim(main_ParamList.m_strCurrentChainNo))
+            IPManCard1.Items.Clear()
+            IPManCard2.Items.Clear()
             InitControl()
             If SaveSysConfig(True) Then
                 Me.Close()
@@ -543,9 +545,10 @@ Err_:
         On Error GoTo Err_
         If MsgBox("确实要清空当前部门 " + main_ParamList.m_SelDepartName.m_strSelDepartName + " 库存营业数据吗？", vbQuestion + vbYesNo, "提示") = vbYes Then
             sqlstr = "EXECUTE TCP_ClearTable '" + Replace(Trim(main_ParamList.m_SelDepartName.m_strSelDepartListNo), "'", "''") + "',1"
-            RunCommSql(sqlstr, True, False, False)
-            WriteUsedInform("清空部门库存数据:分店" + Trim(main_ParamList.m_strCurrentChainNo) + "|" + Trim(main_ParamList.m_strCurrentChainName) + ",部门:" + Trim(main_ParamList.m_SelDepartName.m_strSelDepartName))
-            ShowTostMessage(Me, "清空库存数据完成！", 2000, True)
+            If RunCommSql(sqlstr, True, False, False) Then
+                WriteUsedInform("清空部门库存数据:分店" + Trim(main_ParamList.m_strCurrentChainNo) + "|" + Trim(main_ParamList.m_strCurrentChainName) + ",部门:" + Trim(main_ParamList.m_SelDepartName.m_strSelDepartName))
+                ShowTostMessage(Me, "清空库存数据完成！", 2000, True)
+            End If
         End If
         Exit Sub
 Err_:
@@ -557,9 +560,10 @@ Err_:
         On Error GoTo Err_
         If MsgBox("确实要执行库存项目单位和类型变更引起的账目吗吗？", vbQuestion + vbYesNo, "提示") = vbYes Then
             sqlstr = "EXECUTE TCP_StockAutoScanItem '" + Replace(Trim(main_ParamList.m_SelDepartName.m_strSelDepartListNo), "'", "''") + "'"
-            RunCommSql(sqlstr, True, False, False)
-            WriteUsedInform("库存项目单位和类型变更引起的账目扫描:分店" + Trim(main_ParamList.m_strCurrentChainNo) + "|" + Trim(main_ParamList.m_strCurrentChainName) + ",部门:" + Trim(main_ParamList.m_SelDepartName.m_strSelDepartName))
-            ShowTostMessage(Me, "扫描完成！", 2000, True)
+            If RunCommSql(sqlstr, True, False, False) Then
+                WriteUsedInform("库存项目单位和类型变更引起的账目扫描:分店" + Trim(main_ParamList.m_strCurrentChainNo) + "|" + Trim(main_ParamList.m_strCurrentChainName) + ",部门:" + Trim(main_ParamList.m_SelDepartName.m_strSelDepartName))
+                ShowTostMessage(Me, "扫描完成！", 2000, True)
+            End If
         End If
         Exit Sub
 Err_:
