@@ -199,8 +199,9 @@ lErrHand:
             Me.Text = "结账凭证打印   " & Trim(main_ParamList.m_strPrinterName)
         End If
         ' A WX settlement always prints through the timer, whatever the auto-print setting. It
-        ' leaves before CheckBoxA1 is set, so that box keeps its designer default.
+        ' still restores CheckBoxA1 from the saved setting before leaving.
         If m_blnIsWXReckonFlag Then
+            CheckBoxA1.Checked = main_ParamList.m_blnPrinterAutoPrint
             TimerA1.Enabled = True
             m_blnIsFristRef = False
             Exit Sub
@@ -701,7 +702,12 @@ lErrHand:
             m_Rpt.PrintOptions.PaperSize = main_ParamList.m_intConsumePaperRowKind
         End If
 
+        Dim oOldRpt As Object = Me.CrystalReportViewer1.ReportSource
         Me.CrystalReportViewer1.ReportSource = m_Rpt
+        If TypeOf oOldRpt Is CrystalDecisions.CrystalReports.Engine.ReportDocument AndAlso Not oOldRpt Is m_Rpt Then
+            DirectCast(oOldRpt, CrystalDecisions.CrystalReports.Engine.ReportDocument).Close()
+            DirectCast(oOldRpt, CrystalDecisions.CrystalReports.Engine.ReportDocument).Dispose()
+        End If
 
         Exit Sub
 lErrHand:
@@ -785,7 +791,7 @@ lErrHand:
         '设置打印机对话框的默认打印机名称-----------------------------------------------------------------------------//
         Call SetDefPrinterName(strPrinterName)
         '打开打印机对话框---------------------------------------------------------------------------------------------//
-        If PrintDialog1.ShowDialog <> Windows.Forms.DialogResult.None Then
+        If PrintDialog1.ShowDialog = Windows.Forms.DialogResult.OK Then
             '取选择的打印机名称---------------------------------------------------------------------------------------//
             strPrinterName = PrintDialog1.PrinterSettings.PrinterName
             '设置打印机对话框的默认打印机名称-------------------------------------------------------------------------//

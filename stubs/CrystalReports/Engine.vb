@@ -55,6 +55,11 @@ Namespace CrystalDecisions.CrystalReports.Engine
             m_tblData = dataTable.Copy()
         End Sub
 
+        ''' <summary>Lets go of the bound rows.</summary>
+        Public Sub Close()
+            m_tblData = Nothing
+        End Sub
+
         ''' <summary>
         ''' Prints the report text to PrintOptions.PrinterName (the default printer when empty),
         ''' pages startPage to endPage.
