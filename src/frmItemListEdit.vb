@@ -770,7 +770,9 @@ ErrHand:
 
             SaveItem = RunCommSql(sqlstr, True, False, False)
 
-            Call WriteUsedInform("修改消费项目:" & Trim(m_strOldItemNo) & "|" & Trim(m_strOldItemName) & "->" & Trim(TextBoxX1.Text) & "|" & Trim(TextBoxX2.Text))
+            If SaveItem Then
+                Call WriteUsedInform("修改消费项目:" & Trim(m_strOldItemNo) & "|" & Trim(m_strOldItemName) & "->" & Trim(TextBoxX1.Text) & "|" & Trim(TextBoxX2.Text))
+            End If
         End If
 
         Exit Function
@@ -1011,14 +1013,14 @@ ErrHand:
                 ' Picking the type already shown does nothing. The match relies on the
                 ' "ListNo|Name" format built in InitItemInfor.
                 If CStr(strBuf) = CStr(strOldTypeListNo) Then
+                    frmSel.Dispose()
                     Exit Sub
                 End If
-
-                DisplayComboxText(ComboBoxEx1, strBuf)
 
                 sqlstr = "Update TCP_Item_List Set TypeListNo=" & strTypeListNo & " Where ListNo=" & Trim(m_strListNo)
 
                 If RunCommSql(sqlstr, True, False, False) Then
+                    DisplayComboxText(ComboBoxEx1, strBuf)
                     Call WriteUsedInform("更改部门项目类型:" & Trim(TextBoxX1.Text) & "|" & Trim(TextBoxX2.Text) & "," & strOldTypeListNo & "->" & strBuf)
 
                     ' Marks the dialog as changed so the opener sees the new type even if the rest
@@ -1032,6 +1034,7 @@ ErrHand:
         frmSel = Nothing
         Exit Sub
 ErrHand:
+        If Not frmSel Is Nothing Then frmSel.Dispose()
         Err.Clear()
     End Sub
 
