@@ -38,7 +38,7 @@ err_Renamed:
     Private Sub frmItemPrintList_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
         DateTime1.Value = Today
         ' 23.9999 hours is 23 h 59 min 59.64 s, so the end stays on the same day. The queries
-        ' format both bounds to the minute, so the end bound actually used is 23:59.
+        ' take the end bound to the close of its minute, so the whole of 23:59 is included.
         DateTime2.Value = DateTime1.Value.AddHours(23.9999)
         TextBox1.Text = ""
 
@@ -200,7 +200,7 @@ err_Renamed:
 
         sqlstr = "SELECT a.TradeTime,a.PrintTime,a.Bill_No,a.TableNo,a.ItemNo,a.ItemName,a.ItemUnite,a.ItemCount,a.ItemPrice,a.Remarks,a.PrintState,b.ProductName,b.PrinterName,b.AllPrint,a.BillRemarks"
         sqlstr = sqlstr & " FROM TCP_Product_Print_List a,TCP_Product_List b,TCP_Depart_Inform c WHERE a.TradeTime>='" & DateTime1.Value.ToString("yyyy-MM-dd HH:mm") & "'"
-        sqlstr = sqlstr & " And a.TradeTime<='" & DateTime2.Value.ToString("yyyy-MM-dd HH:mm") & "' And a.DListNo=c.ListNo And a.PListNo=b.ListNo"
+        sqlstr = sqlstr & " And a.TradeTime<'" & DateTime2.Value.AddMinutes(1).ToString("yyyy-MM-dd HH:mm") & "' And a.DListNo=c.ListNo And a.PListNo=b.ListNo"
         ' "0" widens the query to every department of the selected chain. Any other value is
         ' joined in unquoted as a department ListNo.
         If strDepartTemp = "0" Then
@@ -416,7 +416,7 @@ err_Renamed:
         ' printers.
         sqlstr = sqlstr & " FROM TCP_All_Item_List a,TCP_All_Printer b,TCP_Depart_Inform c Where a.AListNo=b.ListNo And b.PrinterType=0 And b.DListNo=c.ListNo" _
                     & " And a.TradeTime>='" & DateTime1.Value.ToString("yyyy-MM-dd HH:mm") & "'" _
-                    & " And a.TradeTime<='" & DateTime2.Value.ToString("yyyy-MM-dd HH:mm") & "'"
+                    & " And a.TradeTime<'" & DateTime2.Value.AddMinutes(1).ToString("yyyy-MM-dd HH:mm") & "'"
 
         ' Here the department filter goes through the printer's DListNo, not the job's. "0" again
         ' means the whole chain.
@@ -568,7 +568,7 @@ err_Renamed:
         sqlstr = "SELECT a.ListNo,a.TradeTime,a.TradeMan,a.PrintState,a.PrintTime,a.Bill_No,a.TableNo,a.ItemNo,a.ItemName,a.ItemUnite,a.ItemCount,a.Remarks,b.PrinterName"
         sqlstr = sqlstr & " FROM TCP_All_Item_List a,TCP_All_Printer b,TCP_Depart_Inform c Where a.AListNo=b.ListNo And b.PrinterType=1 And b.DListNo=c.ListNo" _
                 & " And a.TradeTime>='" & DateTime1.Value.ToString("yyyy-MM-dd HH:mm") & "'" _
-                & " And a.TradeTime<='" & DateTime2.Value.ToString("yyyy-MM-dd HH:mm") & "'"
+                & " And a.TradeTime<'" & DateTime2.Value.AddMinutes(1).ToString("yyyy-MM-dd HH:mm") & "'"
 
         If strDepartTemp = "0" Then
             sqlstr = sqlstr & " AND c.Chain_No='" & Trim(main_ParamList.m_strSelChainNo) & "'"
