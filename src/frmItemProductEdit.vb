@@ -164,12 +164,20 @@ L0:
                 sqlstr = "Update TCP_Product_List Set ProductName='" & strSqlTypeName & "',AllPrint=" & Trim(intAllPrint.ToString) & ",Remarks='" & strSqlRemarks & "' WHERE ListNo = " & Trim(m_strListNo)
                 SaveItem = RunCommSql(sqlstr, True, False, False)
 
-                WriteUsedInform("修改出品名称:" & Trim(m_strOldTypeName) & "->" & strTypeName)
+                If SaveItem = True Then
+                    WriteUsedInform("修改出品名称:" & Trim(m_strOldTypeName) & "->" & strTypeName)
+                Else
+                    ShowTostMessage(Me, "保存数据失败！", 1000, True)
+                End If
             Else
                 sqlstr = "Update TCP_Product_List Set AllPrint=" & Trim(intAllPrint.ToString) & ",Remarks='" & strSqlRemarks & "' WHERE ListNo = " & Trim(m_strListNo)
                 SaveItem = RunCommSql(sqlstr, True, False, False)
 
-                WriteUsedInform("修改出品名称:" & strTypeName)
+                If SaveItem = True Then
+                    WriteUsedInform("修改出品名称:" & strTypeName)
+                Else
+                    ShowTostMessage(Me, "保存数据失败！", 1000, True)
+                End If
             End If
         End If
 
