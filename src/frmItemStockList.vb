@@ -64,6 +64,7 @@ L0:
 
         RefreshItemList()
         m_blnIsFristRefresh = False
+        RefreshItemSubList()
     End Sub
 
     '---------------------------------------------------------------
@@ -198,6 +199,7 @@ L0:
             index = ListView1.SelectedItems.Item(0).Index
         End If
         ListView1.Items.Clear()
+        ListView3.Items.Clear()
 
         If strTypeListNo.Length < 1 Then
             Exit Sub
