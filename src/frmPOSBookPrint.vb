@@ -10,6 +10,7 @@ Public Class frmPOSBookPrint
     Public m_strBListNo As String
     Dim m_strTableNos As String
     Dim m_strPayForText As String
+    Dim m_objRptDoc As ReportDocument
     ''' <summary>
     ''' KeyPreview lets the form see Esc and F1 before the focused control. Each key only acts while
     ''' its button is enabled.
@@ -54,6 +55,18 @@ errProc:
         CrystalReportViewer1.Width = Width - CrystalReportViewer1.Left - 7
         CrystalReportViewer1.Height = Height - CrystalReportViewer1.Top - 26
         ItemPanel1.Width = Width - ItemPanel1.Left - 7
+        Exit Sub
+errProc:
+        Err.Clear()
+    End Sub
+    Private Sub frmPOSBookPrint_FormClosed(ByVal sender As System.Object, ByVal e As System.Windows.Forms.FormClosedEventArgs) Handles MyBase.FormClosed
+        On Error GoTo errProc
+        If m_objRptDoc IsNot Nothing Then
+            CrystalReportViewer1.ReportSource = Nothing
+            m_objRptDoc.Close()
+            m_objRptDoc.Dispose()
+            m_objRptDoc = Nothing
+        End If
         Exit Sub
 errProc:
         Err.Clear()
@@ -119,6 +132,7 @@ errProc:
     Private Sub InitPrintData()
         On Error GoTo errProc
         Dim p_objrptDoc As New TCP预订单
+        m_objRptDoc = p_objrptDoc
         Dim p_blnPrint As Boolean
         '==========需要传入的参数==========
         Dim p_strNoStart As String = "TP"
