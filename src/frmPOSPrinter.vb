@@ -155,7 +155,7 @@ L0:
 
         Exit Sub
 L0:
-        Err.Clear()
+        Throw Err.GetException()
     End Sub
 
     Private Function GetDefPrinterName() As String
@@ -221,7 +221,12 @@ L0:
     End Sub
 
     Private Sub ButtonX7_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ButtonX7.Click
-        SaveReportConfigSub()
+        Try
+            SaveReportConfigSub()
+        Catch ex As Exception
+            MessageBox.Show(Me, ex.Message, Me.Text)
+            Exit Sub
+        End Try
         ' Reapplies the box margins to the document, because the printer button may have
         ' overwritten them.
         InitPrinterPapeSet()
@@ -373,6 +378,8 @@ L0ExitPage:
 L2:
         lvFont.Dispose()
         lvFont = Nothing
+        lbFont_Bold.Dispose()
+        lbFont_Bold = Nothing
         lbFont.Dispose()
         lbFont = Nothing
 
@@ -396,7 +403,7 @@ L2:
 
     Private Sub ButtonX5_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ButtonX5.Click
         Me.PrintDialog1.PrinterSettings = Me.PrintDocument1.PrinterSettings 'set default printer settings
-        If Me.PrintDialog1.ShowDialog Then
+        If Me.PrintDialog1.ShowDialog = DialogResult.OK Then
             Me.PrintDocument1.PrinterSettings = Me.PrintDialog1.PrinterSettings
             Me.PrintDocument1.DefaultPageSettings = Me.PrintDialog1.PrinterSettings.DefaultPageSettings()
 
