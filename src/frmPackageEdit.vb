@@ -273,8 +273,10 @@ errdeal:
                 SaveItem = RunCommSql(sqlstr, True, False, False)
 
                 Call WriteUsedInform("修改套餐:" & Trim(m_strOldTypeName) & "->" & strName)
-                m_strOldTypeName = strName
-                m_strOldTypeNo = strItemNo
+                If SaveItem Then
+                    m_strOldTypeName = strName
+                    m_strOldTypeNo = strItemNo
+                End If
             Else
                 ' The name is unchanged in this branch, so ItemName is left out of the update.
                 sqlstr = "Update TCP_Package Set Remarks='" & Replace(strRemark, "'", "''") & "',ItemCount=" & Trim(dblCount.ToString)
