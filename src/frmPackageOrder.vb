@@ -86,8 +86,7 @@ Public Class frmPackageOrder
                         End If
 
                         If Not IsDBNull(mds.Tables(0).Rows(index)("ItemValue")) Then
-                            intIdx = mds.Tables(0).Rows(index)("ItemValue")
-                            li.SubItems.Add(Trim(intIdx.ToString))
+                            li.SubItems.Add(Trim(mds.Tables(0).Rows(index)("ItemValue").ToString))
                         Else
                             li.SubItems.Add(" ")
                         End If
@@ -402,10 +401,10 @@ DbError:
             '查询套餐的明细是否已经沽清
             sqlstr = "Select a.ItemNo,c.ItemName,c.ItemCount,a.SellClearCount From TCP_Item_List a,TCP_Item_Type b,TCP_Package_List c "
             ' This lists package rows whose item is marked sold out in this department and whose
-            ' per-package count exceeds the remaining SellClearCount.
+            ' per-package count times the ordered quantity exceeds the remaining SellClearCount.
             sqlstr = sqlstr & " Where(a.TypeListNo = b.ListNo And b.DListNo =" & Trim(main_ParamList.m_SelDepartName.m_strSelDepartListNo)
             sqlstr = sqlstr & " And a.SellClearFlag>0"
-            sqlstr = sqlstr & " And a.ItemNo = c.ItemNo And c.PListNo=" & strTmpPListNo & " And c.ItemCount > a.SellClearCount)"
+            sqlstr = sqlstr & " And a.ItemNo = c.ItemNo And c.PListNo=" & strTmpPListNo & " And (c.ItemCount*" & Trim(intSellCount.ToString) & ") > a.SellClearCount)"
             ' With no optional item chosen, this filter is left off and every row of the package
             ' is checked.
             If strTmpIdx.Length > 0 Then
