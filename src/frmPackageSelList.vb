@@ -109,10 +109,8 @@ errProc:
                         End If
                         ''获取项目金额
                         If IsDBNull(mds.Tables(0).Rows(j).Item("ItemValue")) = False Then
-                            ' Storing into an Integer rounds a fractional amount to the nearest
-                            ' whole number, halves to even: 12.5 shows as 12 and 13.5 as 14.
-                            iValue = mds.Tables(0).Rows(j).Item("ItemValue")
-                            itmx.SubItems.Add(Trim(iValue.ToString))
+                            ' The stored amount is shown as it is, fractional part included.
+                            itmx.SubItems.Add(Trim(mds.Tables(0).Rows(j).Item("ItemValue").ToString))
                         Else
                             itmx.SubItems.Add(" ")
                         End If
