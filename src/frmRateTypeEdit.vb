@@ -157,6 +157,7 @@ PrjErrorHandler:
         Exit Sub
 PrjErrorHandler:
         litTemp = Nothing
+        MsgBox(Err.Description, MsgBoxStyle.Exclamation, "错误")
         Err.Clear()
     End Sub
     Private Function SaveItem() As Boolean
@@ -217,7 +218,7 @@ PrjErrorHandler:
             strSqlList(7) = Trim(m_strListNo)
             sqlstr = String.Concat(strSqlList)
             SaveItem = RunCommSql(sqlstr, True, False, False)
-            WriteUsedInform("修改折扣方案:" + Trim(TextBoxX1.Text))
+            If SaveItem = True Then WriteUsedInform("修改折扣方案:" + Trim(TextBoxX1.Text))
         End If
         Exit Function
 PrjErrorHandler:
