@@ -209,6 +209,7 @@ errProc:
             p_intIndex = Me.ListView1.SelectedItems(0).Index
         End If
 
+        Me.ListView1.Sorting = SortOrder.None
         Me.ListView1.Items.Clear()
 
         ' A disabled department combo means the department comes from the preset selection, not
@@ -318,6 +319,7 @@ errProc:
                             p_intSumMan = p_intSumMan + p_intManCount
                             p_objList.SubItems.Add(Trim(p_intManCount.ToString))
                         Else
+                            p_intManCount = 0
                             p_objList.SubItems.Add("0")
                         End If
 
@@ -350,6 +352,7 @@ errProc:
                             p_intDumpCount(3) = p_intDumpCount(3) + p_sngFactVal
                             p_objList.SubItems.Add(Trim(p_sngFactVal.ToString))
                         Else
+                            p_sngFactVal = 0.0
                             p_objList.SubItems.Add("0")
                         End If
 
