@@ -27,8 +27,8 @@ Errdone:
     Private Sub frmReportItemCost_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Load
         '计算缺省时间
         DateTime1.Value = Today
-        ' 23.9999 hours is about 23:59:59 of the same day. The queries format both ends as
-        ' "yyyy-MM-dd HH:mm", so the upper bound sent is 23:59 of today.
+        ' 23.9999 hours is about 23:59:59 of the same day. The queries format the upper bound as
+        ' "yyyy-MM-dd HH:mm:ss", so the upper bound sent is 23:59:59 of today.
         DateTime2.Value = DateTime1.Value.AddHours(23.9999)
         TextBox1.Text = ""
         '查询一遍统计结果
@@ -184,7 +184,7 @@ Errdone:
         ' discount and 30.00 after.
         sqlstr = "SELECT a.ItemNo,a.ItemName,a.ItemType,a.ItemUnite,Sum(a.ItemCount)AS SumCount,Sum(Round(a.ItemCount * a.ItemPrice,2))As SumValue1,Sum(Round(a.ItemCount * a.ItemPrice * a.ItemRate * 0.01,2))As SumValue2"
         sqlstr = sqlstr + ",Sum(Round(a.ItemCount * a.ItemCost,2))As SumCost FROM TCP_Bill_Item a,TCP_Bill_Inform b Where a.Bill_No=b.Bill_No And b.BillState=2"
-        sqlstr = sqlstr + " And b.ReckonTime>='" + DateTime1.Value.ToString("yyyy-MM-dd HH:mm") + "' And b.ReckonTime<='" + DateTime2.Value.ToString("yyyy-MM-dd HH:mm") + "'"
+        sqlstr = sqlstr + " And b.ReckonTime>='" + DateTime1.Value.ToString("yyyy-MM-dd HH:mm") + "' And b.ReckonTime<='" + DateTime2.Value.ToString("yyyy-MM-dd HH:mm:ss") + "'"
         ' A department list number of "0" means all departments, so the filter falls back to the
         ' selected chain.
         If strSelDepartListNo = "0" Then
@@ -459,7 +459,7 @@ Errdone:
         TabControl1.Tabs(1).Tag = "1"
         sqlstr = "SELECT a.ItemType,Sum(a.ItemCount)AS SumCount,Sum(Round(a.ItemCount * a.ItemPrice,2))As SumValue1,Sum(Round(a.ItemCount * a.ItemPrice * a.ItemRate * 0.01,2))As SumValue2"
         sqlstr = sqlstr + ",Sum(Round(a.ItemCount * a.ItemCost,2))As SumCost FROM TCP_Bill_Item a,TCP_Bill_Inform b Where a.Bill_No=b.Bill_No And b.BillState=2"
-        sqlstr = sqlstr + " And b.ReckonTime>='" + DateTime1.Value.ToString("yyyy-MM-dd HH:mm") + "' And b.ReckonTime<='" + DateTime2.Value.ToString("yyyy-MM-dd HH:mm") + "'"
+        sqlstr = sqlstr + " And b.ReckonTime>='" + DateTime1.Value.ToString("yyyy-MM-dd HH:mm") + "' And b.ReckonTime<='" + DateTime2.Value.ToString("yyyy-MM-dd HH:mm:ss") + "'"
         If strSelDepartListNo = "0" Then
             sqlstr = sqlstr + " And b.Chain_No='" + Trim(main_ParamList.m_strSelChainNo) + "'"
         Else
