@@ -156,6 +156,7 @@ PROC_ERR:
         End If
 
         ' The list is cleared before the query, so a failed query leaves it empty.
+        Me.ListView1.Sorting = SortOrder.None
         Me.ListView1.Items.Clear()
 
         Dim dtmTemp As Date
@@ -285,6 +286,7 @@ PROC_ERR:
                             vntItemPrice = CDbl(mds.Tables(0).Rows(CInt(lngRowID))("ItemPrice"))
                             itmX.SubItems.Add(Trim(vntItemPrice.ToString))
                         Else
+                            vntItemPrice = 0
                             itmX.SubItems.Add(" ")
                         End If
 
@@ -293,6 +295,7 @@ PROC_ERR:
                             tmpTotal(0) = tmpTotal(0) + vntItemCount
                             itmX.SubItems.Add(Trim(vntItemCount.ToString))
                         Else
+                            vntItemCount = 0
                             itmX.SubItems.Add(" ")
                         End If
 
