@@ -245,6 +245,7 @@ ErrorHandle:
                             m_FeiYong = mdlDataBase.mds.Tables(0).Rows(j).Item("ItemPrice")
                             m_item.SubItems.Add(Trim(m_FeiYong.ToString))
                         Else
+                            m_FeiYong = 0
                             m_item.SubItems.Add(" ")
                         End If
                         If Not IsDBNull(mdlDataBase.mds.Tables(0).Rows(j).Item("ItemCount")) Then
@@ -253,6 +254,7 @@ ErrorHandle:
                             m_curMoney(0) = m_curMoney(0) + m_ItemCount
                             m_item.SubItems.Add(Trim(m_ItemCount.ToString))
                         Else
+                            m_ItemCount = 0
                             m_item.SubItems.Add(" ")
                         End If
                         ' Amount is price times quantity rounded to 2 places, e.g. 12.5 × 3 =
