@@ -921,7 +921,7 @@ PROC_ERR:
         If main_ParamList.m_blnUsedReportCalcFlag Then
             sqlstr = sqlstr & " And b.CheckFlag<1"
         End If
-        sqlstr = sqlstr & "Group by c.DepartName,a.ItemType,a.ItemNo,a.ItemName,a.ItemUnite,a.ItemPrice Order By a.ItemCount DESC"
+        sqlstr = sqlstr & " Group by c.DepartName,a.ItemType,a.ItemNo,a.ItemName,a.ItemUnite,a.ItemPrice Order By Sum(a.ItemCount) DESC"
         mds = GetDateSet(sqlstr, True, False)
 
         If mds IsNot Nothing Then
