@@ -278,11 +278,11 @@ L0:
         sqlstr &= " Group By b.ReckonMan,a.PayForType"
         '以下添加收款
         If m_blnIsNewFlag Then                                                      '结账交款
-            sqlstr &= " UNION SELECT a.TradeMan AS ReckonMan,a.PayForType,Sum(a.PayForVal)AS SumPayFor " & _
+            sqlstr &= " UNION ALL SELECT a.TradeMan AS ReckonMan,a.PayForType,Sum(a.PayForVal)AS SumPayFor " & _
                       "FROM TCP_Book_PayFor a,TCP_Book_Bill b " & _
                       "WHERE a.BListNo=b.ListNo And (a.PUListNo=0 Or a.PUListNo IS NULL)"
         Else                                                                        '根据单号统计
-            sqlstr &= " UNION SELECT a.TradeMan AS ReckonMan,a.PayForType,Sum(a.PayForVal)AS SumPayFor " & _
+            sqlstr &= " UNION ALL SELECT a.TradeMan AS ReckonMan,a.PayForType,Sum(a.PayForVal)AS SumPayFor " & _
                        "FROM TCP_Book_PayFor a,TCP_Book_Bill b " & _
                        "WHERE a.BListNo=b.ListNo And a.PUListNo=" & Val(m_strDefListNo)
         End If
@@ -702,11 +702,11 @@ L0:
                   "And b.DListNo=" & Val(main_ParamList.m_SelDepartName.m_strSelDepartListNo)
         sqlstr &= " Group By a.PayForType"
         If m_blnIsNewFlag Then                                                      '结账交款
-            sqlstr &= " UNION SELECT a.PayForType,Sum(a.PayForVal)AS SumPayFor " & _
+            sqlstr &= " UNION ALL SELECT a.PayForType,Sum(a.PayForVal)AS SumPayFor " & _
                       "FROM TCP_Book_PayFor a,TCP_Book_Bill b " & _
                       "WHERE a.BListNo=b.ListNo And (a.PUListNo=0 Or a.PUListNo IS NULL)"
         Else                                                                        '根据单号统计
-            sqlstr &= " UNION SELECT a.PayForType,Sum(a.PayForVal)AS SumPayFor " & _
+            sqlstr &= " UNION ALL SELECT a.PayForType,Sum(a.PayForVal)AS SumPayFor " & _
                        "FROM TCP_Book_PayFor a,TCP_Book_Bill b " & _
                        "WHERE a.BListNo=b.ListNo And a.PUListNo=" & Val(m_strDefListNo)
         End If
