@@ -84,7 +84,7 @@ exit_here:
         sqlstr &= "SELECT b.ReckonMan,a.PayForType,Sum(a.PayForVal)AS SumPayFor FROM TCP_Bill_PayFor a,TCP_Bill_Inform b WHERE a.Bill_No=b.Bill_No And b.BillState=2 And (b.PUListNo=0 OR b.PUListNo IS NULL)"
         sqlstr &= " And b.ReckonTime<='" & m_datEndTime.ToString("yyyy-MM-dd HH:mm:ss") & "' And b.DListNo=" & Trim(main_ParamList.m_SelDepartName.m_strSelDepartListNo)
         sqlstr &= " Group By b.ReckonMan,a.PayForType"
-        sqlstr &= " UNION SELECT a.TradeMan AS ReckonMan,a.PayForType,Sum(a.PayForVal)AS SumPayFor FROM TCP_Book_PayFor a,TCP_Book_Bill b WHERE a.BListNo=b.ListNo And (a.PUListNo=0 Or a.PUListNo IS NULL)"
+        sqlstr &= " UNION ALL SELECT a.TradeMan AS ReckonMan,a.PayForType,Sum(a.PayForVal)AS SumPayFor FROM TCP_Book_PayFor a,TCP_Book_Bill b WHERE a.BListNo=b.ListNo And (a.PUListNo=0 Or a.PUListNo IS NULL)"
         sqlstr &= " And a.TradeTime<='" & m_datEndTime.ToString("yyyy-MM-dd HH:mm:ss") & "' And b.DListNo=" & Trim(main_ParamList.m_SelDepartName.m_strSelDepartListNo)
         sqlstr &= " Group By a.TradeMan,a.PayForType) t"
         If mds IsNot Nothing Then mds.Clear()
