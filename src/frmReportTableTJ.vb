@@ -197,8 +197,8 @@ handleerror:
 
             ' SumValue2 and SumFactVal are fixed at 0 here, so the row loop can read the same
             ' column names for both queries.
-            sqlstr = "SELECT t.TableNo,t.TableName,Count(t.Bill_No)AS SumBillCount,Sum(t.SumCount)AS SumManCount,Sum(t.SumCount)AS SumCount,Sum(t.SumValue1)AS SumValue1,0 AS SumValue2,0 AS SumFactVal FROM ("
-            sqlstr = sqlstr & "SELECT a.TableNo,a.TableName,a.Bill_No,Sum(a.ManCount)AS SumManCount,Sum(b.ItemCount)AS SumCount,Sum(b.ItemValue)AS SumValue1,0 AS SumValue2,0 AS SumFactVal"
+            sqlstr = "SELECT t.TableNo,t.TableName,Count(t.Bill_No)AS SumBillCount,Sum(t.SumManCount)AS SumManCount,Sum(t.SumCount)AS SumCount,Sum(t.SumValue1)AS SumValue1,0 AS SumValue2,0 AS SumFactVal FROM ("
+            sqlstr = sqlstr & "SELECT a.TableNo,a.TableName,a.Bill_No,Max(a.ManCount)AS SumManCount,Sum(b.ItemCount)AS SumCount,Sum(b.ItemValue)AS SumValue1,0 AS SumValue2,0 AS SumFactVal"
             sqlstr = sqlstr & " FROM TCP_Bill_Inform a,TCP_Bill_Item b WHERE b.Bill_No=a.Bill_No And (a.BillState=1 OR a.BillState=9)"
 
             ' Department list number "0" stands for all departments, so the filter falls back to
@@ -224,9 +224,9 @@ handleerror:
                 sqlstr = sqlstr & " And (a.TableNo='" & Replace(strTableNo, "'", "''") & "')"
             End If
             sqlstr = sqlstr & " Group By a.TableNo,a.TableName,a.Bill_No"
-            sqlstr = sqlstr & ") t  Group by t.TableNo,t.TableName,t.Bill_No"
+            sqlstr = sqlstr & ") t  Group by t.TableNo,t.TableName"
             '排序
-            sqlstr = sqlstr & " Order By t.SumBillCount DESC,t.TableNo ASC"
+            sqlstr = sqlstr & " Order By SumBillCount DESC,t.TableNo ASC"
 
         Else
             sqlstr = "Select TableNo,TableName,Count(Bill_No)AS SumBillCount,Sum(ManCount)AS SumManCount,Sum(ItemCount)AS SumCount,Sum(ItemValue)AS SumValue1,Sum(ShouldValue)AS SumValue2,Sum(FactValue)AS SumFactVal"
