@@ -160,6 +160,7 @@ ErrHand:
             intOp = Me.ListView1.SelectedItems(0).Index
         End If
 
+        Me.ListView1.Sorting = SortOrder.None
         Me.ListView1.Items.Clear()
 
         ' When the department combo is disabled, the preset department selection is used instead
