@@ -230,7 +230,7 @@ L0:
             m_mds.Clear()
         End If
         '显示计算该客房账号的应付款选项
-        If (m_strBListNo.Length > 0 And m_strBListNo <> "0") Or (m_strBListNo = "0" And m_strRoomOrderNo.Length > 10) Then
+        If (m_strBListNo.Length > 0 And m_strBListNo <> "0") Or (m_strBListNo = "0" And m_strRoomOrderNo.Length >= 10) Then
             Dim fltPayVal As Double = 0
             Dim fltPayForVal As Double = 0
             Dim fltSumCreditVal As Double = 0
