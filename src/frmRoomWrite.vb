@@ -484,8 +484,9 @@ errH:
     lfltCreditValue = Val(Me.TextBoxX14.Text)
 
     ' The warning fires when the remaining credit is less than or equal to m_fltSumScoreValue plus
-    ' the room price, so an exact match also asks. With 500 remaining and a room price of 300,
-    ' nothing is shown. With 300 remaining, the question is asked.
+    ' the room price, so an exact match also asks. With 500 remaining, a bill of 100 and a room
+    ' price of 300, nothing is shown. With 400 remaining, the question is asked.
+    m_fltSumScoreValue = m_fltPayForVal
     If lfltCreditPreValue <= m_fltSumScoreValue + m_fltRoomPrice Then
       If MsgBox("客房账当前信用额不足,是否继续客房签单？", MsgBoxStyle.Question + MsgBoxStyle.YesNo, "提示") <> MsgBoxResult.Yes Then Exit Sub
     End If
