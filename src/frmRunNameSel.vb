@@ -35,7 +35,7 @@ Public Class frmRunNameSel
         If Not mds Is Nothing Then
             If mds.Tables.Count > 0 Then
                 If mds.Tables(0).Rows.Count > 0 Then
-                    i = mds.Tables(0).Rows.Count
+                    i = Math.Min(mds.Tables(0).Rows.Count, PView.Controls.Count)
                     nums = i
 
                     For Z = 0 To i - 1
@@ -60,8 +60,7 @@ Public Class frmRunNameSel
                         End If
 
                         ' Controls index Z is filled as row Z, so rows and focus use the same
-                        ' index. More than six rows makes Item(Z) throw, which skips the selection
-                        ' and height steps below.
+                        ' index. Rows beyond the number of items are not shown.
                         Sitem = PView.Controls.Item(Z)
                         Sitem.ClearAll(False)
 
@@ -76,10 +75,10 @@ Public Class frmRunNameSel
                         Sitem.Enabled = True
                         Sitem.Visible = True
                         Topi = Topi + itemHeight
-                        ' Strict comparison: a time equal to a shift's start or end minute selects
-                        ' nothing, nor does a shift whose end is before its start. A null RunStart
-                        ' or RunEnd reuses the previous row's value. The last match wins.
-                        If dtm1 > RunStart And dtm1 < RunEnd Then
+                        ' A shift covers its start minute up to its end minute; an end before the
+                        ' start wraps past midnight. A null RunStart or RunEnd selects nothing.
+                        ' The last match wins.
+                        If strPhone <> "" AndAlso strPrintName <> "" AndAlso If(RunEnd < RunStart, dtm1 >= RunStart Or dtm1 < RunEnd, dtm1 >= RunStart And dtm1 < RunEnd) Then
                             CurSelNums = Z + 1
                         End If
                     Next Z
