@@ -265,7 +265,7 @@ ErrorHandle:
             sqlstr = sqlstr & " WHERE ListNo=" & Trim(m_strListNo)
 
             SaveItem = RunCommSql(sqlstr, True, False, False)
-            WriteUsedInform("修改桌台信息:" & Trim(m_strOldItemNo) & "|" & Trim(m_strOldItemName) & "->" & Trim(TextBoxX1.Text) & "|" & Trim(TextBoxX2.Text))
+            If SaveItem = True Then WriteUsedInform("修改桌台信息:" & Trim(m_strOldItemNo) & "|" & Trim(m_strOldItemName) & "->" & Trim(TextBoxX1.Text) & "|" & Trim(TextBoxX2.Text))
         End If
         Exit Function
 ErrorHandle:
