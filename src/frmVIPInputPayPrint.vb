@@ -164,6 +164,7 @@ L0:
 
         p.Dispose()
         p = Nothing
+        g.Dispose()
         Exit Sub
 L0:
         Err.Clear()
@@ -231,6 +232,7 @@ L0:
         PrintDocument1.Print()
         Exit Sub
 L0:
+        MsgBox("打印失败: " & Err.Description, MsgBoxStyle.Exclamation)
         Err.Clear()
     End Sub
 
