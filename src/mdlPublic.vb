@@ -619,8 +619,10 @@ L0:
 
         '进圈?
 
-        System.Drawing.Image.FromStream(MemStream).Save(main_ParamList.m_strAppPath & "zipimg.jpg", _
-             ImageGif, encoderParams) '库痤图片
+        Using p_objSrcImg As System.Drawing.Image = System.Drawing.Image.FromStream(MemStream)
+            p_objSrcImg.Save(main_ParamList.m_strAppPath & "zipimg.jpg", _
+                 ImageGif, encoderParams) '库痤图片
+        End Using
 
         '化照片为字节杂故
 
@@ -650,7 +652,7 @@ L0:
         'when error 水空包楚空包弧
         '狭貌找困猛拷贝输绪零糟澎响 逾欧
         With MemStream
-            ByData = .GetBuffer
+            ByData = .ToArray
             .Close()
             .Dispose()          '群怜牢郭菜兵,砾淈耿郭菜返貌找困该该弧典霹隔郴郭萍
         End With
@@ -977,7 +979,7 @@ L0:
                         If Not IsDBNull(mds.Tables(0).Rows(p_intI)("ItemName")) Then
                             p_strSql = p_strSql + "|" + Trim(mds.Tables(0).Rows(p_intI)("ItemName"))
                         Else
-                            p_strSql = ""
+                            p_strSql = p_strSql + ""
                         End If
                         p_strTemp = p_strTemp + p_strSql + vbCrLf
                         p_blnFind = True
