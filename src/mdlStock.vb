@@ -56,10 +56,9 @@ L0:
         ' 0 are counted.
         sqlstr = "Select Sum(a.Item_Price * (a.Item_CountIn - a.Item_CountOut))As SumValue,Sum(a.Item_CountIn - a.Item_CountOut)As SumCount"
         sqlstr = sqlstr & " From TCP_Stock_Bill_Item a,TCP_Stock_Bill b WHERE a.Bill_No=b.Bill_No And b.CheckFlag>0 " & _
-                 " And b.StockName='" & Replace(Trim(p_strStockName), "'", "''") & "'" & _
                  " AND b.DListNo=" & Trim(main_ParamList.m_SelDepartName.m_strSelDepartListNo)
         If Trim(p_strStockName) <> "" Then
-            sqlstr = sqlstr & " And b.StockName='" & Replace(p_strStockName, "'", "''") & "'"
+            sqlstr = sqlstr & " And b.StockName='" & Replace(Trim(p_strStockName), "'", "''") & "'"
         End If
         sqlstr = sqlstr & " And a.Item_No='" & Replace(Trim(p_strItemNo), "'", "''") & "'"
 
