@@ -183,6 +183,7 @@ ErrorHand:
             l_int_Index = ListView1.SelectedItems(0).Index
         End If
 
+        ListView1.Sorting = SortOrder.None
         ListView1.Items.Clear()
         l_dbl_SumRow(0) = 0
         l_dbl_SumRow(1) = 0

@@ -145,6 +145,7 @@ ErrorHandle:
         If Me.ListView1.SelectedItems.Count > 0 Then
             m_lngSelectRow = Me.ListView1.SelectedItems(0).Index
         End If
+        Me.ListView1.Sorting = SortOrder.None
         Me.ListView1.Items.Clear()
         For j = 0 To 1
             m_curMoney(j) = 0

@@ -147,6 +147,7 @@ Err_:
             m_SelIndex = Me.ListView1.SelectedItems(0).Index
         End If
 
+        Me.ListView1.Sorting = SortOrder.None
         Me.ListView1.Items.Clear()
         ' With the department box disabled, the department already chosen in main_ParamList is
         ' used instead of the box text.

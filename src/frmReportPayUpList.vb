@@ -131,6 +131,7 @@ ErrorHandler:
         End If
 
         '清除列表
+        ListView1.Sorting = SortOrder.None
         ListView1.Items.Clear()
         For lngCount = 0 To 9
             fltTotal(lngCount) = 0.0

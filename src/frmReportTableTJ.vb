@@ -182,6 +182,7 @@ handleerror:
         ' on a different table, because rows are ordered by bill count.
         If ListView1.SelectedItems.Count > 0 Then intSelectIndex = ListView1.SelectedItems(0).Index
 
+        ListView1.Sorting = SortOrder.None
         ListView1.Items.Clear()
         For i = 0 To 7
             dblSumCount(i) = 0
