@@ -599,8 +599,7 @@ errHandle:
 
         If ListViewA1.Items.Count <= 0 Then Exit Sub
         If ListViewA1.SelectedItems.Count <= 0 Then Exit Sub
-        ' On this list, the totals row is recognised by the exact text "合计:", not by a prefix.
-        If Trim$(ListViewA1.SelectedItems(0).Text) = "合计:" Then Exit Sub
+        If Trim$(ListViewA1.SelectedItems(0).Text).StartsWith("合计:") Then Exit Sub
 
         f = New frmConsumePrint
         f.m_strBillNo = Trim$(ListViewA1.SelectedItems(0).Text)
@@ -632,7 +631,7 @@ errHandle:
 
         If ListViewA1.Items.Count <= 0 Then Exit Sub
         If ListViewA1.SelectedItems.Count <= 0 Then Exit Sub
-        If Trim$(ListViewA1.SelectedItems(0).Text) = "合计:" Then Exit Sub
+        If Trim$(ListViewA1.SelectedItems(0).Text).StartsWith("合计:") Then Exit Sub
 
         strTableNo = Trim$(ListViewA1.SelectedItems(0).SubItems(1).Text)
         strBillNo = Trim$(ListViewA1.SelectedItems(0).Text)

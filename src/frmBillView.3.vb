@@ -291,9 +291,7 @@ ErrorHandler:
         If ListViewB1.Items.Count > 0 Then
 
             If ListViewB1.SelectedItems.Count > 0 Then
-                ' A row whose text is exactly "合计:" is treated as the totals row and opens
-                ' nothing.
-                If Trim$(ListViewB1.SelectedItems(0).Text) = "合计:" Then Exit Sub
+                If Trim$(ListViewB1.SelectedItems(0).Text).StartsWith("合计:") Then Exit Sub
 
                 Dim TemBillConsume As New frmConsumePrint
 
@@ -328,9 +326,7 @@ ErrorHandler:
 
         If ListViewB1.Items.Count > 0 Then
             If ListViewB1.SelectedItems.Count > 0 Then
-                ' A row whose text is exactly "合计:" is treated as the totals row and is not opened
-                ' for editing.
-                If Trim$(ListViewB1.SelectedItems(0).Text) = "合计:" Then Exit Sub
+                If Trim$(ListViewB1.SelectedItems(0).Text).StartsWith("合计:") Then Exit Sub
 
                 strDListNo = Trim$(ListViewB1.SelectedItems(0).SubItems(1).Text)
                 strBillNo = Trim$(ListViewB1.SelectedItems(0).Text)
