@@ -498,8 +498,7 @@ Err_:
         If MsgBox("确实要清空本分店的所有营业数据吗？一旦清除将不可恢复！请谨慎使用！", vbQuestion + vbYesNo + vbDefaultButton2, "提示——谨慎使用") = vbYes Then
             '清空单位部门所有临时表、结果表数据，按日期方式清空
             sqlstr = "EXECUTE TCP_ClearTable '" + Replace(Trim(main_ParamList.m_SelDepartName.m_strSelDepartListNo), "'", "''") + "',0"
-            RunCommSql(sqlstr, True, False, False)
-            WriteUsedInform("清空部门数据:分店" + Trim(main_ParamList.m_strCurrentChainNo) + "|" + Trim(main_ParamList.m_strCurrentChainName) + ",部门:" + Trim(main_ParamList.m_SelDepartName.m_strSelDepartName))
+            If RunCommSql(sqlstr, True, False, False) Then WriteUsedInform("清空部门数据:分店" + Trim(main_ParamList.m_strCurrentChainNo) + "|" + Trim(main_ParamList.m_strCurrentChainName) + ",部门:" + Trim(main_ParamList.m_SelDepartName.m_strSelDepartName))
         End If
         Exit Sub
 Err_:

@@ -272,8 +272,8 @@ errdeal:
                 sqlstr = sqlstr & ",ItemNo='" & Replace(strItemNo, "'", "''") & "' WHERE ListNo = " & Trim(m_strListNo)
                 SaveItem = RunCommSql(sqlstr, True, False, False)
 
-                Call WriteUsedInform("修改套餐:" & Trim(m_strOldTypeName) & "->" & strName)
                 If SaveItem Then
+                    Call WriteUsedInform("修改套餐:" & Trim(m_strOldTypeName) & "->" & strName)
                     m_strOldTypeName = strName
                     m_strOldTypeNo = strItemNo
                 End If
@@ -286,7 +286,7 @@ errdeal:
 
                 m_strOldTypeName = strName
                 m_strOldTypeNo = strItemNo
-                Call WriteUsedInform("修改套餐信息")
+                If SaveItem Then Call WriteUsedInform("修改套餐信息")
             End If
 
         End If
