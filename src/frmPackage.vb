@@ -96,10 +96,7 @@ L0:
                                 ListItem.SubItems.Add(" ")
                             End If
                             If Not IsDBNull(mds.Tables(0).Rows(i).Item("ItemValue")) Then
-                                ' The amount is shown as a whole number. CType rounds it, so 12.6
-                                ' shows as 13.
-                                j = CType(mds.Tables(0).Rows(i).Item("ItemValue"), Integer)
-                                ListItem.SubItems.Add(Trim(j.ToString))
+                                ListItem.SubItems.Add(Trim(mds.Tables(0).Rows(i).Item("ItemValue").ToString))
                             Else
                                 ListItem.SubItems.Add(" ")
                             End If
