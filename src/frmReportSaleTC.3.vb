@@ -109,7 +109,7 @@ Partial Public Class frmReportSaleTC
         ' The outer query sums both branches per department and waiter. The bill branch carries
         ' ReturnVal as 0 and the item branch carries only ReturnVal, so each output row merges
         ' bill totals with that waiter's returned value.
-        sqlstr += " Group By c.DepartName,b.ServerMan) t Group By t.DepartName,t.ServerMan Order By t.SumBillCount DESC,t.ServerMan ASC"
+        sqlstr += " Group By c.DepartName,b.ServerMan) t Group By t.DepartName,t.ServerMan Order By SumBillCount DESC,t.ServerMan ASC"
 
         mds = GetDateSet(sqlstr, True, False)
         If Not mds Is Nothing Then
