@@ -287,7 +287,7 @@ L0:
                 ' For a group-meal bill (state 9), the header totals are rebuilt from all stored
                 ' rows. AllBillRate holds the gap between the rated total and the actual amount
                 ' typed in TextBoxC6. Example: rows rated to 520.00 with an actual amount of 480
-                ' give AllBillRate -40.00.
+                ' give AllBillRate 40.00.
                 If Me.m_intBillState = 9 Then
                     '聚餐服务费率修改
                     Dim fltCountFact As Double = 0
