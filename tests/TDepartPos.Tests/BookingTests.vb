@@ -292,7 +292,14 @@ Public Class BookingTests
                    f.ListView3.Items(0).Selected = True
                    Ui.OnDialog(Of frmBookItemEdit)(Sub(d)
                                                        d.TextBox1.Text = "15"
-                                                       d.TextBox2.Text = "3"
+                                                       d.TextBox2.Text = "1.5"
+                                                       d.TextBox3.Text = "少冰"
+                                                       d.Button1.PerformClick()
+                                                   End Sub)
+                   f.ButtonM2.PerformClick()
+                   ' A second edit that changes only the remark keeps the fractional count.
+                   f.ListView3.Items(0).Selected = True
+                   Ui.OnDialog(Of frmBookItemEdit)(Sub(d)
                                                        d.TextBox3.Text = "加冰"
                                                        d.Button1.PerformClick()
                                                    End Sub)
@@ -300,6 +307,6 @@ Public Class BookingTests
                    p_strNo = f.m_strListNo
                    f.Close()
                End Sub)
-        Assert.Equal("0101 3.000 15.00 45.00 加冰", Scalar("SELECT CONCAT(ItemNo,' ',ItemCount,' ',ItemPrice,' ',ItemValue,' ',Remarks) FROM TCP_Book_Item WHERE BListNo=@p0", p_strNo))
+        Assert.Equal("0101 1.500 15.00 22.50 加冰", Scalar("SELECT CONCAT(ItemNo,' ',ItemCount,' ',ItemPrice,' ',ItemValue,' ',Remarks) FROM TCP_Book_Item WHERE BListNo=@p0", p_strNo))
     End Sub
 End Class

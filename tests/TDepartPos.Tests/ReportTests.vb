@@ -13,7 +13,7 @@ Public Module ReportBills
     Private ReadOnly m_strPdfDir As String = "/var/spool/cups-pdf/out"
 
     ' frmBillEdit.4.vb: EXECUTE TCP_SaveBillMain dept,table,user,shift,guests,..,waiter; answers the bill number
-    Private Function OpenBill(ByVal p_strTable As String, ByVal p_strRuns As String, ByVal p_intMan As Integer, ByVal p_strWaiter As String) As String
+    Public Function OpenBill(ByVal p_strTable As String, ByVal p_strRuns As String, ByVal p_intMan As Integer, ByVal p_strWaiter As String) As String
         Dim p_ds = GetDateSet("EXECUTE TCP_SaveBillMain 1,'" & p_strTable & "','管理员','" & p_strRuns & "'," & p_intMan & ",'','','',0,'" & p_strWaiter & "','',''", True, False)
         Return Trim(p_ds.Tables(0).Rows(0)("RetCode"))
     End Function
@@ -274,8 +274,19 @@ Public Class ReportTests
         Click(p_frm.Button1)
         Dim p_rows = Rows(p_frm.ListView1)
         Dim p_strText = Print(p_frm.Button5)
+        ' Open bills: one row per table with its guests, not its item count.
+        Ui.Run(Sub()
+                   Dim p_strBill = OpenBill("K04", "午市", 4, "张丽")
+                   Assert.True(SaveItemToBill(p_strBill, "0301", "可乐", 6, 2, ""))
+                   Assert.True(SaveItemToBill(p_strBill, "0401", "米饭", 2, 1, ""))
+                   p_frm.ComboBox3.Text = "未结账"
+                   p_frm.TextBox1.Text = "K04"
+               End Sub)
+        Click(p_frm.Button1)
+        Dim p_rowsOpen = Rows(p_frm.ListView1)
         Close(p_frm)
         Assert.Equal({"V03|梅花厅|2|7|8|146|0|146|0|146|20.86", "K05|快餐5|1|2|3|36|0|36|1|35|17.5", "合计:||3|9|11|182|0|182|1|181|20.11"}, p_rows)
+        Assert.StartsWith("K04|快餐4|1|4|3|14", p_rowsOpen(0))
         Assert.Matches("梅花厅\s+2\s+7\s+8\s+146", p_strText)
     End Sub
 

@@ -95,6 +95,13 @@ Public Class SettledBillTests
     Public Sub HandOverIsSavedAuditedListedPrintedAndDeleted()
         Assert.True(SignIn())
         Dim p_strBill = SettleBill("S06", 60, 16)
+        ' A booking deposit in cash by the same cashier that adds up to the bills' cash: both sums count.
+        Dim p_decGap = CDec(Scalar("SELECT IFNULL((SELECT SUM(a.PayForVal) FROM TCP_Bill_PayFor a JOIN TCP_Bill_Inform b ON a.Bill_No=b.Bill_No WHERE b.BillState=2 AND IFNULL(b.PUListNo,0)=0 AND b.DListNo=1 AND b.ReckonMan='管理员' AND a.PayForType='现金'),0)" &
+                                   "-IFNULL((SELECT SUM(a.PayForVal) FROM TCP_Book_PayFor a JOIN TCP_Book_Bill b ON a.BListNo=b.ListNo WHERE IFNULL(a.PUListNo,0)=0 AND b.DListNo=1 AND a.TradeMan='管理员' AND a.PayForType='现金'),0)"))
+        Ui.Run(Sub()
+                   Assert.True(RunCommSql("INSERT INTO TCP_Book_Bill (DListNo,BillDate) VALUES (1,'2020-01-01')", True, False, False))
+                   Assert.True(RunCommSql("INSERT INTO TCP_Book_PayFor (BListNo,TradeTime,TradeMan,PayForType,PayForVal) SELECT MAX(ListNo),NOW()-INTERVAL 1 MINUTE,'管理员','现金',@p0 FROM TCP_Book_Bill", True, False, False, p_decGap))
+               End Sub)
         Dim p_strShown As String = ""
         Ui.Run(Sub()
                    Dim f As New frmBillView
