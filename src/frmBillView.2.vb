@@ -320,6 +320,7 @@ errHandle:
 
         If ListView1.Items.Count <= 0 Then Exit Sub
         If ListView1.SelectedItems.Count <= 0 Then Exit Sub
+        If Trim$(ListView1.SelectedItems(0).Text).StartsWith("合计:") Then Exit Sub
         BillNo = Trim$(ListView1.SelectedItems(0).Text)
         ' Cells 1 and 19 are TableNo and Remarks, following the column order built in
         ' RefreshReckonList.
@@ -395,6 +396,8 @@ errHandle:
         f.ShowDialog()
         ' The settled list is reloaded only when the reopen dialog reports a change.
         If f.m_blnUpdateFlag = True Then RefreshReckonList()
+        f.Dispose()
+        f = Nothing
         Exit Sub
 errHandle:
         Err.Clear()
@@ -596,8 +599,7 @@ errHandle:
 
         If ListViewA1.Items.Count <= 0 Then Exit Sub
         If ListViewA1.SelectedItems.Count <= 0 Then Exit Sub
-        ' On this list, the totals row is recognised by the exact text "合计:", not by a prefix.
-        If Trim$(ListViewA1.SelectedItems(0).Text) = "合计:" Then Exit Sub
+        If Trim$(ListViewA1.SelectedItems(0).Text).StartsWith("合计:") Then Exit Sub
 
         f = New frmConsumePrint
         f.m_strBillNo = Trim$(ListViewA1.SelectedItems(0).Text)
@@ -629,7 +631,7 @@ errHandle:
 
         If ListViewA1.Items.Count <= 0 Then Exit Sub
         If ListViewA1.SelectedItems.Count <= 0 Then Exit Sub
-        If Trim$(ListViewA1.SelectedItems(0).Text) = "合计:" Then Exit Sub
+        If Trim$(ListViewA1.SelectedItems(0).Text).StartsWith("合计:") Then Exit Sub
 
         strTableNo = Trim$(ListViewA1.SelectedItems(0).SubItems(1).Text)
         strBillNo = Trim$(ListViewA1.SelectedItems(0).Text)

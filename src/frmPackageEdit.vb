@@ -272,9 +272,11 @@ errdeal:
                 sqlstr = sqlstr & ",ItemNo='" & Replace(strItemNo, "'", "''") & "' WHERE ListNo = " & Trim(m_strListNo)
                 SaveItem = RunCommSql(sqlstr, True, False, False)
 
-                Call WriteUsedInform("修改套餐:" & Trim(m_strOldTypeName) & "->" & strName)
-                m_strOldTypeName = strName
-                m_strOldTypeNo = strItemNo
+                If SaveItem Then
+                    Call WriteUsedInform("修改套餐:" & Trim(m_strOldTypeName) & "->" & strName)
+                    m_strOldTypeName = strName
+                    m_strOldTypeNo = strItemNo
+                End If
             Else
                 ' The name is unchanged in this branch, so ItemName is left out of the update.
                 sqlstr = "Update TCP_Package Set Remarks='" & Replace(strRemark, "'", "''") & "',ItemCount=" & Trim(dblCount.ToString)
@@ -284,7 +286,7 @@ errdeal:
 
                 m_strOldTypeName = strName
                 m_strOldTypeNo = strItemNo
-                Call WriteUsedInform("修改套餐信息")
+                If SaveItem Then Call WriteUsedInform("修改套餐信息")
             End If
 
         End If

@@ -145,6 +145,7 @@ ErrorHandle:
         If Me.ListView1.SelectedItems.Count > 0 Then
             m_lngSelectRow = Me.ListView1.SelectedItems(0).Index
         End If
+        Me.ListView1.Sorting = SortOrder.None
         Me.ListView1.Items.Clear()
         For j = 0 To 1
             m_curMoney(j) = 0
@@ -245,6 +246,7 @@ ErrorHandle:
                             m_FeiYong = mdlDataBase.mds.Tables(0).Rows(j).Item("ItemPrice")
                             m_item.SubItems.Add(Trim(m_FeiYong.ToString))
                         Else
+                            m_FeiYong = 0
                             m_item.SubItems.Add(" ")
                         End If
                         If Not IsDBNull(mdlDataBase.mds.Tables(0).Rows(j).Item("ItemCount")) Then
@@ -253,6 +255,7 @@ ErrorHandle:
                             m_curMoney(0) = m_curMoney(0) + m_ItemCount
                             m_item.SubItems.Add(Trim(m_ItemCount.ToString))
                         Else
+                            m_ItemCount = 0
                             m_item.SubItems.Add(" ")
                         End If
                         ' Amount is price times quantity rounded to 2 places, e.g. 12.5 × 3 =
