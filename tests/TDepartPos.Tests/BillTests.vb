@@ -1,7 +1,7 @@
 Imports TDepartPos.mdlPublic
 
 ''' <summary>
-''' Table board and bill editor (issues 7 and 8). Uses the 大厅 tables A01-A06 only: A01 for the
+''' Table board and bill editor. Uses the 大厅 tables A01-A06 only: A01 for the
 ''' board test, A02 and A03 for bills that several tests add their own lines to, A04 for clearing a
 ''' table and as the move source, A05 as the move target, A06 merged into A02's bill; the bill-less
 ''' table test borrows a free one of them and leaves it free.
@@ -110,7 +110,7 @@ Public Class BillTests
         End SyncLock
     End Function
 
-    ' ---- issue 7: table board and ordering -----------------------------------------------------
+    ' ---- table board and ordering ---------------------------------------------------------------
 
     <Fact>
     Public Sub BoardOpensAFreeTableAndSavesDishesForTheKitchen()
@@ -210,7 +210,7 @@ Public Class BillTests
         Assert.Equal(102D, CDec(p_row("ItemValue")))
     End Sub
 
-    ' ---- issue 8: work on an open bill -----------------------------------------------------------
+    ' ---- work on an open bill ---------------------------------------------------------------------
 
     <Fact>
     Public Sub QuantityChangeOfAnUnsentLineIsSaved()

@@ -3,7 +3,7 @@ Imports TDepartPos.mdlDataBase
 Imports TDepartPos.mdlPublic
 
 ''' <summary>
-''' Checkout (issue 9): bills are opened as frmBillEdit saves them (TCP_SaveBillMain, then
+''' Checkout: bills are opened as frmBillEdit saves them (TCP_SaveBillMain, then
 ''' SaveItemToBill), then settled from frmBillEdit's 结账 button through frmReckon and its dialogs.
 ''' Tables used: C03 and C06, its own; each test leaves its table free again.
 ''' </summary>

@@ -1,7 +1,7 @@
 Imports DevComponents.DotNetBar
 
 ''' <summary>
-''' Menu master data (issue 12) through the program's own forms: item types and items, kitchen
+''' Menu master data through the program's own forms: item types and items, kitchen
 ''' points, set meals, discount schemes, cost cards, the dictionary and sold-out counts. The tests
 ''' make their own types and items (TypeNo 9x) and open bills on tables of their own, M01 to M04.
 ''' </summary>

@@ -398,7 +398,7 @@ Public Class ReportTests
                      Concat({"frmReportDepartHZ " & Today.AddDays(-40).ToString("yyyy-MM-dd") & " 09:00"}), p_starts)
     End Sub
 
-    ' Issue 6: the layout saved in frmListViewPrintSet makes the headers clickable, a click sorts, and
+    ' The layout saved in frmListViewPrintSet makes the headers clickable, a click sorts, and
     ' a new copy of the form (as after a restart) reads the layout back from TDepartPosReport.ini
     ' beside the program (under the test runner: the runner's folder).
     <Fact>
