@@ -13,8 +13,8 @@ Public Class frmRunNameSel
         Dim nums As Integer = 0
         Dim i As Integer, Z As Integer
         Dim Sitem As RunItem
-        Dim strSnackName As String
-        Dim strPhone As String, strPrintName As String
+        Dim strRunName As String
+        Dim strStartTime As String, strEndTime As String
 
         Dim Top0 As Long, Topi As Long, itemHeight As Long
         '容器框边距
@@ -40,23 +40,23 @@ Public Class frmRunNameSel
 
                     For Z = 0 To i - 1
                         If Not IsDBNull(mds.Tables(0).Rows(Z)("RunName")) Then
-                            strSnackName = Trim(mds.Tables(0).Rows(Z)("RunName"))
+                            strRunName = Trim(mds.Tables(0).Rows(Z)("RunName"))
                         Else
-                            strSnackName = ""
+                            strRunName = ""
                         End If
 
                         If Not IsDBNull(mds.Tables(0).Rows(Z)("RunStart")) Then
                             RunStart = mds.Tables(0).Rows(Z)("RunStart")
-                            strPhone = RunStart.ToString("HH:mm")
+                            strStartTime = RunStart.ToString("HH:mm")
                         Else
-                            strPhone = ""
+                            strStartTime = ""
                         End If
 
                         If Not IsDBNull(mds.Tables(0).Rows(Z)("RunEnd")) Then
                             RunEnd = mds.Tables(0).Rows(Z)("RunEnd")
-                            strPrintName = RunEnd.ToString("HH:mm")
+                            strEndTime = RunEnd.ToString("HH:mm")
                         Else
-                            strPrintName = ""
+                            strEndTime = ""
                         End If
 
                         ' Controls index Z is filled as row Z, so rows and focus use the same
@@ -67,9 +67,9 @@ Public Class frmRunNameSel
                         Sitem.Top = Topi
                         ' One-based so that 0 can mean no shift covers the current time.
                         Sitem.m_intIndex = Z + 1
-                        Sitem.m_strRunName = strSnackName
-                        Sitem.m_strStartTime = strPhone
-                        Sitem.m_strEndTime = strPrintName
+                        Sitem.m_strRunName = strRunName
+                        Sitem.m_strStartTime = strStartTime
+                        Sitem.m_strEndTime = strEndTime
                         Sitem.TabIndex = Z
                         Sitem.RefreshSuit()
                         Sitem.Enabled = True
@@ -78,7 +78,7 @@ Public Class frmRunNameSel
                         ' A shift covers its start minute up to its end minute; an end before the
                         ' start wraps past midnight. A null RunStart or RunEnd selects nothing.
                         ' The last match wins.
-                        If strPhone <> "" AndAlso strPrintName <> "" AndAlso If(RunEnd < RunStart, dtm1 >= RunStart Or dtm1 < RunEnd, dtm1 >= RunStart And dtm1 < RunEnd) Then
+                        If strStartTime <> "" AndAlso strEndTime <> "" AndAlso If(RunEnd < RunStart, dtm1 >= RunStart Or dtm1 < RunEnd, dtm1 >= RunStart And dtm1 < RunEnd) Then
                             CurSelNums = Z + 1
                         End If
                     Next Z
