@@ -1,6 +1,6 @@
 ' Stands in for Crystal Reports (CrystalDecisions.CrystalReports.Engine), written from the
 ' program's callers: frmConsumePrint (checkout bill TCP结账单), frmPOSBookPrint (booking slip
-' TCP预订单) and the typed report classes TCP___.vb, TCP___.2.vb and RPT____.vb.
+' TCP预订单) and the typed report classes TCP结账单.vb, TCP预订单.vb and RPT积分兑换.vb.
 ' No .rpt layout exists, so a report is its parameters and its rows, printed as plain text.
 
 Imports System.ComponentModel
