@@ -12,7 +12,7 @@ Public Module ReportBills
     Public BillA As String
     Private ReadOnly m_strPdfDir As String = "/var/spool/cups-pdf/out"
 
-    ' frmBillEdit.4.vb: EXECUTE TCP_SaveBillMain dept,table,user,shift,guests,..,waiter; answers the bill number
+    ' frmBillEdit.SaveBill.vb: EXECUTE TCP_SaveBillMain dept,table,user,shift,guests,..,waiter; answers the bill number
     Public Function OpenBill(ByVal p_strTable As String, ByVal p_strRuns As String, ByVal p_intMan As Integer, ByVal p_strWaiter As String) As String
         Dim p_ds = GetDateSet("EXECUTE TCP_SaveBillMain 1,'" & p_strTable & "','管理员','" & p_strRuns & "'," & p_intMan & ",'','','',0,'" & p_strWaiter & "','',''", True, False)
         Return Trim(p_ds.Tables(0).Rows(0)("RetCode"))
@@ -52,7 +52,7 @@ Public Module ReportBills
                    Assert.True(SaveItemToBill(p_strA, "0201", "宫保鸡丁", 38, 2, ""))
                    Assert.True(SaveItemToBill(p_strA, "0101", "拍黄瓜", 18, 1, ""))
                    Assert.True(SaveItemToBill(p_strA, "0301", "可乐", 6, 3, ""))
-                   ' frmItemDelete.vb and frmBillEdit.5.vb
+                   ' frmItemDelete.vb and frmBillEdit.ItemEdit.vb
                    Assert.True(RunCommSql("EXECUTE TCP_BillDeleteItem " & LineNo(p_strA, "0301") & ",0,1,'管理员','点错菜'", True, False, False))
                    Assert.True(RunCommSql("EXECUTE TCP_BillFreeItem " & LineNo(p_strA, "0101") & ",'管理员','老顾客赠送'", True, False, False))
                    Settle(p_strA, 88, "", 0)
