@@ -702,11 +702,11 @@ lErrHand:
             m_Rpt.PrintOptions.PaperSize = main_ParamList.m_intConsumePaperRowKind
         End If
 
-        Dim oOldRpt As Object = Me.CrystalReportViewer1.ReportSource
+        Dim oOldRpt As CrystalDecisions.CrystalReports.Engine.ReportDocument = TryCast(Me.CrystalReportViewer1.ReportSource, CrystalDecisions.CrystalReports.Engine.ReportDocument)
         Me.CrystalReportViewer1.ReportSource = m_Rpt
-        If TypeOf oOldRpt Is CrystalDecisions.CrystalReports.Engine.ReportDocument AndAlso Not oOldRpt Is m_Rpt Then
-            DirectCast(oOldRpt, CrystalDecisions.CrystalReports.Engine.ReportDocument).Close()
-            DirectCast(oOldRpt, CrystalDecisions.CrystalReports.Engine.ReportDocument).Dispose()
+        If oOldRpt IsNot Nothing AndAlso oOldRpt IsNot m_Rpt Then
+            oOldRpt.Close()
+            oOldRpt.Dispose()
         End If
 
         Exit Sub
