@@ -173,16 +173,16 @@ errProc:
                     mds.Clear()
                 End If
                 sqlstr = "Update TCP_Table_Type Set TypeName='" & Replace(strTypeName, "'", "''") & "',Remarks='" & Replace(strRemarks, "'", "''") & "',PListNo=" & Trim(strPackageNo) & ",PItemName='" & Replace(Trim(strPackageName), "'", "''") & "',FastFlag=" & Trim(intFastFlag.ToString) & " WHERE ListNo = " & Trim(Me.m_strListNo)
-                If RunCommSql(sqlstr, True, False, False) = True Then
-                    SaveItem = True
+                SaveItem = RunCommSql(sqlstr, True, False, False)
+                If SaveItem = True Then
                     WriteUsedInform("修改桌台类型:" & Trim(m_strOldTypeName) & "->" & strTypeName)
                 Else
                     ShowTostMessage(Me, "保存数据失败！", 1000, True)
                 End If
             Else
                 sqlstr = "Update TCP_Table_Type Set Remarks='" & Replace(strRemarks, "'", "''") & "',PListNo=" & Trim(strPackageNo) & ",PItemName='" & Replace(Trim(strPackageName), "'", "''") & "',FastFlag=" & Trim(intFastFlag.ToString) & " WHERE ListNo = " & Trim(Me.m_strListNo)
-                If RunCommSql(sqlstr, True, False, False) = True Then
-                    SaveItem = True
+                SaveItem = RunCommSql(sqlstr, True, False, False)
+                If SaveItem = True Then
                     WriteUsedInform("修改桌台类型:" & strTypeName)
                 Else
                     ShowTostMessage(Me, "保存数据失败！", 1000, True)
