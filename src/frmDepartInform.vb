@@ -774,18 +774,16 @@ L0:
             If strListNo = Trim(main_ParamList.m_SelDepartName.m_strSelDepartListNo) Then
                 m_blnModifyNowDepart = True
                 main_ParamList.m_SelDepartName.m_strSelDepartName = strDepartName
-            End If
-            ' These two flags on the open department are set from this save whether or not the
-            ' saved row is that department.
-            If wxmall > 0 Then
-                main_ParamList.m_SelDepartName.m_blnWXMallFlag = True
-            Else
-                main_ParamList.m_SelDepartName.m_blnWXMallFlag = False
-            End If
-            If wxautoprint > 0 Then
-                main_ParamList.m_SelDepartName.m_blnWXAutoPrintFlag = True
-            Else
-                main_ParamList.m_SelDepartName.m_blnWXAutoPrintFlag = False
+                If wxmall > 0 Then
+                    main_ParamList.m_SelDepartName.m_blnWXMallFlag = True
+                Else
+                    main_ParamList.m_SelDepartName.m_blnWXMallFlag = False
+                End If
+                If wxautoprint > 0 Then
+                    main_ParamList.m_SelDepartName.m_blnWXAutoPrintFlag = True
+                Else
+                    main_ParamList.m_SelDepartName.m_blnWXAutoPrintFlag = False
+                End If
             End If
         End If
 

@@ -410,6 +410,7 @@ Public Class VenueTests
         Assert.True(SignIn())
         Try
             Dim p_strDListNo = UseNewDepart("改名部13")
+            Exec("INSERT INTO TCP_Depart_Inform(Chain_No,DepartName,wxmall,wxautoprint) VALUES('0001','他部13',1,1)")
             Ui.Run(Sub()
                        Dim f As New frmDepartInform
                        f.Show()
@@ -417,8 +418,15 @@ Public Class VenueTests
                        f.TextBoxX1.Text = "新名部13"
                        f.ButtonX3.PerformClick()
                        f.Close()
+                       ' Saving another department leaves the open one's flags as they are.
+                       Dim g As New frmDepartInform
+                       g.Show()
+                       SelectRow(g.ListView1, "他部13")
+                       g.ButtonX3.PerformClick()
+                       g.Close()
                    End Sub)
             Assert.Equal(p_strDListNo & "|新名部13", main_ParamList.m_SelDepartName.m_strSelDepartListNo & "|" & main_ParamList.m_SelDepartName.m_strSelDepartName)
+            Assert.False(main_ParamList.m_SelDepartName.m_blnWXMallFlag Or main_ParamList.m_SelDepartName.m_blnWXAutoPrintFlag)
         Finally
             Assert.True(SignIn())
         End Try
