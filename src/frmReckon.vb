@@ -682,7 +682,7 @@ Err_:
             Next
         End If
         ' Example: 235 - 0 = 235 passes for 35 + 100 + 100 but fails for 35 + 100 + 99.99.
-        If Math.Round(m_fltThisSumVal - m_fltHadPayVal, 2) = fltAllPayValue Then
+        If Math.Round(m_fltThisSumVal - m_fltHadPayVal, 2) = Math.Round(fltAllPayValue, 2) Then
             Return True
         End If
         Exit Function
@@ -896,10 +896,8 @@ Err_:
             End If
 
             strRemarks = strRemarks & "," & "会员:" & Trim(fltMemberVal.ToString)
-            ' When a default member number was passed in, that number, not this row's, is the one
-            ' checked for balance below.
             If m_strDefVipSubNo.Length = 0 Then m_strDefVipSubNo = strMemberSubNo
-            If Not GetVIPLeaveIsOK(m_strDefVipSubNo, fltMemberVal) Then '判断会员卡余额是否不足
+            If Not GetVIPLeaveIsOK(strMemberSubNo, fltMemberVal) Then '判断会员卡余额是否不足
                 Button1.Enabled = True
                 Exit Sub
             End If
@@ -1163,7 +1161,7 @@ Err_:
                 ' charge-to-account and member card are all 0.
                 strMyReckSql = strMyReckSql & ",'',0,'',0,'" & "扫码支付" & "'," & Trim(fltFactValue.ToString) '5种付款
                 strMyReckSql = strMyReckSql & ",'',0,'',0,'',0,'',0,'"
-                strMyReckSql = strMyReckSql & "'," & Trim(fltCheckValue.ToString) '备注、电子券，开票金额
+                strMyReckSql = strMyReckSql & "',''," & Trim(fltCheckValue.ToString) '备注、电子券，开票金额
                 If RunCommSql(strMyReckSql, True, False, False) Then
                     ' The merchant reference is written onto the payment row the procedure just
                     ' inserted. That row is matched by bill, type, amount and a trade time within
@@ -1182,7 +1180,7 @@ Err_:
                 Replace(Trim(main_ParamList.m_strUserName), "'", "''") & "',0"  '现金
                 strMyReckSql = strMyReckSql & ",'',0,'',0,'" & "扫码支付" & "'," & Trim(fltFactValue.ToString) '5种付款
                 strMyReckSql = strMyReckSql & ",'',0,'',0,'',0,'',0,'"
-                strMyReckSql = strMyReckSql & "'," & Trim(fltCheckValue.ToString) '备注、电子券，开票金额
+                strMyReckSql = strMyReckSql & "',''," & Trim(fltCheckValue.ToString) '备注、电子券，开票金额
 
                 ' On this handed-back path the merchant reference is not stored here.
                 m_strReckSql = strMyReckSql
@@ -1382,7 +1380,7 @@ Err_:
                 End If
             End If
 
-            ' The amount box is filled from the dialog's own total. Setting it fires
+            ' The amount box is filled with the total of all listed vouchers. Setting it fires
             ' TextBoxD1_TextChanged, which refills the cash row.
             Dim fltSumAllValue As Double '总金额
             Dim intItemCount As Integer
@@ -1397,7 +1395,7 @@ Err_:
             End If
 
             '赋值给金额编辑框
-            TextBoxD1.Text = Trim(fltSumVal.ToString)
+            TextBoxD1.Text = Trim(Math.Round(fltSumAllValue, 2).ToString)
         End If
         Exit Sub
 Err_:

@@ -495,7 +495,7 @@ END //
 -- Checkout and payments
 -- ---------------------------------------------------------------------------------------------
 
--- Settles a bill: posts cash, hang, member card, five named payments, uses vouchers of pair 5 电子券; 19 values: 19th = invoice.
+-- Settles a bill: posts cash, hang, member card, five named payments, uses vouchers of pair 5 电子券, records the invoiced amount.
 CREATE OR REPLACE PROCEDURE TCP_SaveReckonAll(IN p_BillNo VARCHAR(30), IN p_User VARCHAR(50), IN p_Cash DECIMAL(18,2),
   IN p_CustomNo VARCHAR(30), IN p_HangVal DECIMAL(18,2), IN p_SubNo VARCHAR(30), IN p_VipVal DECIMAL(18,2),
   IN p_Type1 VARCHAR(50), IN p_Val1 DECIMAL(18,2), IN p_Type2 VARCHAR(50), IN p_Val2 DECIMAL(18,2),
@@ -512,10 +512,6 @@ BEGIN
   DECLARE v_DebtNo INT;
   DECLARE v_Name VARCHAR(100);
   DECLARE EXIT HANDLER FOR SQLEXCEPTION BEGIN ROLLBACK; RESIGNAL; END;
-  IF p_InvoiceVal IS NULL THEN
-    SET v_Invoice = IF(v_Vouchers REGEXP '^-?[0-9]+([.][0-9]+)?$', CAST(v_Vouchers AS DECIMAL(18,2)), 0);
-    SET v_Vouchers = '';
-  END IF;
   START TRANSACTION;
   SELECT BillState, DListNo, Chain_No INTO v_State, v_DListNo, v_Chain FROM TCP_Bill_Inform WHERE Bill_No = p_BillNo FOR UPDATE;
   IF v_State IS NULL THEN

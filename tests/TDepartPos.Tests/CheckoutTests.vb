@@ -111,6 +111,14 @@ Public Class CheckoutTests
         Assert.Equal(2, CInt(Bill(p_strBillNo)("BillState")))
         Assert.Equal(50D, Paid(p_strBillNo, "信用卡"))
         Assert.Equal(32D, Paid(p_strBillNo, "现金"))
+        ' Tenths whose double sum is not exact: 10.1 + 0.2 is 10.299999999999999.
+        p_strBillNo = OpenBill("C03", "0201", 10.3, 1)
+        Checkout(p_strBillNo, "C03", Sub(r)
+                                         PayRow(r, 1, "10.1")
+                                         r.Button1.PerformClick()
+                                     End Sub)
+        Assert.Equal(2, CInt(Bill(p_strBillNo)("BillState")))
+        Assert.Equal(0.2D, Paid(p_strBillNo, "现金"))
     End Sub
 
     <Fact>
@@ -165,19 +173,23 @@ Public Class CheckoutTests
 
     <Fact>
     Public Sub Voucher()
-        Dim p_strBillNo = OpenBill("C03", "0201", 38, 2, "0301", 6, 1)
+        Dim p_strBillNo = OpenBill("C03", "0201", 38, 4, "0301", 6, 1)
         Checkout(p_strBillNo, "C03", Sub(r)
-                                         Ui.OnDialog(Of frmVoucherPayFor)(Sub(v)
-                                                                              v.TextBoxX1.Text = "DY0001"
-                                                                              v.ButtonX1.PerformClick()
-                                                                              v.Button1.PerformClick()
-                                                                          End Sub)
-                                         r.Button5.PerformClick()
+                                         ' Two picks: the amount is the sum of every listed voucher.
+                                         For Each p_strVoucher In {"DY0001", "DY0002"}
+                                             Dim p_strNo = p_strVoucher
+                                             Ui.OnDialog(Of frmVoucherPayFor)(Sub(v)
+                                                                                  v.TextBoxX1.Text = p_strNo
+                                                                                  v.ButtonX1.PerformClick()
+                                                                                  v.Button1.PerformClick()
+                                                                              End Sub)
+                                             r.Button5.PerformClick()
+                                         Next
                                          r.Button1.PerformClick()
                                      End Sub)
         Assert.Equal(2, CInt(Bill(p_strBillNo)("BillState")))
-        Assert.Equal(50D, Paid(p_strBillNo, "电子券"))
-        Assert.Equal(32D, Paid(p_strBillNo, "现金"))
+        Assert.Equal(150D, Paid(p_strBillNo, "电子券"))
+        Assert.Equal(8D, Paid(p_strBillNo, "现金"))
         Assert.Equal(2, CInt(Scalar("SELECT Item_State FROM TR_Vouchers_Item WHERE Item_No='DY0001'")))
     End Sub
 
@@ -257,15 +269,19 @@ Public Class CheckoutTests
         Assert.Contains("未找到支付服务系统", Ui.LastMessage())
         Assert.Equal(1, CInt(Bill(p_strBillNo)("BillState")))
         Assert.Equal(0D, Paid(p_strBillNo, "扫码支付"))
-        ' A payment the service reports as made settles the bill through the 19-value call.
+        ' A payment the service reports as made settles the bill with the invoiced amount typed.
         PayService.ScanPayService.SetTestPaid(True)
         Try
-            Checkout(p_strBillNo, "C03", Sub(r) r.Button3.PerformClick())
+            Checkout(p_strBillNo, "C03", Sub(r)
+                                             r.TextBoxV1.Text = "38"
+                                             r.Button3.PerformClick()
+                                         End Sub)
         Finally
             PayService.ScanPayService.SetTestPaid(False)
         End Try
         Assert.Equal(2, CInt(Bill(p_strBillNo)("BillState")))
         Assert.Equal(38D, Paid(p_strBillNo, "扫码支付"))
+        Assert.Equal(38D, CDec(Bill(p_strBillNo)("InvoiceVal")))
         Assert.StartsWith("商户单号:[/M", CStr(Scalar("SELECT Remarks FROM TCP_Bill_PayFor WHERE Bill_No=@p0 AND PayForType='扫码支付'", p_strBillNo)))
     End Sub
 
